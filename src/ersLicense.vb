@@ -1,0 +1,6 @@
+Public Class ersLicense
+
+    Public Property LicenseKey As String
+    Public Property ActivationCode As String
+
+End Class

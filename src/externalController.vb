@@ -1,0 +1,15 @@
+Public Class externalController
+    Public Property ID As Integer = 0
+    Public Property Description As String = "New microcontroller"
+    Public Property ExternalControllerConnectionType As ExternalControllerConnectionType = ExternalControllerConnectionType.TCPServer
+    Public Property ExternalControllerConnectionPort As Integer = 13801
+    Public Property Enabled As Boolean = True
+    Public Property ServerIP As String = ""
+
+    Function clone() As externalController
+        Dim returnValue As externalController
+        returnValue = DirectCast(Me.MemberwiseClone(), externalController)
+        Return returnValue
+    End Function
+
+End Class

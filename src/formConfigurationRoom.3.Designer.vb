@@ -1,0 +1,4 @@
+Partial Class formConfigurationRoom
+    Inherits System.Windows.Forms.Form
+
+End Class
