@@ -11,7 +11,7 @@ Public Class LicenseChecker
 
     Public Async Function CheckLicenseAsync(ByVal licenseKey As String) As Task
         Try
-            Dim url As String = $"https://licensing.example/licensing/check_license.php?licenseKey={licenseKey}"
+            Dim url As String = $"{generalSettingsSingleton.Current.LicenseServer}/licensing/check_license.php?licenseKey={licenseKey}"
             Dim response As HttpResponseMessage = Await client.GetAsync(url)
             response.EnsureSuccessStatusCode()
 

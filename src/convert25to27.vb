@@ -28,7 +28,7 @@ Public Class convert25to27
             If localRoomSingleton.Current.SavedVersion = ERSVersions.v25 Then
                 '' Add dummy file so we can detect if room was loaded successfully
                 Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
-                Dim A7fn As String = (F1 & SCRIPTNAME_AFTER_TIMERCHANGE + ".ers")
+                Dim A7fn As String = (F1 & constants.afterTimerChangeScript)
                 writeDummyFile(A7fn)
                 Dim AKfn As String = (F1 & "General.AfterLoadSnapshot.ers")
                 writeDummyFile(AKfn)

@@ -6,7 +6,7 @@ Public Class convert31to32
 
                 Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
 
-                Dim CMfn As String = (F1 & SCRIPTNAME_AFTER_MANUAL_MESSAGE & ".ers")
+                Dim CMfn As String = (F1 & constants.afterManualMessageScript)
                 writeDummyFile(CMfn)
 
                 localRoomSingleton.Current.SavedVersion = ERSVersions.v32

@@ -64,8 +64,8 @@ Public Class convert34to40
     Private Shared Sub migrateAfterManualTimerManipulation()
         ' inject general trigger for after manual timer manipulation
         Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
-        Dim A7fn As String = (F1 & SCRIPTNAME_AFTER_TIMERCHANGE + ".ers")
-        Dim scriptcode As String = String.Format("{0}Alert", autogenTag)
+        Dim A7fn As String = (F1 & constants.afterTimerChangeScript)
+        Dim scriptcode As String = String.Format("{0}Alert", constants.autoGenPrefix)
         Using sw As IO.StreamWriter = IO.File.AppendText(A7fn)
             sw.WriteLine(scriptcode)
         End Using
@@ -84,34 +84,34 @@ Public Class convert34to40
         Dim E_FilesInRoomDir As New Generic.List(Of String)
 
         Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
-        E_FilesInRoomDir.AddRange(IO.Directory.GetFiles(F1, String.Format("*.{0}", BASE_EXTENTION), IO.SearchOption.TopDirectoryOnly))
+        E_FilesInRoomDir.AddRange(IO.Directory.GetFiles(F1, String.Format("*.{0}", constants.defaultExtension), IO.SearchOption.TopDirectoryOnly))
         Dim file2fileName As String
         Dim shortName As String
         For Each file2 As String In E_FilesInRoomDir.ToArray
-            file2fileName = IO.Path.GetFileName(file2).Replace(String.Format(".{0}", BASE_EXTENTION), "")
+            file2fileName = IO.Path.GetFileName(file2).Replace(String.Format(".{0}", constants.defaultExtension), "")
             Dim scriptType As RoomHintTriggerTypes = RoomHintTriggerTypes.None
-            If file2fileName.ToUpper().StartsWith(SCRIPTNAME_GENERAL.ToUpper()) Then
+            If file2fileName.ToUpper().StartsWith(constants.deprecatedGeneral.ToUpper()) Then
                 ' These will not be migrated.
                 Continue For
             Else
-                If file2fileName.ToUpper().StartsWith(SCRIPTNAME_ACTION.ToUpper()) Then
+                If file2fileName.ToUpper().StartsWith(constants.deprecatedAction.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.None
-                    file2fileName = stripScriptName(file2fileName, SCRIPTNAME_ACTION)
+                    file2fileName = stripScriptName(file2fileName, constants.deprecatedAction)
                 End If
 
-                If file2fileName.ToUpper().StartsWith(SCRIPTNAME_TIMED.ToUpper()) Then
+                If file2fileName.ToUpper().StartsWith(constants.deprecatedTimed.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.Timed
-                    file2fileName = stripScriptName(file2fileName, SCRIPTNAME_TIMED)
+                    file2fileName = stripScriptName(file2fileName, constants.deprecatedTimed)
                 End If
 
-                If file2fileName.ToUpper().StartsWith(SCRIPTNAME_MANUAL.ToUpper()) Then
+                If file2fileName.ToUpper().StartsWith(constants.deprecatedManual.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.Manual
-                    file2fileName = stripScriptName(file2fileName, SCRIPTNAME_MANUAL)
+                    file2fileName = stripScriptName(file2fileName, constants.deprecatedManual)
                 End If
 
-                If file2fileName.ToUpper().StartsWith(SCRIPTNAME_HAM.ToUpper()) Then
+                If file2fileName.ToUpper().StartsWith(constants.deprecatedHam.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.HomeAutomation
-                    file2fileName = stripScriptName(file2fileName, SCRIPTNAME_HAM)
+                    file2fileName = stripScriptName(file2fileName, constants.deprecatedHam)
                 End If
 
                 shortName = IO.Path.GetFileName(file2)

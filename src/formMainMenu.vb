@@ -64,7 +64,7 @@ Public Class formMainMenu
 
         Dim currentRow As Janus.Windows.GridEX.GridEXRow = Nothing
         Dim slotCount As Integer = 0
-        For Each dir In Directory.GetDirectories(FileUtils.GetBaseRoomsPath)
+        For Each dir As String In Directory.GetDirectories(FileUtils.GetBaseRoomsPath)
 
             Dim di As New IO.DirectoryInfo(dir)
 

@@ -10,6 +10,8 @@ Public Class generalSettingsObject
     Public Property Licenses As New List(Of ersLicense)
 
     Public Property MainRoomPath As String
+    'Where LicenseChecker asks
+    Public Property LicenseServer As String = "https://licensing.example"
 
     'Options
     Public Property StartInAdvancedMode As Boolean = False

@@ -141,7 +141,7 @@ Public Class localRoomObject
     ''' <summary>
     ''' Returns False and saves nothing when no hint has this GUID.
     ''' </summary>
-    Public Function removeHintWithGUID(delGUID As String, trueDelete As Boolean) As Boolean
+    Public Function removeHintWithGUID(delGUID As String, Optional trueDelete As Boolean = False) As Boolean
 
 
         Dim theHintToDelete As roomHint = GetRhWithGUID(delGUID)

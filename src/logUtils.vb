@@ -32,7 +32,7 @@ Public Class logUtils
         If startupParametersSingleton.Current.StartupType = Brisazo.StartupTypes.Client Then appendum = "C"
 
 
-        Dim logPath As String = getLogfileDir() & Application.ProductName & " " & Year(Date.Now) & Month(Date.Now).ToString.PadLeft(2, "0"c) & Day(Date.Now).ToString.PadLeft(2, "0"c) & "_" & appendum
+        Dim logPath As String = getLogfileDir() & Application.ProductName & " " & Year(Date.Now) & Month(Date.Now).ToString.PadLeft(2, "0"c) & DateAndTime.Day(Date.Now).ToString.PadLeft(2, "0"c) & "_" & appendum
         If localRoomSingleton.Current IsNot Nothing Then logPath += "." & localRoomSingleton.Current.Slot.ToString
 
         logPath += ".txt"

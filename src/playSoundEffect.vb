@@ -7,7 +7,7 @@ Public Class mediaUtils
     ''' The value is "path;volume". A missing or non-numeric volume keeps 100, and mute forces
     ''' 0. Each call stays in SingleSoundsPlaying until it is stopped.
     ''' </summary>
-    Public Shared Sub PlayBackgroundSoundFileOnce(value As String, mute As Boolean, channel As Integer, andStartTimer As Boolean)
+    Public Shared Sub PlayBackgroundSoundFileOnce(value As String, mute As Boolean, Optional channel As Integer = 1, Optional andStartTimer As Boolean = False)
         Dim audioUrl As String = value
         Dim volume As Integer = 100
 

@@ -96,7 +96,7 @@ Public Class simpleTcpConnectorClient
             ' in one read.
             myClient.Write(sendValue & "_NEXT_ERSCOMMAND_")
             ' Blank values and System_Unknown commands are sent but not logged.
-            If generalSettingsSingleton.Current.ExtensiveLogging And Not sendValue.Trim = "" And Not c.MessageType = commandMessageTypes.System_Unknown Then logUtils.Current.log(String.Format("{0} > SENT > {1}, {2}", c.transferSequence, c.MessageType, c.Value), False)
+            If generalSettingsSingleton.Current.ExtensiveLogging And Not sendValue.Trim = "" And Not c.MessageType = ersMessageTypes.umtUnknown Then logUtils.Current.log(String.Format("{0} > SENT > {1}, {2}", c.transferSequence, c.MessageType, c.Value), False)
             Return True
 
         Catch ex As Exception
@@ -262,7 +262,7 @@ Public Class simpletcpConnectorServer
 
             sendValue = ersCommand.serializeErsCommandToString(c)
             myServer.Broadcast(sendValue & "_NEXT_ERSCOMMAND_")
-            If generalSettingsSingleton.Current.ExtensiveLogging And Not sendValue.Trim = "" And Not c.MessageType = commandMessageTypes.System_Unknown Then logUtils.Current.log(String.Format("{0} > SENT > {1}, {2}", c.transferSequence, c.MessageType, c.Value), False)
+            If generalSettingsSingleton.Current.ExtensiveLogging And Not sendValue.Trim = "" And Not c.MessageType = ersMessageTypes.umtUnknown Then logUtils.Current.log(String.Format("{0} > SENT > {1}, {2}", c.transferSequence, c.MessageType, c.Value), False)
 
         Catch ex As Exception
             logUtils.Current.log(String.Format("Error sending simpleTCP message on port {0}", localRoomSingleton.Current.ServerBroadcastPort) & vbNewLine & "Error: " & ex.Message, False)

@@ -79,7 +79,7 @@ nextloop:
                 Case "/DEBUG"
                     Application.Run(New formServer(True))
                 Case "/CLIENT"
-                    Application.Run(New formClient(radPreviewMode.None))
+                    Application.Run(clientFormSingleton.Current)
                 Case Else
                     If generalSettingsSingleton.Current.StartInAdvancedMode Then
                         Application.Run(New formMainMenu)
