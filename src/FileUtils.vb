@@ -251,7 +251,10 @@ Public Class FileUtils
             ' Existing files with the same name are overwritten.
             Using archive As ZipArchive = ZipFile.OpenRead(sourceZIPfile)
                 For Each file As ZipArchiveEntry In archive.Entries
-                    file.ExtractToFile(GetEntryExtractPath(destinationFolder, file.FullName), True)
+                    Dim target As String = GetEntryExtractPath(destinationFolder, file.FullName)
+                    Directory.CreateDirectory(Path.GetDirectoryName(target))
+                    ' A folder entry has no name and holds no data.
+                    If file.Name <> "" Then file.ExtractToFile(target, True)
                 Next
             End Using
 
@@ -472,6 +475,11 @@ Public Class FileUtils
         ' both are empty is the new process started without arguments.
         Dim a As String = String.Format("{0} {1}{2}{3}", arguments, "/SLOT", ";"c, slot)
         If arguments = "" And slot = "" Then a = ""
+        ' Under mono the exe is started through mono itself.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            a = $"""{p}"" {a}"
+            p = "mono"
+        End If
         Try
             Process.Start(p, a)
             ' The current instance exits only after Process.Start succeeded. A failure is logged
@@ -636,6 +644,8 @@ Public Class FileUtils
             End Select
         Catch ex As Exception
             Cursor.Current = Cursors.Default
+            logUtils.Current.log($"The room could not be saved to {fName}.{vbCrLf}Error: {ex.Message}", True)
+            Return False
         Finally
             ' Show default cursor
             Cursor.Current = Cursors.Default

@@ -91,12 +91,12 @@ Public Class ScriptFunctions
                                     "DecreaseRemainingTimeMinutes(int Minutes)",
                                     "Decreases game timer with a number of minutes."))
 
-        l.Add(New ScriptFunction(True, ersMessageTypeGroups.TimerActions, ersMessageTypes.umtIncreaseRemainingTimeMinutes,
+        l.Add(New ScriptFunction(True, ersMessageTypeGroups.TimerActions, ersMessageTypes.umtIncreaseRemainingTimeSeconds,
                                     "IncreaseRemainingTimeSeconds(0)",
                                     "IncreaseRemainingTimeSeconds(int Seconds)",
                                     "Increases game timer with a number of seconds."))
 
-        l.Add(New ScriptFunction(True, ersMessageTypeGroups.TimerActions, ersMessageTypes.umtDecreaseRemainingTimeMinutes,
+        l.Add(New ScriptFunction(True, ersMessageTypeGroups.TimerActions, ersMessageTypes.umtDecreaseRemainingTimeSeconds,
                                     "DecreaseRemainingTimeSeconds(0)",
                                     "DecreaseRemainingTimeSeconds(int Seconds)",
                                     "Decreases game timer with a number of seconds."))

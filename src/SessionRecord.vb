@@ -124,8 +124,8 @@ Public Class sessionRecord
             Dim tmpTimeSpan As TimeSpan = roomStopTime - roomStartTime
             ' Such 0 values still go into the averages and sums, so games of 30 min and 0 min
             ' average to 15.
-            If tmpTimeSpan.Minutes > 0 Then
-                retVal = tmpTimeSpan.Minutes
+            If tmpTimeSpan.TotalMinutes >= 1 Then
+                retVal = CInt(Math.Floor(tmpTimeSpan.TotalMinutes))
             End If
         Catch
 

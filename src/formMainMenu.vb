@@ -409,7 +409,7 @@ Public Class formMainMenu
         Try
             If row Is Nothing Then Return
             Dim slot As String = CStr(row.Cells("slot").Value).ToUpper
-            Dim SameComputer As Boolean = row.Cells("Same").Value
+            Dim SameComputer As Boolean = row.Cells("same").Value
             ' A client on the same computer forces the server to start muted, whatever the caller
             ' asked for.
             If SameComputer Then doMute = True
