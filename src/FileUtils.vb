@@ -469,7 +469,7 @@ Public Class FileUtils
         StartRoom("/CLIENT", slot, True)
     End Sub
 
-    Public Shared Sub StartRoom(arguments As String, slot As String, doClose As Boolean)
+    Public Shared Sub StartRoom(arguments As String, slot As String, Optional doClose As Boolean = False)
         Dim p As String = Application.ExecutablePath
         ' Example: arguments "/SERVER /MUTE" and slot "3" give "/SERVER /MUTE /SLOT;3". Only when
         ' both are empty is the new process started without arguments.
@@ -496,7 +496,7 @@ Public Class FileUtils
     ''' Quotes are stripped from value. The language-specific lookup runs only when the room has
     ''' languages and rl is set.
     ''' </summary>
-    Public Shared Function GetRoomResource(value As String, rl As roomLanguage) As String
+    Public Shared Function GetRoomResource(value As String, Optional rl As roomLanguage = Nothing) As String
         Dim sReturn As String = ""
         Try
             If value.Contains(Chr(34)) Then value = value.Replace(Chr(34), "")

@@ -26,6 +26,9 @@ Public Class roomHint
     Public Property KeypadTrigger As String
     Public Property KeypadRemoveKeyAfterCorrectEntry As Boolean
     Public Property KeypadTriggerIncorrectScript As String
+    'read and written only by the old wizards (newRoomWizard2 and 3); not kept in the room's settings
+    <Xml.Serialization.XmlIgnore> Public Property KeypadTriggerCorrectScript As String
+    <Xml.Serialization.XmlIgnore> Public Property DecreaseHintCounter As Boolean
     Public Property HomeAutomationTrigger As String
     Public Property HomeAutomationTriggerType As HaTriggerTypes
 

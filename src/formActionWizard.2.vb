@@ -149,7 +149,7 @@ Partial Public Class formActionWizard
     End Sub
 
 
-    Dim scriptFileName As String = ""
+    Friend scriptFileName As String = ""
 
     Dim GreenStyle As New FastColoredTextBoxNS.TextStyle(Brushes.Green, Nothing, FontStyle.Italic)
     Dim BlueStyle As New FastColoredTextBoxNS.TextStyle(Brushes.Blue, Nothing, FontStyle.Regular)

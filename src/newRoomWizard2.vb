@@ -42,7 +42,7 @@ Public Class newRoomWizard2
 
         ' The key is only parsed when easyLicenseCheck passes. Any exception while parsing is
         ' swallowed, so demoMode stays True.
-        If activation.easyLicenseCheck() Then
+        If activation.isActivated() Then
             Try
                 If generalSettingsSingleton.Current.LicenseKey <> "" Then
                     ' Only the last character of the key is read, as a count of slots. A non-digit
@@ -187,17 +187,17 @@ Public Class newRoomWizard2
 
         nNumberOfHints.Value = localRoomSingleton.Current.RoomTemplate.NumberOfHints
 
-        Dim sFont As String = localRoomSingleton.Current.RoomTemplate.FontFamily
+        Dim sFont As String = localRoomSingleton.Current.RoomTemplate.roomFont.FontFamily
         ' The stored family must be installed. The FontFamily constructor throws ArgumentException
         ' for an unknown name.
         pFont.SelectedValue = New FontFamily(sFont)
         ' FindString picks the first item whose text starts with the stored name. When nothing
         ' matches it returns -1, which clears the selection.
-        cFontColor.SelectedIndex = cFontColor.FindString(localRoomSingleton.Current.RoomTemplate.FontColor)
-        cBackColor.SelectedIndex = cBackColor.FindString(localRoomSingleton.Current.RoomTemplate.BackColor)
-        cbBold.Checked = localRoomSingleton.Current.RoomTemplate.FontBold
-        cbItalic.Checked = localRoomSingleton.Current.RoomTemplate.FontItalic
-        cbShadow.Checked = localRoomSingleton.Current.RoomTemplate.FontShadow
+        cFontColor.SelectedIndex = cFontColor.FindString(localRoomSingleton.Current.RoomTemplate.roomFont.ForeColor)
+        cBackColor.SelectedIndex = cBackColor.FindString(localRoomSingleton.Current.RoomTemplate.roomFont.BackColor)
+        cbBold.Checked = localRoomSingleton.Current.RoomTemplate.roomFont.IsBold
+        cbItalic.Checked = localRoomSingleton.Current.RoomTemplate.roomFont.IsItalic
+        cbShadow.Checked = localRoomSingleton.Current.RoomTemplate.roomFont.dropShadow
         eWelcomeLabel.Text = localRoomSingleton.Current.RoomTemplate.WaitingLabel
         eAlertSound.Text = localRoomSingleton.Current.RoomTemplate.AlertSoundFile
         eBackgroundIntro.Text = localRoomSingleton.Current.RoomTemplate.IntroBackgroundImageFile
@@ -240,12 +240,12 @@ Public Class newRoomWizard2
 
         localRoomSingleton.Current.RoomTemplate.NumberOfHints = nNumberOfHints.Value
 
-        localRoomSingleton.Current.RoomTemplate.FontFamily = getSelectedFontName()
-        localRoomSingleton.Current.RoomTemplate.FontColor = cFontColor.Text
-        localRoomSingleton.Current.RoomTemplate.BackColor = cBackColor.Text
-        localRoomSingleton.Current.RoomTemplate.FontBold = cbBold.Checked
-        localRoomSingleton.Current.RoomTemplate.FontItalic = cbItalic.Checked
-        localRoomSingleton.Current.RoomTemplate.FontShadow = cbShadow.Checked
+        localRoomSingleton.Current.RoomTemplate.roomFont.FontFamily = getSelectedFontName()
+        localRoomSingleton.Current.RoomTemplate.roomFont.ForeColor = cFontColor.Text
+        localRoomSingleton.Current.RoomTemplate.roomFont.BackColor = cBackColor.Text
+        localRoomSingleton.Current.RoomTemplate.roomFont.IsBold = cbBold.Checked
+        localRoomSingleton.Current.RoomTemplate.roomFont.IsItalic = cbItalic.Checked
+        localRoomSingleton.Current.RoomTemplate.roomFont.dropShadow = cbShadow.Checked
         localRoomSingleton.Current.RoomTemplate.WaitingLabel = eWelcomeLabel.Text
         localRoomSingleton.Current.RoomTemplate.AlertSoundFile = eAlertSound.Text
         localRoomSingleton.Current.RoomTemplate.IntroBackgroundImageFile = eBackgroundIntro.Text

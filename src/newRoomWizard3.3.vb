@@ -65,7 +65,7 @@ Partial Public Class newRoomWizard3
         nNumberOfHints.Value = localRoomSingleton.Current().RoomTemplate.NumberOfHints
 
         'fonts
-        Dim fontname As String = localRoomSingleton.Current().RoomTemplate.FontFamily
+        Dim fontname As String = localRoomSingleton.Current().RoomTemplate.roomFont.FontFamily
         Try
             ' The FontFamily constructor throws when the font is not installed. The warning is
             ' then shown and pFont keeps its previous selection.
@@ -74,11 +74,11 @@ Partial Public Class newRoomWizard3
             MessageBox.Show(String.Format("Font not installed on this computer ({0})", fontname), "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
-        uFontColor.SelectedColor = ConvertStringToColor(localRoomSingleton.Current().RoomTemplate.FontColor, Color.White)
-        uBackColor.SelectedColor = ConvertStringToColor(localRoomSingleton.Current().RoomTemplate.BackColor, Color.Black)
-        cbBold.Checked = localRoomSingleton.Current().RoomTemplate.FontBold
-        cbItalic.Checked = localRoomSingleton.Current().RoomTemplate.FontItalic
-        cbShadow.Checked = localRoomSingleton.Current().RoomTemplate.FontShadow
+        uFontColor.SelectedColor = ConvertStringToColor(localRoomSingleton.Current().RoomTemplate.roomFont.ForeColor, Color.White)
+        uBackColor.SelectedColor = ConvertStringToColor(localRoomSingleton.Current().RoomTemplate.roomFont.BackColor, Color.Black)
+        cbBold.Checked = localRoomSingleton.Current().RoomTemplate.roomFont.IsBold
+        cbItalic.Checked = localRoomSingleton.Current().RoomTemplate.roomFont.IsItalic
+        cbShadow.Checked = localRoomSingleton.Current().RoomTemplate.roomFont.dropShadow
 
         'tab welcome
         eWelcomeLabel.Text = localRoomSingleton.Current().RoomTemplate.WaitingLabel
@@ -135,13 +135,13 @@ Partial Public Class newRoomWizard3
         If cbHint.SelectedIndex = 2 Then localRoomSingleton.Current().RoomTemplate.HintType = HintTypes.ButtonCounter
         localRoomSingleton.Current().RoomTemplate.NumberOfHints = nNumberOfHints.Value
 
-        localRoomSingleton.Current().RoomTemplate.FontFamily = getSelectedFontName()
+        localRoomSingleton.Current().RoomTemplate.roomFont.FontFamily = getSelectedFontName()
         ' Colours are stored as the ARGB integer in text: White is "-1" and Black is "-16777216".
-        localRoomSingleton.Current().RoomTemplate.FontColor = uFontColor.SelectedColor.ToArgb.ToString()
-        localRoomSingleton.Current().RoomTemplate.BackColor = uBackColor.SelectedColor.ToArgb.ToString()
-        localRoomSingleton.Current().RoomTemplate.FontBold = cbBold.Checked
-        localRoomSingleton.Current().RoomTemplate.FontItalic = cbItalic.Checked
-        localRoomSingleton.Current().RoomTemplate.FontShadow = cbShadow.Checked
+        localRoomSingleton.Current().RoomTemplate.roomFont.ForeColor = uFontColor.SelectedColor.ToArgb.ToString()
+        localRoomSingleton.Current().RoomTemplate.roomFont.BackColor = uBackColor.SelectedColor.ToArgb.ToString()
+        localRoomSingleton.Current().RoomTemplate.roomFont.IsBold = cbBold.Checked
+        localRoomSingleton.Current().RoomTemplate.roomFont.IsItalic = cbItalic.Checked
+        localRoomSingleton.Current().RoomTemplate.roomFont.dropShadow = cbShadow.Checked
 
         'tab welcome
         localRoomSingleton.Current().RoomTemplate.WaitingLabel = eWelcomeLabel.Text
@@ -395,8 +395,8 @@ Partial Public Class newRoomWizard3
 
         Dim nw As New formActionWizard
         ' A script file name is passed only when the hint already has one.
-        If Not rh.FileName = "" Then
-            Dim aFileName As String = getRoomResource(rh.FileName, Nothing)
+        If Not rh.rhGUID = "" Then
+            Dim aFileName As String = getRoomResource(rh.rhGUID, Nothing)
             nw.scriptFileName = aFileName
         End If
 
