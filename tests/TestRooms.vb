@@ -14,4 +14,71 @@ Public Module TestRooms
         localRoomSingleton.Free()
         Return localRoomSingleton.Current.CurrentRoomPath
     End Function
+
+    ''' <summary>
+    ''' Runs the window messages of this thread until the condition holds, ten seconds at most.
+    ''' </summary>
+    Public Function PumpUntil(condition As Func(Of Boolean)) As Boolean
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not condition() AndAlso sw.ElapsedMilliseconds < 10000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    ''' <summary>
+    ''' Calls a form's event handler, as a click on its control does.
+    ''' </summary>
+    Public Sub Raise(f As Object, handler As String)
+        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+    End Sub
 End Module
+
+''' <summary>
+''' Closes every dialog the program opens while it is alive (a message box would wait for a click)
+''' and keeps their titles.
+''' </summary>
+Public Class DialogCatcher
+    Implements IDisposable
+    Public ReadOnly Titles As New List(Of String)
+    Private running As Boolean = True
+    Private ReadOnly closed As New HashSet(Of Form)
+    Private ReadOnly t As Threading.Thread
+
+    Public Sub New()
+        t = New Threading.Thread(Sub()
+                                          While running
+                                              Threading.Thread.Sleep(100)
+                                              For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                                  If f.Modal AndAlso Not closed.Contains(f) Then
+                                                      closed.Add(f)
+                                                      SyncLock Titles
+                                                          Titles.Add(f.Text)
+                                                      End SyncLock
+                                                      f.BeginInvoke(Sub() f.Close())
+                                                  End If
+                                              Next
+                                          End While
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Waits up to five seconds for a dialog with this title.
+    ''' </summary>
+    Public Function Saw(title As String) As Boolean
+        For i As Integer = 1 To 50
+            SyncLock Titles
+                If Titles.Contains(title) Then Return True
+            End SyncLock
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        running = False
+        t.Join()
+    End Sub
+End Class
