@@ -279,8 +279,8 @@ Public Class FileUtils
     ''' inside it. An empty or null destination means the current working directory.
     ''' </summary>
     Private Shared Function GetEntryExtractPath(destinationFolder As String, entryName As String) As String
-        Dim sBase As String = If(String.IsNullOrEmpty(destinationFolder), Directory.GetCurrentDirectory(), destinationFolder)
-        Dim sBaseFull As String = Slash(Path.GetFullPath(sBase))
+        Dim sBase As String = If(String.IsNullOrEmpty(destinationFolder), Directory.GetCurrentDirectory(), destinationFolder).Replace("\"c, Path.DirectorySeparatorChar)
+        Dim sBaseFull As String = Path.GetFullPath(sBase).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
         Dim sTarget As String = Path.GetFullPath(Path.Combine(sBase, entryName))
         ' The base keeps its trailing backslash so a sibling such as "C:\Rooms\A2\x" cannot pass
         ' as inside "C:\Rooms\A\". An entry like "..\B\x.ers" resolves to "C:\Rooms\B\x.ers",

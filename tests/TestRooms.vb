@@ -3,15 +3,22 @@
 
 Public Module TestRooms
     ''' <summary>
-    ''' Points the program at a new, empty rooms folder and makes the given slot the current room;
-    ''' returns the room's folder.
+    ''' Points the program at a new, empty rooms folder and returns it.
     ''' </summary>
-    Public Function UseNewRoom(Optional slot As Integer = 1) As String
+    Public Function UseNewRoomsFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "brisazo-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         generalSettingsSingleton.Current.MainRoomPath = folder
-        startupParametersSingleton.Current.Slot = slot
         localRoomSingleton.Free()
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' A new rooms folder with the given slot as the current room; returns the room's folder.
+    ''' </summary>
+    Public Function UseNewRoom(Optional slot As Integer = 1) As String
+        UseNewRoomsFolder()
+        startupParametersSingleton.Current.Slot = slot
         Return localRoomSingleton.Current.CurrentRoomPath
     End Function
 
@@ -42,6 +49,8 @@ End Module
 Public Class DialogCatcher
     Implements IDisposable
     Public ReadOnly Titles As New List(Of String)
+    ''' <summary>The answer given to each dialog; None closes it (Cancel).</summary>
+    Public Property Answer As DialogResult = DialogResult.None
     Private running As Boolean = True
     Private ReadOnly closed As New HashSet(Of Form)
     Private ReadOnly t As Threading.Thread
@@ -56,7 +65,9 @@ Public Class DialogCatcher
                                                       SyncLock Titles
                                                           Titles.Add(f.Text)
                                                       End SyncLock
-                                                      f.BeginInvoke(Sub() f.Close())
+                                                      f.BeginInvoke(Sub()
+                                                                        If Answer = DialogResult.None Then f.Close() Else f.DialogResult = Answer
+                                                                    End Sub)
                                                   End If
                                               Next
                                           End While

@@ -1,0 +1,45 @@
+Public Class MenuTests
+    ''' <summary>
+    ''' On a first start, formFirstRun creates room 1 with its default name and ports.
+    ''' </summary>
+    <Fact>
+    Public Sub FirstRunCreatesRoomOne()
+        Dim folder As String = UseNewRoomsFolder()
+        Using f As New formFirstRun
+            f.Show()
+        End Using
+        Dim settings As String = Path.Combine(folder, "1", "SETTINGS.XML")
+        Assert.True(File.Exists(settings))
+        localRoomSingleton.Free()
+        startupParametersSingleton.Current.Slot = 1
+        Assert.Equal("Untitled room 1", localRoomSingleton.Current.RoomName)
+        Assert.Equal(13001, localRoomSingleton.Current.ServerBroadcastPort)
+    End Sub
+
+    ''' <summary>
+    ''' The main menu lists each numbered room folder: DEMO without a licence, ERROR without a
+    ''' readable SETTINGS.XML; moving a room down swaps the two folders.
+    ''' </summary>
+    <Fact>
+    Public Sub MainMenuListsRoomsAndMovesThem()
+        Dim folder As String = UseNewRoomsFolder()
+        startupParametersSingleton.Current.Slot = 1
+        localRoomSingleton.Current.RoomName = "Tomb"
+        localRoomSingleton.saveRoomConfig()
+        Directory.CreateDirectory(Path.Combine(folder, "2"))
+        Directory.CreateDirectory(Path.Combine(folder, "notes"))
+        Using f As New formMainMenu
+            f.Show()
+            Assert.Equal(2, f.GridEX1.RowCount)
+            Dim rows = f.GridEX1.GetRows.ToDictionary(Function(r) CInt(r.Cells("slot").Value))
+            Assert.Equal("DEMO", rows(1).Cells("license").Value)
+            Assert.Equal("Tomb", rows(1).Cells("name").Value)
+            Assert.Equal("ERROR", rows(2).Cells("license").Value)
+
+            f.GridEX1.MoveTo(rows(1))
+            Raise(f, "tmMoveDown_Click")
+        End Using
+        Assert.True(File.Exists(Path.Combine(folder, "2", "SETTINGS.XML")))
+        Assert.False(File.Exists(Path.Combine(folder, "1", "SETTINGS.XML")))
+    End Sub
+End Class

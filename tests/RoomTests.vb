@@ -1,0 +1,52 @@
+Public Class RoomTests
+    Private Shared Function CallShared(t As Type, name As String, ParamArray args As Object()) As Object
+        Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
+    ''' <summary>
+    ''' The room settings dialog opens on the room's settings and saves them back: what the user
+    ''' leaves alone stays as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub RoomSettingsLoadAndSave()
+        UseNewRoom(3)
+        localRoomSingleton.Current.RoomName = "Laboratory"
+        localRoomSingleton.Current.ServerBroadcastPort = 13003
+        localRoomSingleton.Current.ConnectionType = ConnectionTypes.UDP
+        localRoomSingleton.saveRoomConfig()
+
+        Using f As New formConfigurationRoom, dialogs As New DialogCatcher
+            f.Show()
+            Assert.Equal("Laboratory", f.tbRoomName.Text)
+            f.tbRoomName.Text = "Laboratory 2"
+            Raise(f, "btnSave_Click")
+        End Using
+        localRoomSingleton.Free()
+        Assert.Equal("Laboratory 2", localRoomSingleton.Current.RoomName)
+        Assert.Equal(13003, localRoomSingleton.Current.ServerBroadcastPort)
+        Assert.Equal(ConnectionTypes.UDP, localRoomSingleton.Current.ConnectionType)
+    End Sub
+
+    ''' <summary>
+    ''' A room exported as a full ZIP imports into another slot with its scripts and its
+    ''' subfolders; an export to a place that cannot be written reports the failure.
+    ''' </summary>
+    <Fact>
+    Public Sub RoomExportThenImport()
+        Dim room As String = UseNewRoom(1)
+        localRoomSingleton.saveRoomConfig()
+        File.WriteAllText(room & "General.Start.ers", "SetMessage(""Welcome"")")
+        File.WriteAllText(localRoomSingleton.Current.CurrentRoomPathML & "intro_ENG.txt", "x")
+        Dim zip As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
+        Using dialogs As New DialogCatcher
+            Assert.True(CallShared(GetType(FileUtils), "SaveRoomFile", RoomExportStyles.Complete, zip))
+            Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Assert.True(FileUtils.UnZipRoomFolder(zip, target))
+            Assert.Equal("SetMessage(""Welcome"")", File.ReadAllText(Path.Combine(target, "General.Start.ers")))
+            Assert.True(File.Exists(Path.Combine(target, "MultiLanguageResources", "intro_ENG.txt")))
+
+            Assert.False(CallShared(GetType(FileUtils), "SaveRoomFile", RoomExportStyles.Complete, "/proc/no/such/folder/x.zip"))
+            Assert.True(dialogs.Saw("An error occured"))
+        End Using
+    End Sub
+End Class
