@@ -1,0 +1,26 @@
+Public Class MigrationTests
+    ''' <summary>
+    ''' convertAll brings a v3.4 room to the current version: its named script files become
+    ''' GUID-named actions, and the general scripts are written.
+    ''' </summary>
+    <Fact>
+    Public Sub OlderRoomIsBroughtUpToDate()
+        Dim room As String = UseNewRoom(1)
+        localRoomSingleton.Current.SavedVersion = ERSVersions.v34
+        localRoomSingleton.saveRoomConfig()
+        File.WriteAllText(room & "Manual.Door.ers", "SetMessage(""Open the door"")")
+        localRoomSingleton.Free()
+
+        ' Each step backs the room up first; a second backup in the same minute asks to overwrite.
+        Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
+            startupClass.convertAll()
+        End Using
+
+        Assert.Equal(ERSVersions.v47, localRoomSingleton.Current.SavedVersion)
+        Dim door As roomHint = localRoomSingleton.Current.RoomTemplate.roomHints.Single(Function(h) h.Name = "Manual.Door.ers")
+        Assert.Equal(RoomHintTriggerTypes.Manual, door.TriggerType)
+        Assert.Contains("Open the door", File.ReadAllText(room & door.rhGUID))
+        Assert.False(File.Exists(room & "Manual.Door.ers"))
+        Assert.True(File.Exists(room & constants.afterTimerChangeScript))
+    End Sub
+End Class
