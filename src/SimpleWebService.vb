@@ -2,6 +2,7 @@ Imports System.Net
 
 Public Class SimpleWebService
     Private listener As HttpListener
+    Public Event OnRunAction(roomID As String, actionGUID As String)
 
     Public Sub Start(LocalHostAddress As String, LANAddress As String)
         StartWebServerAsync(LocalHostAddress, LANAddress)
@@ -34,7 +35,7 @@ Public Class SimpleWebService
                 If request.HttpMethod = "GET" AndAlso request.Url.LocalPath.ToLower = "/ersapi/runaction" Then
                     Dim roomID As String = request.QueryString("roomID")
                     Dim actionGUID As String = request.QueryString("action")
-                    mainConnector.Current.sendCommand(roomID, ersMessageTypes.umtRunScript, actionGUID)
+                    RaiseEvent OnRunAction(roomID, actionGUID)
                     Dim message As String = String.Format("Received GET request with roomID={0} and actionGUID={1}", roomID, actionGUID)
                     logUtils.Current().log("API - " & message, False)
                     Dim responseBytes As Byte() = Text.Encoding.UTF8.GetBytes(message)

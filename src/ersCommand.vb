@@ -32,8 +32,8 @@ Public Class ersCommand
         End If
 
         If scriptLine.Contains("//") Then
-            If Not scriptLine.ToUpper.Contains("HTTP://") Then
-                scriptLine = scriptLine.Substring(0, scriptLine.IndexOf("//") - 1)
+            If Not scriptLine.Contains("://") Then
+                scriptLine = scriptLine.Substring(0, scriptLine.IndexOf("//")).TrimEnd
             End If
         End If
 

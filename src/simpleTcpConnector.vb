@@ -300,7 +300,7 @@ Public Class simpletcpConnectorServer
     Private Sub messageReceived(ByVal sender As Object, ByVal e As SimpleTCP.Message)
         Try
             If e.MessageString.Contains("_NEXT_ERSCOMMAND_") Then
-                Dim sMessages() As String = e.MessageString.Split("_"c)
+                Dim sMessages() As String = e.MessageString.Split({"_NEXT_ERSCOMMAND_"}, StringSplitOptions.None)
                 For Each s As String In sMessages
                     If Not s = "" Then
                         RaiseEvent OnReceive(Me, New BaseMessageEventArgs(s, s))

@@ -112,6 +112,22 @@ Public Class TimedSchedule
     End Function
 
     ''' <summary>
+    ''' True in the second the schedule fires: a OneTime schedule at its start; the others at
+    ''' StartTime (and every hour up to EndTime with RepeatEveryHour) on their months and weekdays,
+    ''' from StartDate on, until the end of a DateRange.
+    ''' </summary>
+    Function isDue(ByVal testDate As Date) As Boolean
+        testDate = testDate.AddTicks(-(testDate.Ticks Mod TimeSpan.TicksPerSecond))
+        If Me.TimedScheduleType = TimedScheduleTypes.OneTime Then Return testDate = Me.GetStartDateTime
+        If testDate < Me.GetStartDateTime.Date Or (Me.TimedScheduleType = TimedScheduleTypes.DateRange And testDate > Me.GetEndDateTime) Then Return False
+        If Not (Me.runScheduledTaskThisMonth(testDate) And Me.runScheduledTaskThisDay(testDate)) Then Return False
+        Dim t As TimeSpan = testDate.TimeOfDay
+        Dim s As TimeSpan = Me.GetStartDateTime.TimeOfDay
+        If Me.RepeatEveryHour Then Return t >= s And t <= New TimeSpan(Me.EndTime.Hour, Me.EndTime.Minute, Me.EndTime.Second) And t.Minutes = s.Minutes And t.Seconds = s.Seconds
+        Return t = s
+    End Function
+
+    ''' <summary>
     ''' Only DateRange has a separate end; every other type ends at its start moment.
     ''' </summary>
     Function GetEndDateTime() As DateTime

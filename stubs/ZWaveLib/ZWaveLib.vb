@@ -21,6 +21,13 @@ Namespace Global.ZWaveLib
 
     Public Class NodeUpdatedEventArgs
         Inherits EventArgs
+        Public Property NodeId As Byte
+        Public Property [Event] As New NodeEvent
+    End Class
+
+    ''' <summary>What changed on a node; Brisazo reads only its Value (a sensor's new state).</summary>
+    Public Class NodeEvent
+        Public Property Value As Object
     End Class
 
     Public Class ZLogEventArgs
