@@ -50,6 +50,8 @@ Public Class formServer
 
     Public Sub New(debug As Boolean)
         isDebug = debug
+        Dim slot As Integer = startupParametersSingleton.Current.Slot
+        isDemo = Not (slot > 0 And slot <= activation.activationCount)
         Text = "Brisazo server"
         ClientSize = New Size(760, 560)
         For Each b As KeyValuePair(Of String, EventHandler) In New Dictionary(Of String, EventHandler) From {
@@ -74,8 +76,6 @@ Public Class formServer
     ''' </summary>
     Public Sub startRoom()
         Dim room As localRoomObject = localRoomSingleton.Current
-        Dim slot As Integer = startupParametersSingleton.Current.Slot
-        isDemo = Not (slot > 0 And slot <= activation.activationCount)
         demoTimer.Enabled = isDemo
         setFormTitle()
 
@@ -252,7 +252,7 @@ Public Class formServer
         ClueStrikeThroughGUIDs.Clear()
         selectedLanguage = Nothing
         languageChosen = False
-        lblAlertServerOnly.Visible = False
+        lblAlertServerOnly_Click(Nothing, Nothing)
         roomSessionSnapshot.deleteSnapshotFile()
         activeKpiRecord = kpiSingleton.newRoomSession()
         runScript(constants.resetScript)
@@ -510,11 +510,15 @@ Public Class formServer
 
     Private Sub lblAlertServerOnly_Click(sender As Object, e As EventArgs) Handles lblAlertServerOnly.Click
         lblAlertServerOnly.Visible = False
+        lblAlertServerOnly.Text = ""
     End Sub
 
+    ''' <summary>
+    ''' The alert shown to the game master, "" once clicked away.
+    ''' </summary>
     Public ReadOnly Property AlertServerOnlyText As String
         Get
-            Return If(lblAlertServerOnly.Visible, lblAlertServerOnly.Text, "")
+            Return lblAlertServerOnly.Text
         End Get
     End Property
 

@@ -2,6 +2,7 @@ Imports System.Collections.Concurrent
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
+Imports System.Windows.Forms
 
 ' The server's parts are process-wide singletons (room, link, statistics), so tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -76,7 +77,8 @@ Public Class ServerTests
         Assert.True(client.tryConnect(True).isConnected)
         client.sendCommand(New ersCommand("11", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
 
-        pump(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi"""))
+        pump(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
+                        got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5"))
         Assert.Equal(5, server.variables("x"))
         Assert.Equal("Door 5", server.AlertServerOnlyText)
         Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5")
@@ -230,7 +232,6 @@ Public Class ServerTests
         Dim room As localRoomObject = newRoom(20)
         Assert.Equal(0, activation.activationCount)
         Dim server As formServer = newServer(room)
-        server.startRoom()
 
         Assert.True(server.isDemo)
         For i As Integer = 1 To 14
