@@ -84,6 +84,7 @@ Public Class formServer
                 AddHandler UdpConnector.Current.OnReceive, AddressOf linkReceived
             Case Else
                 AddHandler simpletcpConnectorServer.Current.OnReceive, AddressOf linkReceived
+                AddHandler simpletcpConnectorServer.Current.OnClientConnect, AddressOf clientConnected
         End Select
         Try
             tcpUdpSender.Current.start()
@@ -186,6 +187,13 @@ Public Class formServer
         ' Commands stamped with a sequence come from a server or editor, such as our own UDP broadcasts.
         If c Is Nothing OrElse c.transferSequence > 0 OrElse c.roomGUID <> localRoomSingleton.Current.GUID Then Exit Sub
         received.Enqueue(c)
+    End Sub
+
+    ''' <summary>
+    ''' A client that joins before the game starts gets the waiting screen.
+    ''' </summary>
+    Private Sub clientConnected(sender As Object, e As BaseMessageEventArgs)
+        If Not roomActive And SecondsElapsed = 0 Then received.Enqueue(New ersCommand(CStr(startupParametersSingleton.Current.Slot), ersMessageTypes.umtRunScript, constants.resetScript, localRoomSingleton.Current.GUID))
     End Sub
 
     Private Sub apiRunAction(roomID As String, actionGUID As String)
