@@ -119,6 +119,8 @@ Public Class formServer
             Next
         End If
 
+        If room.EnableHAM Then AddHandler hamSingleton.onHamNotify, AddressOf hamNotify
+
         fillClues()
         secondTimer.Enabled = True
         receiveTimer.Enabled = True
@@ -134,7 +136,7 @@ Public Class formServer
         End If
         startRoom()
 
-        If room.EnableHAM AndAlso hamSingleton.OpenManager() Then AddHandler hamSingleton.onHamNotify, AddressOf hamNotify
+        If room.EnableHAM Then hamSingleton.OpenManager()
 
         Dim sfi As snapShotFileInfo = roomSessionSnapshot.CheckForSnapshot
         If sfi.SnapShotDetected AndAlso MessageBox.Show($"A game of this room was interrupted on {sfi.SnapShotDateTime} after {formatUtils.GetTime(sfi.SecondsElapsed, "HHMMSS")}. Resume it?",

@@ -269,6 +269,28 @@ Public Class ServerTests
     End Sub
 
     <Fact>
+    Public Sub HomeAutomationSensorRunsItsAction()
+        Dim room As localRoomObject = newRoom(23)
+        Dim rh As roomHint = action(room, "Door sensor", "IncreaseVariable(opened;1)")
+        rh.TriggerType = RoomHintTriggerTypes.HomeAutomation
+        rh.HomeAutomationTrigger = "5"
+        rh.HomeAutomationTriggerType = HaTriggerTypes.HaAfterOpen
+        room.EnableHAM = True
+        Dim server As formServer = newServer(room)
+        server.startRoom()
+
+        hamSingleton.Active = True
+        Try
+            hamSingleton.doHamNotify(New ZWaveLib.NodeUpdatedEventArgs With {.NodeId = 5, .Event = New ZWaveLib.NodeEvent With {.Value = 0}})
+            hamSingleton.doHamNotify(New ZWaveLib.NodeUpdatedEventArgs With {.NodeId = 5, .Event = New ZWaveLib.NodeEvent With {.Value = 255}})
+        Finally
+            hamSingleton.Active = False
+        End Try
+        server.processReceived()
+        Assert.Equal(1, server.variables("opened"))
+    End Sub
+
+    <Fact>
     Public Sub ScriptLinesParseIntoCommands()
         Dim g As Guid = Guid.NewGuid
         Dim c As New ersCommand("1", "SetMessage(""Hi; there""; red) // shown to players", g)
