@@ -79,17 +79,17 @@ Public Class formServer
         demoTimer.Enabled = isDemo
         setFormTitle()
 
-        Select Case room.ConnectionType
-            Case ConnectionTypes.UDP
-                AddHandler UdpConnector.Current.OnReceive, AddressOf linkReceived
-            Case Else
-                AddHandler simpletcpConnectorServer.Current.OnReceive, AddressOf linkReceived
-                AddHandler simpletcpConnectorServer.Current.OnClientConnect, AddressOf clientConnected
-        End Select
         Try
+            Select Case room.ConnectionType
+                Case ConnectionTypes.UDP
+                    AddHandler UdpConnector.Current.OnReceive, AddressOf linkReceived
+                Case Else
+                    AddHandler simpletcpConnectorServer.Current.OnReceive, AddressOf linkReceived
+                    AddHandler simpletcpConnectorServer.Current.OnClientConnect, AddressOf clientConnected
+            End Select
             tcpUdpSender.Current.start()
         Catch ex As Exception
-            logUtils.Current.log($"Autodiscovery not available: {ex.Message}", False)
+            logUtils.Current.log($"Could not open the room link on port {room.ServerBroadcastPort}: {ex.Message}", Visible)
         End Try
 
         If room.EnableAPI Then
@@ -238,7 +238,7 @@ Public Class formServer
                     ' a client's intro media finished (PlayVideoFileAndStartTimer)
                     If Not roomActive Then startTimer()
                 Case ersMessageTypes.umtAskServerIP
-                    send(ersMessageTypes.umtReturnServerIP, networkUtils.getLocalIP.ToString)
+                    send(ersMessageTypes.umtReturnServerIP, utils.getStringFromObject(networkUtils.getLocalIP))
                 Case ersMessageTypes.umtAskServerApplicationVersion
                     send(ersMessageTypes.umtReturnServerApplicationVersion, utils.getApplicationVersion)
                 Case ersMessageTypes.umtAskServerRoomLastChangedDate
