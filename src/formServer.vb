@@ -171,6 +171,9 @@ Public Class formServer
     Private Sub demoTimer_Tick(sender As Object, e As EventArgs) Handles demoTimer.Tick
         If demoMinuteTick() Then
             demoTimer.Enabled = False
+            ' the game ends with the demo session: no snapshot to resume it from
+            roomActive = False
+            roomSessionSnapshot.deleteSnapshotFile()
             MessageBox.Show("Thank you for running the Brisazo Software demo." & vbCrLf &
                             $"Please purchase the full version to remove the {15} minute session limitation on rooms.",
                             "Brisazo Software", MessageBoxButtons.OK, MessageBoxIcon.Information)
