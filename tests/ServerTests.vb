@@ -4,11 +4,7 @@ Imports System.Net.Sockets
 Imports System.Threading
 Imports System.Windows.Forms
 
-' The server's parts are process-wide singletons (room, link, statistics), so tests run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class ServerTests
-    Private Shared ReadOnly basePath As String = Path.Combine(Path.GetTempPath(), "BrisazoServerTests")
     Private Shared ReadOnly linkPort As Integer = freePort()
 
     Private Shared Function freePort() As Integer
@@ -20,16 +16,11 @@ Public Class ServerTests
     End Function
 
     ''' <summary>
-    ''' A fresh room in a temporary rooms folder, loaded the way the server loads its slot.
+    ''' A fresh room in a new rooms folder, loaded the way the server loads its slot.
     ''' </summary>
     Private Shared Function newRoom(slot As Integer) As localRoomObject
-        Directory.CreateDirectory(basePath)
-        generalSettingsSingleton.Current.MainRoomPath = basePath
-        If Directory.Exists(Path.Combine(basePath, CStr(slot))) Then Directory.Delete(Path.Combine(basePath, CStr(slot)), True)
-        File.Delete(Path.Combine(basePath, $"SNAPSHOT_SLOT{slot}.XML"))
-        startupParametersSingleton.Current.Slot = slot
+        TestRooms.UseNewRoom(slot)
         startupParametersSingleton.Current.StartupType = StartupTypes.Server
-        localRoomSingleton.Free()
         kpiSingleton.reloadKpiFile()
         Dim room As localRoomObject = localRoomSingleton.Current
         room.ServerBroadcastPort = linkPort
