@@ -46,7 +46,7 @@ Public Class formServer
     Private lblTimer As New Label With {.Dock = DockStyle.Top, .Height = 60, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font(constants.defaultFont, 32, FontStyle.Bold)}
     Private lblClients As New Label With {.AutoSize = True, .Padding = New Padding(8)}
     Private WithEvents lblAlertServerOnly As New Label With {.Visible = False, .BackColor = Color.Red, .ForeColor = Color.White, .TextAlign = ContentAlignment.MiddleCenter,
-        .Font = New Font(constants.defaultFont, 18, FontStyle.Bold), .Size = New Size(500, 120)}
+        .Font = New Font(constants.defaultFont, 18, FontStyle.Bold), .Bounds = New Rectangle(130, 220, 500, 120)}
 
     Public Sub New(debug As Boolean)
         isDebug = debug
