@@ -227,7 +227,7 @@ Partial Public Class formConfigurationRoom
         Dim rk As String = String.Format("{0}_{1}", Application.ProductName, localRoomSingleton.Current().GUID)
         ' The key is opened read-only just to test whether the value exists. Its presence alone
         ' decides the button label.
-        If My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", False).GetValue(rk) Is Nothing Then
+        If My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", False)?.GetValue(rk) Is Nothing Then
             btnAutoStart.Text = "Start when Windows starts"
         Else
             btnAutoStart.Text = "Don't start when Windows starts"
@@ -237,7 +237,7 @@ Partial Public Class formConfigurationRoom
     Private Sub btnAutoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAutoStart.Click
 
         Dim rk As String = String.Format("{0}_{1}", Application.ProductName, localRoomSingleton.Current().GUID)
-        If My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", False).GetValue(rk) Is Nothing Then
+        If My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", False)?.GetValue(rk) Is Nothing Then
             ' Writing under HKEY_LOCAL_MACHINE needs administrator rights. Without them the write
             ' throws, and the exception is logged and shown below.
             If MessageBox.Show("Launch this client automatically when Windows starts?" & vbCrLf & vbCrLf & "Please note that must run this application as administrator to perform this function.", "Settings", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
@@ -248,7 +248,7 @@ Partial Public Class formConfigurationRoom
                     Dim sParam As String = String.Format("{0} {1}{2}{3}", "/CLIENT", "/SLOT", ";"c, localRoomSingleton.Current().Slot)
                     Dim sValue As String = String.Format("{0} {1}", Application.ExecutablePath, sParam)
 
-                    My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True).SetValue(rk, sValue)
+                    My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").SetValue(rk, sValue)
                     MessageBox.Show("Automatic launch when Windows starts is now turned ON." & vbCrLf & vbCrLf & "Please keep this in mind the next time you restart your computer.", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                 Catch ex As Exception

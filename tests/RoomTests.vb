@@ -49,4 +49,24 @@ Public Class RoomTests
             Assert.True(dialogs.Saw("An error occured"))
         End Using
     End Sub
+    ''' <summary>
+    ''' "Start when Windows starts" writes the room's client start to the Run key, and a second
+    ''' click takes it away again.
+    ''' </summary>
+    <Fact>
+    Public Sub StartWithWindowsTogglesTheRunValue()
+        UseNewRoom(2)
+        localRoomSingleton.saveRoomConfig()
+        Dim rk As String = "Brisazo_" & localRoomSingleton.Current.GUID.ToString
+        Using f As New formConfigurationRoom, dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
+            f.Show()
+            Assert.Equal("Start when Windows starts", f.btnAutoStart.Text)
+            Raise(f, "btnAutoStart_Click")
+            Dim run = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+            Assert.EndsWith("/CLIENT /SLOT;2", CStr(run.GetValue(rk)))
+            Assert.Equal("Don't start when Windows starts", f.btnAutoStart.Text)
+            Raise(f, "btnAutoStart_Click")
+            Assert.Null(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").GetValue(rk))
+        End Using
+    End Sub
 End Class
