@@ -69,4 +69,24 @@ Public Class RoomTests
             Assert.Null(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").GetValue(rk))
         End Using
     End Sub
+    ''' <summary>
+    ''' A language added to the room gets its translations through formLanguageEditor, which lists
+    ''' the room's texts and keeps what the user translates.
+    ''' </summary>
+    <Fact>
+    Public Sub LanguageEditorKeepsTranslations()
+        UseNewRoom(1)
+        Dim rl As New roomLanguage With {.lang = languageUtils.findLanguageByString("Afrikaans"), .sortOrder = 1}
+        localRoomSingleton.Current.SupportedLanguages.Add(rl)
+        Using f As New formLanguageEditor
+            f.prepareLanguage(rl)
+            Dim row As DataGridViewRow = f.dgvTranslations.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = localRoomSingleton.Current.RoomTemplate.WinMessage)
+            row.Cells(1).Value = "Geluk!"
+            Raise(f, "btnSave_Click")
+        End Using
+        localRoomSingleton.Free()
+        Dim t As roomTranslation = localRoomSingleton.Current.RoomTranslations.Single()
+        Assert.Equal("Geluk!", t.translatedString)
+        Assert.Equal("AFR", t.roomLang.lang.ISO)
+    End Sub
 End Class
