@@ -351,15 +351,15 @@ Public Class FileUtils
     Public Shared Function ImportResource(f As String, Optional ir As importRule = importRule.SilentOverwrite, Optional ISO As String = "", Optional ISOFileName As String = "", Optional IsML As Boolean = False) As String
         ' If a fill is imported from the file selection window, the control will receive the filename only. If a file is imported by pasting, the control will receive a full path. The latter case of the 2 needs to be imported to the room folder, while the first case (filename only) does not.
         If f = "" Then Return ""
-        ' A value without a backslash is taken as a name already in the room folder and returned
-        ' unchanged, with no copy.
-        If Not f.Contains("\") Then Return f
+        ' A value without a backslash (or, under mono, a slash) is taken as a name already in the
+        ' room folder and returned unchanged, with no copy.
+        If Not f.Contains("\") AndAlso Not f.Contains(Path.DirectorySeparatorChar) Then Return f
 
         ' Check if the source file exists.
         If Not File.Exists(f) Then Return ""
 
         ' Check if source file IS already in room folder.
-        If Path.GetDirectoryName(localRoomSingleton.Current.CurrentRoomPath()) = Path.GetDirectoryName(f) Then Return Path.GetFileName(f)
+        If Path.GetDirectoryName(localRoomSingleton.Current.CurrentRoomPath().Replace("\"c, Path.DirectorySeparatorChar)) = Path.GetDirectoryName(f) Then Return Path.GetFileName(f)
 
         ' With an ISO code the copy is renamed after ISOFileName. For example, "door.png" with
         ' "NL" becomes "door_NL.png", placed in the ML folder when IsML is set. The return value
@@ -586,7 +586,7 @@ Public Class FileUtils
         lastSaveFolder = Path.GetDirectoryName(sfd.FileName)
 
         ' Don't let user save the zip file in it's own folder.
-        If Path.GetDirectoryName(sfd.FileName).ToUpper() = Path.GetDirectoryName(localRoomSingleton.Current.CurrentRoomPath()).ToUpper Then
+        If Path.GetDirectoryName(sfd.FileName).ToUpper() = Path.GetDirectoryName(localRoomSingleton.Current.CurrentRoomPath().Replace("\"c, Path.DirectorySeparatorChar)).ToUpper Then
             MessageBox.Show("Can't save a ZIP file in the room folder itself.", "Export room", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End If
@@ -669,7 +669,7 @@ Public Class FileUtils
         Dim fn As String = ofd.FileName
 
         ' Don't let user open a zipped file to somewhere in the room folder itself.
-        If Path.GetDirectoryName(ofd.FileName).ToUpper() = Path.GetDirectoryName(localRoomSingleton.Current.CurrentRoomPath()).ToUpper Then
+        If Path.GetDirectoryName(ofd.FileName).ToUpper() = Path.GetDirectoryName(localRoomSingleton.Current.CurrentRoomPath().Replace("\"c, Path.DirectorySeparatorChar)).ToUpper Then
             MessageBox.Show("Can't open a ZIP file from the room folder itself.", "Export room", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End If
@@ -721,8 +721,8 @@ Public Class FileUtils
         Dim b = False
         Dim TargetZipFile As String = Slash(Path.GetDirectoryName(Application.ExecutablePath)) & "DemoProjects.zip"
         ' Demo projects are extracted into the ZIP folder so they show up in the import dialog.
-        ' ImportRoom ignores the result.
-        If FileUtils.SimpleUnZipFolder(TargetZipFile, FileUtils.GetZIPfilePath) Then b = True
+        ' ImportRoom ignores the result. An installation without demo projects has nothing to extract.
+        If File.Exists(TargetZipFile) AndAlso FileUtils.SimpleUnZipFolder(TargetZipFile, FileUtils.GetZIPfilePath) Then b = True
         Return b
     End Function
     ''' <summary>

@@ -40,6 +40,8 @@ Namespace Global.FastColoredTextBoxNS
 
         ''' <summary>The style of each character of the text (Nothing for plain text); Range.SetStyle and ClearStyle change it.</summary>
         Friend charStyles As New List(Of TextStyle)
+        ''' <summary>Styles in the order of their first use: as in the real editor, where two match, the one used first shows.</summary>
+        Friend styleOrder As New List(Of TextStyle)
         Private lastText As String = ""
         Private wholeTextReplaced As Boolean
         Private raisingTextChanged As Boolean
@@ -278,11 +280,12 @@ Namespace Global.FastColoredTextBoxNS
             Me.startIndex = startIndex
         End Sub
 
-        ''' <summary>Gives every match of the pattern inside this range the style.</summary>
+        ''' <summary>Gives every match of the pattern inside this range the style, where no style used before it holds the character.</summary>
         Public Sub SetStyle(style As TextStyle, regexPattern As String, Optional options As RegexOptions = RegexOptions.None)
+            If Not textBox.styleOrder.Contains(style) Then textBox.styleOrder.Add(style)
             For Each m As Match In Regex.Matches(rangeText, regexPattern, options)
                 For i As Integer = startIndex + m.Index To startIndex + m.Index + m.Length - 1
-                    textBox.charStyles(i) = style
+                    If textBox.charStyles(i) Is Nothing OrElse textBox.styleOrder.IndexOf(textBox.charStyles(i)) > textBox.styleOrder.IndexOf(style) Then textBox.charStyles(i) = style
                 Next
             Next
         End Sub
