@@ -40,7 +40,7 @@ Namespace Global.FastColoredTextBoxNS
 
         ''' <summary>The style of each character of the text (Nothing for plain text); Range.SetStyle and ClearStyle change it.</summary>
         Friend charStyles As New List(Of TextStyle)
-        ''' <summary>Styles in the order of their first use: as in the real editor, where two match, the one used first shows.</summary>
+        ''' <summary>Styles in the order of their first use: where two match, the one used first shows (the editors set comments and strings first).</summary>
         Friend styleOrder As New List(Of TextStyle)
         Private lastText As String = ""
         Private wholeTextReplaced As Boolean
