@@ -12,7 +12,10 @@ Public Class graphicsUtils
     Public Shared Sub peviewImage(pb As PictureBox, filename As String)
         pb.Image = Nothing
         pb.Tag = ""
-        If filename = "" OrElse Not IO.File.Exists(filename) Then Return
+        If filename = "" Then Return
+        ' A bare name is a file in the room folder, as the media fields hold after a save.
+        If Not IO.File.Exists(filename) Then filename = localRoomSingleton.Current.CurrentRoomPath() & filename
+        If Not IO.File.Exists(filename) Then Return
         Try
             ' A copy, so the file itself is not kept locked.
             Using img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(filename)))

@@ -14,6 +14,12 @@ Partial Public Class newRoomWizard4
     ''' </summary>
     Private roomEditorNewScriptDone As Boolean = False
 
+    ''' <summary>
+    ''' Set when a launch button has already started the next screen, so Closed does not start the
+    ''' main menu as well.
+    ''' </summary>
+    Private nextScreenStarted As Boolean = False
+
     Public Sub New()
 
         ' Dieser Aufruf ist für den Designer erforderlich.
@@ -560,6 +566,7 @@ Partial Public Class newRoomWizard4
         saveRoomTemplate()
         closeHam()
 
+        nextScreenStarted = True
         FileUtils.StartRoom("/SCRIPTEDITOR", startupParametersSingleton.Current.Slot, True)
         Application.Exit()
     End Sub
@@ -585,15 +592,24 @@ Partial Public Class newRoomWizard4
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
         saveRoomTemplate()
         Dim preview As New formClient(radPreviewMode.RoomWizard)
-        preview.SceneHeaderObject = localRoomSingleton.Current.RoomTemplate.headerLabel
-        preview.SceneTimerObject = localRoomSingleton.Current.RoomTemplate.timerLabel
-        preview.SceneMessageObject = localRoomSingleton.Current.RoomTemplate.messageLabel
-        preview.SceneVideoObject = localRoomSingleton.Current.RoomTemplate.videoLabel
-        preview.FollowUpSubtimerObject = localRoomSingleton.Current.RoomTemplate.subtimerLabel
-        preview.SceneImageObject = localRoomSingleton.Current.RoomTemplate.imageLabel
+        preview.SceneHeaderObject = localRoomSingleton.Current.RoomTemplate.headerLabel.Clone()
+        preview.SceneTimerObject = localRoomSingleton.Current.RoomTemplate.timerLabel.Clone()
+        preview.SceneMessageObject = localRoomSingleton.Current.RoomTemplate.messageLabel.Clone()
+        preview.SceneVideoObject = localRoomSingleton.Current.RoomTemplate.videoLabel.Clone()
+        preview.FollowUpSubtimerObject = localRoomSingleton.Current.RoomTemplate.subtimerLabel.Clone()
+        preview.SceneImageObject = localRoomSingleton.Current.RoomTemplate.imageLabel.Clone()
 
         Me.Hide()
-        preview.ShowDialog()
+        ' On OK, the labels as moved in the preview become the room's and are saved.
+        If preview.ShowDialog() = DialogResult.OK Then
+            localRoomSingleton.Current.RoomTemplate.headerLabel = preview.SceneHeaderObject
+            localRoomSingleton.Current.RoomTemplate.timerLabel = preview.SceneTimerObject
+            localRoomSingleton.Current.RoomTemplate.messageLabel = preview.SceneMessageObject
+            localRoomSingleton.Current.RoomTemplate.videoLabel = preview.SceneVideoObject
+            localRoomSingleton.Current.RoomTemplate.subtimerLabel = preview.FollowUpSubtimerObject
+            localRoomSingleton.Current.RoomTemplate.imageLabel = preview.SceneImageObject
+            saveRoomTemplate()
+        End If
         Me.Show()
     End Sub
 
