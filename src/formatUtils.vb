@@ -26,7 +26,8 @@ Public Class formatUtils
             Case "HHMMSS"
                 T = Format(h, "00") & ":" & Format(m, "00") & ":" & Format(s, "00")
             Case "MMSS"
-                T = Format(m, "00") & ":" & Format(s, "00")
+                ' Without an hours field the minutes carry the hours, so 3600 gives 60:00.
+                T = Format(h * 60 + m, "00") & ":" & Format(s, "00")
             Case "SS"
                 T = Format(s, "00")
         End Select

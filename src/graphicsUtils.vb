@@ -33,8 +33,14 @@ Public Class graphicsUtils
     Public Shared Sub labelShadow(g As Graphics, l As Label)
         Dim r As Rectangle = l.ClientRectangle
         r.Offset(2, 2)
-        TextRenderer.DrawText(g, l.Text, l.Font, r, Color.Black, TextFormatFlags.WordBreak)
-        TextRenderer.DrawText(g, l.Text, l.Font, l.ClientRectangle, l.ForeColor, TextFormatFlags.WordBreak)
+        ' Placed as the label's TextAlign places its own text (centre, right, middle, bottom bits).
+        Dim flags As TextFormatFlags = TextFormatFlags.WordBreak
+        If (l.TextAlign And &H222) <> 0 Then flags = flags Or TextFormatFlags.HorizontalCenter
+        If (l.TextAlign And &H444) <> 0 Then flags = flags Or TextFormatFlags.Right
+        If (l.TextAlign And &H70) <> 0 Then flags = flags Or TextFormatFlags.VerticalCenter
+        If (l.TextAlign And &H700) <> 0 Then flags = flags Or TextFormatFlags.Bottom
+        TextRenderer.DrawText(g, l.Text, l.Font, r, Color.Black, flags)
+        TextRenderer.DrawText(g, l.Text, l.Font, l.ClientRectangle, l.ForeColor, flags)
     End Sub
 
     Public Shared Sub addImagesCb(cb As UIComboBox, caption As String, img As Image)

@@ -42,13 +42,13 @@ Public Class labelFont
 
     Public Sub rebuildFontBold(ByVal b As Boolean)
 
-        rebuildFont(myFont.FontFamily.Name, myFont.Size, True, myFont.Italic)
+        rebuildFont(myFont.FontFamily.Name, myFont.Size, b, myFont.Italic)
 
     End Sub
 
     Public Sub rebuildFontItalic(ByVal i As Boolean)
 
-        rebuildFont(myFont.FontFamily.Name, myFont.Size, myFont.Bold, True)
+        rebuildFont(myFont.FontFamily.Name, myFont.Size, myFont.Bold, i)
 
     End Sub
 

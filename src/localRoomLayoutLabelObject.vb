@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Public Class localRoomLayoutLabelObject
     Public Property labelType As labelTypes
     ''' <summary>
-    ''' Position and size are fractions, not pixels; 0.25 of an 800-pixel span is 200 pixels.
+    ''' Position and size are percentages of the screen, not pixels; 25 of an 800-pixel span is 200 pixels.
     ''' </summary>
     Public Property LocationXp As Double = 0
     Public Property LocationYp As Double = 0

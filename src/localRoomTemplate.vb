@@ -260,7 +260,7 @@ Public Class localRoomTemplate
         End If
 
         If rh.SetSceneFont Then
-            script.Add($":autogen:SetFontFamily((""{rh.SceneFont.FontFamily}"")")
+            script.Add($":autogen:SetFontFamily(""{rh.SceneFont.FontFamily}"")")
             If rh.SceneFont.IsBold Then script.Add($"SetFontBold(True)") Else script.Add($"SetFontBold(False)")
             If rh.SceneFont.IsItalic Then script.Add($"SetFontItalic(True)") Else script.Add($"SetFontItalic(False)")
             If rh.SceneFont.dropShadow Then script.Add($"SetFontShadow(True)") Else script.Add($"SetFontShadow(False)")

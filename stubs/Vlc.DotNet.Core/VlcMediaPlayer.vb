@@ -48,6 +48,15 @@ Namespace Global.Vlc.DotNet.Core
             player.Start()
         End Sub
 
+        ' The window the picture is drawn into and the position in milliseconds: kept, as nothing is drawn.
+        Public Property VideoHostControlHandle As IntPtr
+        Public Property Time As Long
+
+        ' Ends the play here; Play starts it again (a real player goes on where it paused).
+        Public Sub Pause()
+            [Stop]()
+        End Sub
+
         Public Sub [Stop]()
             SyncLock Me
                 playCount += 1
