@@ -318,6 +318,8 @@ Public Class formServer
         roomActive = False
         roomPaused = False
         roomSessionSnapshot.deleteSnapshotFile()
+        ' The players' timer stops with the game's.
+        send(ersMessageTypes.umtPauseTimer)
         runScript(script)
         updateTimerLabel()
         If wasActive And Visible Then BeginInvoke(New MethodInvoker(AddressOf showGameFinished))
