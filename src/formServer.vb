@@ -699,8 +699,7 @@ Public Class formServer
             Case ersMessageTypes.umtSendSMTPEmailOnServer
                 utils.sendEmail(replaceVariables(arg(0)), replaceVariables(arg(1)), replaceVariables(arg(2)), If(arg(3) = "", "", FileUtils.GetRoomResource(arg(3), Nothing)))
             Case ersMessageTypes.umtAPICall
-                Dim wc As New Net.WebClient
-                wc.DownloadStringAsync(New Uri(replaceVariables(c.Value)))
+                APICallUtils.APICall(replaceVariables(c.Value))
             Case ersMessageTypes.umtPrintDocumentOnServer
                 FileUtils.PrintDocument(FileUtils.GetRoomResource(c.Value, Nothing))
             Case ersMessageTypes.umtBroadcastSimpleCommand

@@ -326,4 +326,55 @@ Public Class ServerTests
         Assert.False(range.isDue(monday.AddDays(1).AddHours(10).AddMinutes(15)))
         Assert.False(range.isDue(monday.AddDays(8).AddHours(10).AddMinutes(15)))
     End Sub
+    ''' <summary>
+    ''' Server-side actions reach this machine: an e-mail goes to the SMTP server of the general
+    ''' settings, an API call to its address.
+    ''' </summary>
+    <Fact>
+    Public Sub EmailAndApiCallLeaveTheServer()
+        Dim room As localRoomObject = newRoom(23)
+        Dim smtp As New TcpListener(IPAddress.Loopback, 0)
+        smtp.Start()
+        generalSettingsSingleton.Current.SMTP_Host = "127.0.0.1"
+        generalSettingsSingleton.Current.SMTP_Port = CType(smtp.LocalEndpoint, IPEndPoint).Port
+        generalSettingsSingleton.Current.SMTP_FromAddress = "room@example.com"
+        Dim mail As Task(Of String) = Task.Run(Function()
+                                                   Using c As TcpClient = smtp.AcceptTcpClient(), r As New StreamReader(c.GetStream), w As New StreamWriter(c.GetStream) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                       Dim body As New Text.StringBuilder
+                                                       w.WriteLine("220 test")
+                                                       Dim line As String = r.ReadLine()
+                                                       While line IsNot Nothing AndAlso Not line.StartsWith("QUIT")
+                                                           If line = "DATA" Then
+                                                               w.WriteLine("354 go on")
+                                                               line = r.ReadLine()
+                                                               While line <> "."
+                                                                   body.AppendLine(line)
+                                                                   line = r.ReadLine()
+                                                               End While
+                                                           End If
+                                                           w.WriteLine("250 ok")
+                                                           line = r.ReadLine()
+                                                       End While
+                                                       w.WriteLine("221 bye")
+                                                       Return body.ToString
+                                                   End Using
+                                               End Function)
+        Dim api As New HttpListener
+        Dim apiPort As Integer = freePort()
+        api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
+        api.Start()
+        Dim called As Task(Of HttpListenerContext) = api.GetContextAsync()
+        Dim rh As roomHint = action(room, "Report", "SetVariable(team;Owls)",
+                                    "SendSMTPEmailOnServer(""gm@example.com""; ""Result""; ""Team [team] escaped""; """")",
+                                    $"APICall(""http://127.0.0.1:{apiPort}/done?team=[team]"")")
+        Dim server As formServer = newServer(room)
+
+        server.runScript(rh.rhGUID)
+        pump(Function() mail.IsCompleted And called.IsCompleted)
+        Assert.Contains("Team Owls escaped", mail.Result)
+        Assert.Equal("/done?team=Owls", called.Result.Request.Url.PathAndQuery)
+        called.Result.Response.Close()
+        api.Stop()
+        smtp.Stop()
+    End Sub
 End Class
