@@ -6,7 +6,7 @@ Public Class externalSerialConnector
     Dim receiveTimer As New Timer
 
     Dim receivedData As String = ""
-    Dim reconnectTimer As New Timer
+    Dim reconnectTimer As New Timer With {.Interval = 10000} ' a missing port is tried again every 10 seconds
     Dim Incoming As String = ""
     Public ExternalControllerID As Integer
 

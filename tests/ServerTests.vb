@@ -377,4 +377,19 @@ Public Class ServerTests
         api.Stop()
         smtp.Stop()
     End Sub
+    ''' <summary>
+    ''' A serial controller whose port is not there is reported in the log, and tried again
+    ''' later rather than many times a second.
+    ''' </summary>
+    <Fact>
+    Public Sub MissingSerialControllerIsLoggedWithoutFlooding()
+        Dim room As localRoomObject = newRoom(24)
+        room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.Serial, .ExternalControllerConnectionPort = 77})
+        localRoomSingleton.saveRoomConfig()
+        Dim log As String = CStr(logUtils.getLogfilePath())
+        Dim before As Integer = If(File.Exists(log), File.ReadAllText(log), "").Split({"Serial port not found COM77"}, StringSplitOptions.None).Length
+        externalSerialConnectorFactory.InitializeConnections()
+        pump(Function() False, 1.5)
+        Assert.Equal(before + 1, File.ReadAllText(log).Split({"Serial port not found COM77"}, StringSplitOptions.None).Length)
+    End Sub
 End Class
