@@ -706,7 +706,14 @@ Public Class formServer
                 If localRoomSingleton.Current.ConnectionType = ConnectionTypes.UDP Then UdpConnector.Current.sendSimpleCommand(c.Value) Else simpletcpConnectorServer.Current.sendSimpleCommand(c.Value)
             Case ersMessageTypes.umtBroadcastExternalControllerCommand
                 broadcastExternal(c.Value)
-            Case ersMessageTypes.umtHaSetSwitch, ersMessageTypes.umtHaToggleSwitch, ersMessageTypes.umtForceServerIntercomListen
+            Case ersMessageTypes.umtHaSetSwitch, ersMessageTypes.umtHaToggleSwitch
+                Dim node As ZWaveLib.ZWaveNode = If(hamSingleton.Active, hamSingleton.Current.controller.Nodes.FirstOrDefault(Function(n) CStr(n.Id) = arg(0)), Nothing)
+                If node Is Nothing Then
+                    logUtils.Current.log($"{c.MessageType}({c.Value}): no such home-automation node", False)
+                Else
+                    node.SwitchOn = If(c.MessageType = ersMessageTypes.umtHaToggleSwitch, Not node.SwitchOn, CBool(arg(1)))
+                End If
+            Case ersMessageTypes.umtForceServerIntercomListen
                 logUtils.Current.log($"{c.MessageType}({c.Value}): not available on this server", False)
             Case ersMessageTypes.umtInitialRemainingTimeMinutes To ersMessageTypes.umtJumpToTimer, ersMessageTypes.umtTimerFormat
                 applyTimer(c.MessageType, c.Value)

@@ -392,4 +392,24 @@ Public Class ServerTests
         pump(Function() False, 1.5)
         Assert.Equal(before + 1, File.ReadAllText(log).Split({"Serial port not found COM77"}, StringSplitOptions.None).Length)
     End Sub
+    ''' <summary>
+    ''' HaSetSwitch and HaToggleSwitch reach the node of the open home-automation controller.
+    ''' </summary>
+    <Fact>
+    Public Sub SwitchCommandsReachTheControllerNode()
+        Dim room As localRoomObject = newRoom(25)
+        Dim lightsOn As roomHint = action(room, "Lights on", "HaSetSwitch(""7""; True)")
+        Dim toggle As roomHint = action(room, "Toggle", "HaToggleSwitch(""7"")")
+        Dim server As formServer = newServer(room)
+        Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
+            Assert.True(hamSingleton.OpenManager())
+            Dim lamp As New ZWaveLib.ZWaveNode With {.Id = 7}
+            hamSingleton.Current.controller.Nodes.Add(lamp)
+            server.runScript(lightsOn.rhGUID)
+            Assert.True(lamp.SwitchOn)
+            server.runScript(toggle.rhGUID)
+            Assert.False(lamp.SwitchOn)
+            hamSingleton.CloseManager()
+        End Using
+    End Sub
 End Class

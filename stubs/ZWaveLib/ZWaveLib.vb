@@ -1,9 +1,10 @@
 ' Stand-in for the outside library ZWaveLib (a Z-Wave controller device; not served by any registry here): only the members Brisazo calls, so that its code runs.
 Namespace Global.ZWaveLib
 
-    ''' <summary>A device known to the controller; Brisazo reads only its Id.</summary>
+    ''' <summary>A device known to the controller: its Id, and the state a switch is set to.</summary>
     Public Class ZWaveNode
         Public Property Id As Byte
+        Public Property SwitchOn As Boolean
     End Class
 
     ''' <summary>The controller on a port. No device is present here, so it opens with no nodes.</summary>
