@@ -24,10 +24,7 @@ Public Class ClientTests
         Try
             If server Is Nothing Then
                 UseNewRoom()
-                Dim listener As New TcpListener(IPAddress.Loopback, 0)
-                listener.Start()
-                port = DirectCast(listener.LocalEndpoint, IPEndPoint).Port
-                listener.Stop()
+                port = FreePort()
                 newSingleton(GetType(simpleTcpConnectorClient))
             End If
             startupParametersSingleton.Current.StartupType = StartupTypes.Client

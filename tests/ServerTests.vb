@@ -5,15 +5,7 @@ Imports System.Threading
 Imports System.Windows.Forms
 
 Public Class ServerTests
-    Private Shared ReadOnly linkPort As Integer = freePort()
-
-    Private Shared Function freePort() As Integer
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Return p
-    End Function
+    Private Shared ReadOnly linkPort As Integer = FreePort()
 
     ''' <summary>
     ''' A fresh room in a new rooms folder, loaded the way the server loads its slot.
@@ -236,10 +228,10 @@ Public Class ServerTests
         Dim room As localRoomObject = newRoom(21)
         Dim rh As roomHint = action(room, "Remote", "IncreaseVariable(remote;1)")
         room.EnableAPI = True
-        room.APIPort = CStr(freePort())
+        room.APIPort = CStr(FreePort())
         room.EnableExternalController = True
-        room.ExternalControllerPort = freePort()
-        Dim controllerPort As Integer = freePort()
+        room.ExternalControllerPort = FreePort()
+        Dim controllerPort As Integer = FreePort()
         room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.TCPServer, .ExternalControllerConnectionPort = controllerPort})
         Dim server As formServer = newServer(room)
         server.startRoom()
@@ -360,7 +352,7 @@ Public Class ServerTests
                                                    End Using
                                                End Function)
         Dim api As New HttpListener
-        Dim apiPort As Integer = freePort()
+        Dim apiPort As Integer = FreePort()
         api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
         api.Start()
         Dim called As Task(Of HttpListenerContext) = api.GetContextAsync()

@@ -32,11 +32,4 @@ Public Class SettingsTests
             Assert.Equal(DialogResult.None, f.DialogResult)
         End Using
     End Sub
-
-    Public Shared Function FreePort() As Integer
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-    End Function
 End Class

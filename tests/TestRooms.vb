@@ -40,7 +40,18 @@ Public Module TestRooms
     Public Sub Raise(f As Object, handler As String)
         f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' A TCP port on this machine that nothing listens on.
+    ''' </summary>
+    Public Function FreePort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
 End Module
+
 
 ''' <summary>
 ''' Closes every dialog the program opens while it is alive (a message box would wait for a click)
