@@ -39,14 +39,6 @@ Public Class ServerTests
         Return s
     End Function
 
-    Private Shared Sub pump(done As Func(Of Boolean), Optional seconds As Double = 10)
-        Dim sw As Stopwatch = Stopwatch.StartNew
-        While Not done() And sw.Elapsed.TotalSeconds < seconds
-            Application.DoEvents()
-            Thread.Sleep(5)
-        End While
-    End Sub
-
     <Fact>
     Public Sub ClientRunScriptRunsTheActionAndItsCommandsReachTheClient()
         Dim room As localRoomObject = newRoom(11)
@@ -60,7 +52,7 @@ Public Class ServerTests
         Assert.True(client.tryConnect(True).isConnected)
         client.sendCommand(New ersCommand("11", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
 
-        pump(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
+        PumpUntil(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
                         got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5"))
         Assert.Equal(5, server.variables("x"))
         Assert.Equal("Door 5", server.AlertServerOnlyText)
@@ -164,8 +156,8 @@ Public Class ServerTests
         Dim server As formServer = newServer(room)
 
         server.runScript(main.rhGUID)
-        pump(Function() server.variables.ContainsKey("b"), 3)
-        pump(Function() False, 0.5)
+        PumpUntil(Function() server.variables.ContainsKey("b"), 3)
+        PumpUntil(Function() False, 0.5)
         Assert.Equal(1, server.variables("b"))
         Assert.False(server.variables.ContainsKey("a"))
     End Sub
@@ -239,15 +231,15 @@ Public Class ServerTests
         Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
         For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
             Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString(url & a))
-            pump(Function() request.IsCompleted)
+            PumpUntil(Function() request.IsCompleted)
             Assert.True(request.IsCompleted)
         Next
-        pump(Function() server.variables.ContainsKey("remote"))
+        PumpUntil(Function() server.variables.ContainsKey("remote"))
         Assert.Equal(1, server.variables("remote"))
 
         Dim controller As New simpleTcpConnectorClient("127.0.0.1", controllerPort)
         Assert.True(controller.sendExternalControllerCommand(rh.rhGUID))
-        pump(Function() CInt(server.variables("remote")) = 2)
+        PumpUntil(Function() CInt(server.variables("remote")) = 2)
         Assert.Equal(2, server.variables("remote"))
     End Sub
 
@@ -362,7 +354,7 @@ Public Class ServerTests
         Dim server As formServer = newServer(room)
 
         server.runScript(rh.rhGUID)
-        pump(Function() mail.IsCompleted And called.IsCompleted)
+        PumpUntil(Function() mail.IsCompleted And called.IsCompleted)
         Assert.Contains("Team Owls escaped", mail.Result)
         Assert.Equal("/done?team=Owls", called.Result.Request.Url.PathAndQuery)
         called.Result.Response.Close()
@@ -381,7 +373,7 @@ Public Class ServerTests
         Dim log As String = CStr(logUtils.getLogfilePath())
         Dim before As Integer = If(File.Exists(log), File.ReadAllText(log), "").Split({"Serial port not found COM77"}, StringSplitOptions.None).Length
         externalSerialConnectorFactory.InitializeConnections()
-        pump(Function() False, 1.5)
+        PumpUntil(Function() False, 1.5)
         Assert.Equal(before + 1, File.ReadAllText(log).Split({"Serial port not found COM77"}, StringSplitOptions.None).Length)
     End Sub
     ''' <summary>

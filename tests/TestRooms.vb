@@ -23,11 +23,11 @@ Public Module TestRooms
     End Function
 
     ''' <summary>
-    ''' Runs the window messages of this thread until the condition holds, ten seconds at most.
+    ''' Runs the window messages of this thread until the condition holds, ten seconds unless told.
     ''' </summary>
-    Public Function PumpUntil(condition As Func(Of Boolean)) As Boolean
+    Public Function PumpUntil(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
         Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Not condition() AndAlso sw.ElapsedMilliseconds < 10000
+        While Not condition() AndAlso sw.Elapsed.TotalSeconds < seconds
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         End While
