@@ -14,7 +14,7 @@ Public Class graphicsUtils
         pb.Tag = ""
         If filename = "" Then Return
         ' A bare name is a file in the room folder, as the media fields hold after a save.
-        If Not IO.File.Exists(filename) Then filename = localRoomSingleton.Current.CurrentRoomPath() & filename
+        If Not IO.File.Exists(filename) Then filename = FileUtils.GetRoomResource(filename)
         If Not IO.File.Exists(filename) Then Return
         Try
             ' A copy, so the file itself is not kept locked.
