@@ -17,10 +17,7 @@ Public Class graphicsUtils
         If Not IO.File.Exists(filename) Then filename = FileUtils.GetRoomResource(filename)
         If Not IO.File.Exists(filename) Then Return
         Try
-            ' A copy, so the file itself is not kept locked.
-            Using img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(filename)))
-                pb.Image = New Bitmap(img)
-            End Using
+            pb.Image = FileUtils.OpenImageWithoutLocks(filename)
             pb.Tag = filename
         Catch ex As Exception
             logUtils.Current.log(String.Format("Cannot preview {0}: {1}", filename, ex.Message))
