@@ -40,7 +40,7 @@ Public Class newRoomWizard2
 
     Private Sub newRoomWizard_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' The key is only parsed when easyLicenseCheck passes. Any exception while parsing is
+        ' The key is only parsed when activation.isActivated passes. Any exception while parsing is
         ' swallowed, so demoMode stays True.
         If activation.isActivated() Then
             Try
