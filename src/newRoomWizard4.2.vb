@@ -592,24 +592,15 @@ Partial Public Class newRoomWizard4
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
         saveRoomTemplate()
         Dim preview As New formClient(radPreviewMode.RoomWizard)
-        preview.SceneHeaderObject = localRoomSingleton.Current.RoomTemplate.headerLabel.Clone()
-        preview.SceneTimerObject = localRoomSingleton.Current.RoomTemplate.timerLabel.Clone()
-        preview.SceneMessageObject = localRoomSingleton.Current.RoomTemplate.messageLabel.Clone()
-        preview.SceneVideoObject = localRoomSingleton.Current.RoomTemplate.videoLabel.Clone()
-        preview.FollowUpSubtimerObject = localRoomSingleton.Current.RoomTemplate.subtimerLabel.Clone()
-        preview.SceneImageObject = localRoomSingleton.Current.RoomTemplate.imageLabel.Clone()
+        preview.SceneHeaderObject = localRoomSingleton.Current.RoomTemplate.headerLabel
+        preview.SceneTimerObject = localRoomSingleton.Current.RoomTemplate.timerLabel
+        preview.SceneMessageObject = localRoomSingleton.Current.RoomTemplate.messageLabel
+        preview.SceneVideoObject = localRoomSingleton.Current.RoomTemplate.videoLabel
+        preview.FollowUpSubtimerObject = localRoomSingleton.Current.RoomTemplate.subtimerLabel
+        preview.SceneImageObject = localRoomSingleton.Current.RoomTemplate.imageLabel
 
         Me.Hide()
-        ' On OK, the labels as moved in the preview become the room's and are saved.
-        If preview.ShowDialog() = DialogResult.OK Then
-            localRoomSingleton.Current.RoomTemplate.headerLabel = preview.SceneHeaderObject
-            localRoomSingleton.Current.RoomTemplate.timerLabel = preview.SceneTimerObject
-            localRoomSingleton.Current.RoomTemplate.messageLabel = preview.SceneMessageObject
-            localRoomSingleton.Current.RoomTemplate.videoLabel = preview.SceneVideoObject
-            localRoomSingleton.Current.RoomTemplate.subtimerLabel = preview.FollowUpSubtimerObject
-            localRoomSingleton.Current.RoomTemplate.imageLabel = preview.SceneImageObject
-            saveRoomTemplate()
-        End If
+        preview.ShowDialog()
         Me.Show()
     End Sub
 

@@ -209,6 +209,7 @@ Public Class RoomWizardTests
                                   End Sub)
             Fire(w.btnPreview, "OnClick")
             w.Hide()
+            Run(w, "newRoomWizard2_Closing", w, New System.ComponentModel.CancelEventArgs)
 
             localRoomSingleton.Free()
             Assert.Equal(42, localRoomSingleton.Current.RoomTemplate.headerLabel.LocationXp)
