@@ -19,7 +19,7 @@ Public Class StatisticsTests
         Using f As New formStatistics, dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
             f.Show()
             Assert.Equal(1, f.geSessions.RowCount)
-            Assert.Equal(75, CInt(f.geSessions.GetRow(0).Cells("MinutesElapsed").Value))
+            Assert.Equal(75, CInt(f.geSessions.GetRows()(0).Cells("MinutesElapsed").Value))
             Dim csv = CType(Call_(GetType(kpiSingleton), "getKpiList"), List(Of String))
             Assert.Equal(2, csv.Count)
             Assert.Contains(r.ID, csv(1))

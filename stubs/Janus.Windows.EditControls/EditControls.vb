@@ -8,9 +8,6 @@ Namespace Global.Janus.Windows.EditControls
     Public Class UIComboBoxItem
         Public Property Text As String
         Public Property Image As Image
-        Public Property Value As Object
-        Public Sub New()
-        End Sub
         Public Sub New(text As String, Optional image As Image = Nothing)
             Me.Text = text
             Me.Image = image
@@ -42,10 +39,10 @@ Namespace Global.Janus.Windows.EditControls
         Protected Overrides Sub OnDrawItem(e As DrawItemEventArgs)
             e.DrawBackground()
             If e.Index >= 0 AndAlso e.Index < Items.Count Then
-                Dim item = Items(e.Index), x = e.Bounds.X + 1
-                Dim img = TryCast(item, UIComboBoxItem)?.Image
+                Dim item As Object = Items(e.Index), x As Integer = e.Bounds.X + 1
+                Dim img As Image = TryCast(item, UIComboBoxItem)?.Image
                 If img IsNot Nothing Then
-                    Dim h = e.Bounds.Height - 2
+                    Dim h As Integer = e.Bounds.Height - 2
                     e.Graphics.DrawImage(img, x, e.Bounds.Y + 1, h, h)
                     x += h + 3
                 End If
@@ -113,7 +110,7 @@ Namespace Global.Janus.Windows.EditControls
     Public Class UIColorButton
         Inherits Button
 
-        Private c As Color
+        Private chosenColor As Color
         Private ReadOnly menu As New ContextMenuStrip()
         Public Event SelectedColorChanged As EventHandler
         Public Event MoreColorsButtonClick As EventHandler
@@ -127,8 +124,8 @@ Namespace Global.Janus.Windows.EditControls
         Public Sub New()
             ColorPicker = New UIColorPicker(Me)
             For Each n In {"Black", "White", "Gray", "Red", "Orange", "Yellow", "Green", "Blue", "Purple"}
-                Dim col = Color.FromName(n), bmp As New Bitmap(16, 16)
-                Using g = Graphics.FromImage(bmp)
+                Dim col As Color = Color.FromName(n), bmp As New Bitmap(16, 16)
+                Using g As Graphics = Graphics.FromImage(bmp)
                     g.Clear(col)
                 End Using
                 menu.Items.Add(n, bmp, Sub() SelectedColor = col)
@@ -140,11 +137,11 @@ Namespace Global.Janus.Windows.EditControls
 
         Public Property SelectedColor As Color
             Get
-                Return c
+                Return chosenColor
             End Get
             Set(value As Color)
-                If value = c Then Return
-                c = value
+                If value = chosenColor Then Return
+                chosenColor = value
                 Invalidate()
                 RaiseEvent SelectedColorChanged(Me, EventArgs.Empty)
             End Set
@@ -160,7 +157,7 @@ Namespace Global.Janus.Windows.EditControls
                 RaiseEvent MoreColorsButtonClick(Me, e)
                 Return
             End If
-            Using d As New ColorDialog With {.Color = c}
+            Using d As New ColorDialog With {.Color = chosenColor}
                 If d.ShowDialog(Me) = DialogResult.OK Then SelectedColor = d.Color
             End Using
         End Sub
@@ -173,14 +170,14 @@ Namespace Global.Janus.Windows.EditControls
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim r As New Rectangle(4, 4, Width - 9, Height - 9)
-            If c.A > 0 Then
-                Using b As New SolidBrush(c)
+            If chosenColor.A > 0 Then
+                Using b As New SolidBrush(chosenColor)
                     e.Graphics.FillRectangle(b, r)
                 End Using
             End If
             e.Graphics.DrawRectangle(Pens.Gray, r)
-            If UseColorName AndAlso Not c.IsEmpty Then TextRenderer.DrawText(e.Graphics, c.Name, Font, r,
-                If(c.GetBrightness() > 0.5 OrElse c.A < 128, Color.Black, Color.White))
+            If UseColorName AndAlso Not chosenColor.IsEmpty Then TextRenderer.DrawText(e.Graphics, chosenColor.Name, Font, r,
+                If(chosenColor.GetBrightness() > 0.5 OrElse chosenColor.A < 128, Color.Black, Color.White))
         End Sub
     End Class
 End Namespace

@@ -1,7 +1,7 @@
+' Stand-in for Janus.Windows.GridEX: an unbound grid on top of a DataGridView.
 Imports System.ComponentModel
 Imports System.Xml.Linq
 
-' Stand-in for Janus.Windows.GridEX: an unbound grid on top of a DataGridView.
 Namespace Global.Janus.Data
     ''' <summary>Only here so that "Imports Janus.Data" resolves.</summary>
     Public NotInheritable Class JanusDataNamespace
@@ -80,7 +80,7 @@ Namespace Global.Janus.Windows.GridEX
 
         ''' <summary>Copies the opaque colours onto a cell style (a gradient shows as its end colour).</summary>
         Friend Sub ApplyTo(st As DataGridViewCellStyle)
-            Dim bc = If(BackColor.IsEmpty, BackColorGradient, BackColor)
+            Dim bc As Color = If(BackColor.IsEmpty, BackColorGradient, BackColor)
             If bc.A = 255 Then st.BackColor = bc
             If ForeColor.A = 255 Then st.ForeColor = ForeColor
         End Sub
@@ -103,60 +103,55 @@ Namespace Global.Janus.Windows.GridEX
     End Class
 
     Public Class GridEXCell
-        Private ReadOnly c As DataGridViewCell
-        Private img As Image, fs As GridEXFormatStyle
+        Private ReadOnly cell As DataGridViewCell
+        Private picture As Image, style As GridEXFormatStyle
         Friend Sub New(cell As DataGridViewCell)
-            c = cell
+            Me.cell = cell
         End Sub
         Public Property Value As Object
             Get
-                Return c.Value
+                Return cell.Value
             End Get
             Set(value As Object)
-                c.Value = value
-                CType(c.OwningRow.Tag, GridEXRow).Dirty = True
+                cell.Value = value
+                CType(cell.OwningRow.Tag, GridEXRow).Dirty = True
             End Set
         End Property
         Public Property Image As Image
             Get
-                Return img
+                Return picture
             End Get
             Set(value As Image)
-                img = value
-                c.DataGridView?.InvalidateCell(c)
+                picture = value
+                cell.DataGridView?.InvalidateCell(cell)
             End Set
         End Property
         Public Property FormatStyle As GridEXFormatStyle
             Get
-                Return fs
+                Return style
             End Get
             Set(value As GridEXFormatStyle)
-                fs = value
-                c.DataGridView?.InvalidateCell(c)
+                style = value
+                cell.DataGridView?.InvalidateCell(cell)
             End Set
         End Property
     End Class
 
     Public Class GridEXCellCollection
-        Private ReadOnly r As GridEXRow
+        Private ReadOnly row As GridEXRow
         Friend Sub New(row As GridEXRow)
-            r = row
+            Me.row = row
         End Sub
         Default Public ReadOnly Property Item(key As String) As GridEXCell
             Get
-                Return Item(r.Grid.ColumnIndex(key))
+                Return Item(row.Grid.ColumnIndex(key))
             End Get
         End Property
-        Default Public ReadOnly Property Item(index As Integer) As GridEXCell
+        Default Friend ReadOnly Property Item(index As Integer) As GridEXCell
             Get
-                Dim c = r.DGVRow.Cells(index)
+                Dim c As DataGridViewCell = row.DGVRow.Cells(index)
                 If c.Tag Is Nothing Then c.Tag = New GridEXCell(c)
                 Return CType(c.Tag, GridEXCell)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return r.DGVRow.Cells.Count
             End Get
         End Property
     End Class
@@ -164,7 +159,7 @@ Namespace Global.Janus.Windows.GridEX
     Public Class GridEXRow
         Friend ReadOnly Grid As GridEX, DGVRow As DataGridViewRow
         Friend Dirty As Boolean = True
-        Private rs As GridEXFormatStyle
+        Private style As GridEXFormatStyle
         Friend Sub New(grid As GridEX, row As DataGridViewRow)
             Me.Grid = grid
             DGVRow = row
@@ -185,11 +180,11 @@ Namespace Global.Janus.Windows.GridEX
         ''' <summary>Style of the whole row (cell FormatStyles take precedence).</summary>
         Public Property RowStyle As GridEXFormatStyle
             Get
-                Return rs
+                Return style
             End Get
             Set(value As GridEXFormatStyle)
-                rs = value
-                If DGVRow.Index >= 0 Then Grid.G.InvalidateRow(DGVRow.Index)
+                style = value
+                If DGVRow.Index >= 0 Then Grid.View.InvalidateRow(DGVRow.Index)
             End Set
         End Property
         Public Sub BeginEdit()
@@ -206,16 +201,8 @@ Namespace Global.Janus.Windows.GridEX
             Me.grid = grid
         End Sub
         Public Sub Add(position As Integer)
-            grid.G.Rows(position).Selected = True
+            grid.View.Rows(position).Selected = True
         End Sub
-        Public Sub Clear()
-            grid.G.ClearSelection()
-        End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return grid.G.SelectedRows.Count
-            End Get
-        End Property
     End Class
 
     ''' <summary>
@@ -227,19 +214,19 @@ Namespace Global.Janus.Windows.GridEX
         Inherits Control
         Implements ISupportInitialize
 
-        Friend WithEvents G As New DataGridView With {
+        Friend WithEvents View As New DataGridView With {
             .Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
             .AllowUserToResizeRows = False, .RowHeadersVisible = False, .MultiSelect = False,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .ReadOnly = True,
             .EnableHeadersVisualStyles = False, .BackgroundColor = SystemColors.Window}
-        Private lay As GridEXLayout, sortCol As Integer = -1
-        Private ab As InheritableBoolean, bs As BorderStyle = BorderStyle.FixedSingle
+        Private designLayout As GridEXLayout, sortCol As Integer = -1
+        Private allowEditing As InheritableBoolean, border As BorderStyle = BorderStyle.FixedSingle
 
         Public Event FormattingRow As EventHandler(Of RowLoadEventArgs)
         Public Event SelectionChanged As EventHandler
 
         Public Sub New()
-            Controls.Add(G)
+            Controls.Add(View)
             SelectedItems = New GridEXSelectedItemCollection(Me)
         End Sub
 
@@ -262,51 +249,51 @@ Namespace Global.Janus.Windows.GridEX
 
         Public Property GridLineColor As Color
             Get
-                Return G.GridColor
+                Return View.GridColor
             End Get
             Set(value As Color)
-                If value.A = 255 Then G.GridColor = value
+                If value.A = 255 Then View.GridColor = value
             End Set
         End Property
 
         Public Property BorderStyle As BorderStyle
             Get
-                Return bs
+                Return border
             End Get
             Set(value As BorderStyle)
-                bs = value
-                G.BorderStyle = If(value = BorderStyle.None, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
+                border = value
+                View.BorderStyle = If(value = BorderStyle.None, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
             End Set
         End Property
 
         Public Property AllowEdit As InheritableBoolean
             Get
-                Return ab
+                Return allowEditing
             End Get
             Set(value As InheritableBoolean)
-                ab = value
-                G.ReadOnly = value <> InheritableBoolean.True
+                allowEditing = value
+                View.ReadOnly = value <> InheritableBoolean.True
             End Set
         End Property
 
         Public Property ColumnAutoResize As Boolean
             Get
-                Return G.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                Return View.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             End Get
             Set(value As Boolean)
-                G.AutoSizeColumnsMode = If(value, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
+                View.AutoSizeColumnsMode = If(value, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             End Set
         End Property
 
         ''' <summary>Setting it (re)creates the columns from its LayoutString.</summary>
         Public Property DesignTimeLayout As GridEXLayout
             Get
-                Return lay
+                Return designLayout
             End Get
             Set(value As GridEXLayout)
-                lay = value
-                G.Rows.Clear()
-                G.Columns.Clear()
+                designLayout = value
+                View.Rows.Clear()
+                View.Columns.Clear()
                 sortCol = -1
                 If value Is Nothing OrElse String.IsNullOrEmpty(value.LayoutString) Then Return
                 Try
@@ -318,61 +305,61 @@ Namespace Global.Janus.Windows.GridEX
         End Property
 
         Private Sub LoadLayout(s As String)
-            Dim root = XElement.Parse(s).<RootTable>
-            For Each c In root.<Columns>.Elements()
-                Dim w = Math.Max(5, CInt(Val(If(c.@Width, "100"))))
+            Dim root As IEnumerable(Of XElement) = XElement.Parse(s).<RootTable>
+            For Each c As XElement In root.<Columns>.Elements()
+                Dim w As Integer = Math.Max(5, CInt(Val(If(c.@Width, "100"))))
                 Dim col As DataGridViewColumn = If(c.@ColumnType = "CheckBox", New DataGridViewCheckBoxColumn(), New DataGridViewTextBoxColumn())
                 col.Name = c.@Key
                 col.HeaderText = c.@Caption
                 col.Width = w
                 col.FillWeight = w
                 col.Visible = c.@Visible <> "False"
-                G.Columns.Add(col)
+                View.Columns.Add(col)
             Next
             If root.@SortKey IsNot Nothing Then sortCol = ColumnIndex(root.@SortKey)
         End Sub
 
         ''' <summary>Index of the column with this key (case-insensitive); unknown keys get a new column.</summary>
         Friend Function ColumnIndex(key As String) As Integer
-            For Each c As DataGridViewColumn In G.Columns
+            For Each c As DataGridViewColumn In View.Columns
                 If String.Equals(c.Name, key, StringComparison.OrdinalIgnoreCase) Then Return c.Index
             Next
-            Return G.Columns.Add(key, key)
+            Return View.Columns.Add(key, key)
         End Function
 
         Friend Sub ApplySort()
-            If sortCol < 0 OrElse sortCol >= G.ColumnCount Then Return
+            If sortCol < 0 OrElse sortCol >= View.ColumnCount Then Return
             Try
-                G.Sort(G.Columns(sortCol), ListSortDirection.Ascending)
+                View.Sort(View.Columns(sortCol), ListSortDirection.Ascending)
             Catch ex As Exception
             End Try
         End Sub
 
         Public Function AddItem() As GridEXRow
-            If G.ColumnCount = 0 Then G.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "", .Visible = False})
-            Dim r = G.Rows(G.Rows.Add())
+            If View.ColumnCount = 0 Then View.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "", .Visible = False})
+            Dim r As DataGridViewRow = View.Rows(View.Rows.Add())
             Dim x As New GridEXRow(Me, r)
             r.Tag = x
             Return x
         End Function
 
         Public Sub ClearItems()
-            G.Rows.Clear()
+            View.Rows.Clear()
         End Sub
 
         Public ReadOnly Property RowCount As Integer
             Get
-                Return G.Rows.Count
+                Return View.Rows.Count
             End Get
         End Property
 
         ''' <summary>The current row, or Nothing.</summary>
         Public Function GetRow() As GridEXRow
-            Return If(G.CurrentRow Is Nothing, Nothing, CType(G.CurrentRow.Tag, GridEXRow))
+            Return If(View.CurrentRow Is Nothing, Nothing, CType(View.CurrentRow.Tag, GridEXRow))
         End Function
 
-        Public Function GetRow(position As Integer) As GridEXRow
-            Return CType(G.Rows(position).Tag, GridEXRow)
+        Friend Function GetRow(position As Integer) As GridEXRow
+            Return CType(View.Rows(position).Tag, GridEXRow)
         End Function
 
         Public ReadOnly Property CurrentRow As GridEXRow
@@ -382,7 +369,7 @@ Namespace Global.Janus.Windows.GridEX
         End Property
 
         Public Function GetRows() As GridEXRow()
-            Return G.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.Tag, GridEXRow)).ToArray()
+            Return View.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.Tag, GridEXRow)).ToArray()
         End Function
 
         Public Sub MoveTo(row As GridEXRow)
@@ -390,18 +377,18 @@ Namespace Global.Janus.Windows.GridEX
         End Sub
 
         Public Sub MoveLast()
-            MoveToPosition(G.Rows.Count - 1)
+            MoveToPosition(View.Rows.Count - 1)
         End Sub
 
         Private Sub MoveToPosition(i As Integer)
-            If i < 0 OrElse i >= G.Rows.Count Then Return
-            Dim c = G.Rows(i).Cells.Cast(Of DataGridViewCell).FirstOrDefault(Function(x) x.Visible)
-            If c IsNot Nothing Then G.CurrentCell = c
+            If i < 0 OrElse i >= View.Rows.Count Then Return
+            Dim c As DataGridViewCell = View.Rows(i).Cells.Cast(Of DataGridViewCell).FirstOrDefault(Function(x) x.Visible)
+            If c IsNot Nothing Then View.CurrentCell = c
         End Sub
 
-        Private Sub G_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles G.CellFormatting
+        Private Sub View_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles View.CellFormatting
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
-            Dim r = GetRow(e.RowIndex)
+            Dim r As GridEXRow = GetRow(e.RowIndex)
             If r.Dirty Then
                 r.Dirty = False
                 RaiseEvent FormattingRow(Me, New RowLoadEventArgs(r))
@@ -413,33 +400,33 @@ Namespace Global.Janus.Windows.GridEX
             If SelectedFormatStyle.BackColor.A = 255 Then e.CellStyle.SelectionBackColor = SelectedFormatStyle.BackColor
         End Sub
 
-        Private Sub G_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles G.CellPainting
+        Private Sub View_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles View.CellPainting
             If e.RowIndex < 0 Then HeaderFormatStyle.ApplyTo(e.CellStyle)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
-            Dim img = GetRow(e.RowIndex).Cells(e.ColumnIndex).Image
+            Dim img As Image = GetRow(e.RowIndex).Cells(e.ColumnIndex).Image
             If img Is Nothing Then Return
             e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-            Dim b = e.CellBounds, h = Math.Min(b.Height - 2, img.Height)
+            Dim b As Rectangle = e.CellBounds, h As Integer = Math.Min(b.Height - 2, img.Height)
             e.Graphics.DrawImage(img, b.X + 2, b.Y + (b.Height - h) \ 2, img.Width * h \ Math.Max(1, img.Height), h)
             e.Handled = True
         End Sub
 
-        Private Sub G_SelectionChanged(sender As Object, e As EventArgs) Handles G.SelectionChanged
+        Private Sub View_SelectionChanged(sender As Object, e As EventArgs) Handles View.SelectionChanged
             RaiseEvent SelectionChanged(Me, e)
         End Sub
 
-        Private Sub G_DoubleClick(sender As Object, e As EventArgs) Handles G.DoubleClick
+        Private Sub View_DoubleClick(sender As Object, e As EventArgs) Handles View.DoubleClick
             OnDoubleClick(e)
         End Sub
 
         Protected Overrides Sub OnContextMenuStripChanged(e As EventArgs)
             MyBase.OnContextMenuStripChanged(e)
-            G.ContextMenuStrip = ContextMenuStrip
+            View.ContextMenuStrip = ContextMenuStrip
         End Sub
 
         Protected Overrides Sub OnBackColorChanged(e As EventArgs)
             MyBase.OnBackColorChanged(e)
-            If BackColor.A = 255 Then G.BackgroundColor = BackColor
+            If BackColor.A = 255 Then View.BackgroundColor = BackColor
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

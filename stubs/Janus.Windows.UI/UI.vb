@@ -1,6 +1,6 @@
+' Stand-in for Janus.Windows.UI: only what the application uses.
 Imports System.ComponentModel
 
-' Stand-in for Janus.Windows.UI: only what the application uses.
 Namespace Global.Janus.Windows.UI
     Public Enum BorderStyle
         [Default]
@@ -50,11 +50,11 @@ Namespace Global.Janus.Windows.UI.Tab
         ''' <summary>True when this is the selected page of its UITab; setting True selects it.</summary>
         Public Property Selected As Boolean
             Get
-                Dim t = TryCast(Parent, TabControl)
+                Dim t As TabControl = TryCast(Parent, TabControl)
                 Return t IsNot Nothing AndAlso t.SelectedTab Is Me
             End Get
             Set(value As Boolean)
-                Dim t = TryCast(Parent, TabControl)
+                Dim t As TabControl = TryCast(Parent, TabControl)
                 If value AndAlso t IsNot Nothing Then t.SelectedTab = Me
             End Set
         End Property

@@ -87,14 +87,9 @@ Namespace Global.SimpleTCP
         Public Event DataReceived As EventHandler(Of Message)
         Public Event ClientConnected As EventHandler(Of TcpClient)
 
-        ''' <summary>Listens on every local address.</summary>
+        ''' <summary>Listens on every local address and accepts clients on a background thread.</summary>
         Public Function Start(port As Integer) As SimpleTcpServer
-            Return Start(IPAddress.Any, port)
-        End Function
-
-        ''' <summary>Listens on one local address and accepts clients on a background thread.</summary>
-        Public Function Start(ipAddress As IPAddress, port As Integer) As SimpleTcpServer
-            listener = New TcpListener(ipAddress, port)
+            listener = New TcpListener(IPAddress.Any, port)
             listener.Start()
             Dim acceptor As New Thread(AddressOf AcceptClients)
             acceptor.IsBackground = True
