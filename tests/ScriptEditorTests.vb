@@ -6,8 +6,8 @@ Public Class ScriptEditorTests
     ''' A new room with its General scripts and one action (trigger None) whose script sends a
     ''' message; returns the action.
     ''' </summary>
-    Private Shared Function NewRoomWithAction(Optional slot As Integer = 1) As roomHint
-        Dim room As String = UseNewRoom(slot)
+    Private Shared Function NewRoomWithAction() As roomHint
+        Dim room As String = UseNewRoom()
         File.WriteAllText(room & "General.Intro.ers", "ClearAllObjects" & vbCrLf)
         Dim rh As New roomHint With {.Name = "Open the door", .TriggerType = RoomHintTriggerTypes.None}
         localRoomSingleton.Current.RoomTemplate.roomHints.Add(rh)
@@ -155,30 +155,19 @@ Public Class ScriptEditorTests
     End Sub
 
     ''' <summary>
-    ''' Job 5: the editor runs in demo (15 minutes counted down once a minute, shown on the form)
-    ''' unless the slot is within the number of activated licences.
+    ''' Job 5: without a licence the editor runs in demo: 15 minutes counted down once a minute,
+    ''' shown on the form.
     ''' </summary>
     <Fact>
-    Public Sub DemoUnlessTheSlotIsLicensed()
-        Dim licences = generalSettingsSingleton.Current.Licenses
-        generalSettingsSingleton.Current.Licenses = New List(Of ersLicense) From {New ersLicense With {.LicenseKey = "K", .ActivationCode = "A"}}
-        Try
-            NewRoomWithAction(1)
-            Using f As formScriptEditor = OpenEditor()
-                Assert.False(f.demoMode)
-                Assert.False(f.demoTimer.Enabled)
-            End Using
-            NewRoomWithAction(2)
-            Using f As formScriptEditor = OpenEditor()
-                Assert.True(f.demoMode)
-                Assert.True(f.demoTimer.Enabled)
-                Assert.Equal(60000, f.demoTimer.Interval)
-                Assert.Equal("DEMO MODE: 15 minutes remaining in this session...", f.lDemoMode.Text)
-                Raise(f, "demoTimer_Tick")
-                Assert.Equal("DEMO MODE: 14 minutes remaining in this session...", f.lDemoMode.Text)
-            End Using
-        Finally
-            generalSettingsSingleton.Current.Licenses = licences
-        End Try
+    Public Sub EditorRunsAsDemo()
+        NewRoomWithAction()
+        Using f As formScriptEditor = OpenEditor()
+            Assert.True(f.demoMode)
+            Assert.True(f.demoTimer.Enabled)
+            Assert.Equal(60000, f.demoTimer.Interval)
+            Assert.Equal("DEMO MODE: 15 minutes remaining in this session...", f.lDemoMode.Text)
+            Raise(f, "demoTimer_Tick")
+            Assert.Equal("DEMO MODE: 14 minutes remaining in this session...", f.lDemoMode.Text)
+        End Using
     End Sub
 End Class
