@@ -1,8 +1,4 @@
 Public Class RoomTests
-    Private Shared Function CallShared(t As Type, name As String, ParamArray args As Object()) As Object
-        Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).Invoke(Nothing, args)
-    End Function
-
     ''' <summary>
     ''' The room settings dialog opens on the room's settings and saves them back: what the user
     ''' leaves alone stays as it was.

@@ -7,56 +7,11 @@ Imports System.Windows.Forms
 ''' own controls and members.
 ''' </summary>
 Public Class RoomWizardTests
-    Implements IDisposable
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-    Private Shared answering As Integer = 0
 
     Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
         Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
     End Function
-
-    ''' <summary>
-    ''' Raises a control's event (OnClick, OnDoubleClick) as a click of the user does.
-    ''' </summary>
-    Private Shared Sub Fire(control As Object, onEvent As String)
-        control.GetType().GetMethod(onEvent, Flags, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
-    ''' Answers the first modal T the program opens with reply, on a thread of its own; until that
-    ''' T has closed, other modal windows (message boxes) are closed.
-    ''' </summary>
-    Private Shared Sub Answer(Of T As Form)(reply As Action(Of T))
-        ' A later call ends the thread of an earlier one, so a test never answers another's windows.
-        Dim mine As Integer = Threading.Interlocked.Increment(answering)
-        Dim th As New Threading.Thread(Sub()
-                                           Dim sw As Stopwatch = Stopwatch.StartNew()
-                                           Dim closed As New HashSet(Of Form)
-                                           Dim answered As Form = Nothing
-                                           While sw.ElapsedMilliseconds < 20000 AndAlso (answered Is Nothing OrElse answered.Visible)
-                                               Threading.Thread.Sleep(100)
-                                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                                   If mine <> answering Then Exit While
-                                                   If Not f.Modal OrElse closed.Contains(f) Then Continue For
-                                                   closed.Add(f)
-                                                   If TypeOf f Is T AndAlso answered Is Nothing Then
-                                                       answered = f
-                                                       f.BeginInvoke(Sub() reply(CType(f, T)))
-                                                   Else
-                                                       f.BeginInvoke(Sub() f.Close())
-                                                   End If
-                                               Next
-                                           End While
-                                       End Sub) With {.IsBackground = True}
-        th.Start()
-    End Sub
-
-    ''' <summary>
-    ''' After each test, no answering thread is left to close another test's windows.
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Threading.Interlocked.Increment(answering)
-    End Sub
 
     ''' <summary>
     ''' A new room (in a folder of its own) with a font this computer has, and a wizard loaded on it.
@@ -89,7 +44,7 @@ Public Class RoomWizardTests
             graphicsUtils.peviewImage(w.pbPreviewImage1, NewImage("intro.png"))
 
             For Each b As Button In {w.bIntroVideoClear, w.bAlertSoundClear, w.bBackgroundIntroClear, w.bBackgroundStartClear, w.bMusicStartClear, w.btnIngameVideoClear, w.bWinVideoClear, w.bLoseVideoClear}
-                Fire(b, "OnClick")
+                Raise(b, "OnClick")
             Next
 
             Assert.All(fields, Sub(f) Assert.Equal("", f.Text))
@@ -99,7 +54,7 @@ Public Class RoomWizardTests
 
     <Fact>
     Public Sub ActionsGridShowsTypesAndOpensTheSelectedAction()
-        Using w As newRoomWizard4 = NewWizard()
+        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
             Dim hints As List(Of roomHint) = localRoomSingleton.Current.RoomTemplate.roomHints
             hints.Add(New roomHint With {.Name = "Open door", .TriggerType = RoomHintTriggerTypes.KeypadEntry})
             hints.Add(New roomHint With {.Name = "Every morning", .TriggerType = RoomHintTriggerTypes.TimedSchedule})
@@ -114,28 +69,28 @@ Public Class RoomWizardTests
 
             ' A double click on the current row opens the action editor on that action.
             Dim shown As String = ""
-            Answer(Of formActionWizard2)(Sub(f)
-                                             shown = f.tbName.Text
-                                             f.Close()
-                                         End Sub)
+            dialogs.Reply(Of formActionWizard2)(Sub(f)
+                                                    shown = f.tbName.Text
+                                                    f.Close()
+                                                End Sub)
             grid.MoveTo(grid.GetRows().First(Function(r) CStr(r.Cells("Action").Value) = "Open door"))
-            Fire(grid, "OnDoubleClick")
+            Raise(grid, "OnDoubleClick")
             Assert.Equal("Open door", shown)
         End Using
     End Sub
 
     <Fact>
     Public Sub NewActionIsCopiedBackSavedAndScripted()
-        Using w As newRoomWizard4 = NewWizard()
+        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
             Dim picture As String = NewImage("clue.png")
-            Answer(Of formActionWizard2)(Sub(f)
-                                             f.tbName.Text = "Show clue"
-                                             f.rbKeypad.Checked = True
-                                             f.tbKeypadCode.Text = "1234"
-                                             f.tbSceneImage.Text = picture
-                                             f.btnSave.PerformClick()
-                                         End Sub)
-            Fire(w.tsmAddHint, "OnClick")
+            dialogs.Reply(Of formActionWizard2)(Sub(f)
+                                                    f.tbName.Text = "Show clue"
+                                                    f.rbKeypad.Checked = True
+                                                    f.tbKeypadCode.Text = "1234"
+                                                    f.tbSceneImage.Text = picture
+                                                    f.btnSave.PerformClick()
+                                                End Sub)
+            Raise(w.tsmAddHint, "OnClick")
 
             Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
@@ -193,23 +148,23 @@ Public Class RoomWizardTests
             w.eAlertSound.Text = sound
             mediaUtils.stopSingleSoundsPlaying()
 
-            Fire(w.btnPlayAlertAudio, "OnClick")
+            Raise(w.btnPlayAlertAudio, "OnClick")
             Assert.Equal(1, mediaUtils.SingleSoundsPlaying.Count)
-            Fire(w.btnPlayAlertAudio, "OnClick")
+            Raise(w.btnPlayAlertAudio, "OnClick")
             Assert.Empty(mediaUtils.SingleSoundsPlaying)
         End Using
     End Sub
 
     <Fact>
     Public Sub TextLocationsMovedInThePreviewAreTheRoomsAfterwards()
-        Using w As newRoomWizard4 = NewWizard()
-            Answer(Of formClient)(Sub(f)
-                                      f.SceneHeaderObject.LocationXp = 42
-                                      f.DialogResult = DialogResult.OK
-                                  End Sub)
-            Fire(w.btnPreview, "OnClick")
+        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
+            dialogs.Reply(Of formClient)(Sub(f)
+                                             f.SceneHeaderObject.LocationXp = 42
+                                             f.DialogResult = DialogResult.OK
+                                         End Sub)
+            Raise(w.btnPreview, "OnClick")
             w.Hide()
-            Run(w, "newRoomWizard2_Closing", w, New System.ComponentModel.CancelEventArgs)
+            Raise(w, "newRoomWizard2_Closing", New System.ComponentModel.CancelEventArgs)
 
             localRoomSingleton.Free()
             Assert.Equal(42, localRoomSingleton.Current.RoomTemplate.headerLabel.LocationXp)
@@ -219,17 +174,17 @@ Public Class RoomWizardTests
     <Fact>
     Public Sub ActionLocationPreviewKeepsWhatWasMoved()
         TestRooms.UseNewRoom()
-        Using f As New formActionWizard2()
+        Using f As New formActionWizard2(), dialogs As New DialogCatcher
             f.rh = New roomHint()
             f.SceneFont = New localRoomLayoutLabelObject("DejaVu Sans", False, False, False, "", "")
             For Each p As String In {"SceneHeaderObject", "SceneTimerObject", "SceneMessageObject", "SceneVideoObject", "FollowUpSubtimerObject", "SceneImageObject"}
                 CallByName(f, p, CallType.Let, New localRoomLayoutLabelObject())
             Next
-            Answer(Of formClient)(Sub(c)
-                                      c.FollowUpSubtimerObject.LocationYp = 7
-                                      c.DialogResult = DialogResult.OK
-                                  End Sub)
-            Fire(f.btnFollowUpSubtimerLocation, "OnClick")
+            dialogs.Reply(Of formClient)(Sub(c)
+                                             c.FollowUpSubtimerObject.LocationYp = 7
+                                             c.DialogResult = DialogResult.OK
+                                         End Sub)
+            Raise(f.btnFollowUpSubtimerLocation, "OnClick")
             f.Hide()
 
             Assert.Equal(7, f.FollowUpSubtimerObject.LocationYp)

@@ -1,8 +1,4 @@
 Public Class StatisticsTests
-    Private Shared Function Call_(t As Type, name As String, ParamArray args As Object()) As Object
-        Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, args)
-    End Function
-
     ''' <summary>
     ''' A game played through kpiSingleton shows in formStatistics with its full length (an hour
     ''' counts 60 minutes), goes into the CSV export, and "clear" empties the statistics.
@@ -20,7 +16,7 @@ Public Class StatisticsTests
             f.Show()
             Assert.Equal(1, f.geSessions.RowCount)
             Assert.Equal(75, CInt(f.geSessions.GetRows()(0).Cells("MinutesElapsed").Value))
-            Dim csv = CType(Call_(GetType(kpiSingleton), "getKpiList"), List(Of String))
+            Dim csv = CType(CallShared(GetType(kpiSingleton), "getKpiList"), List(Of String))
             Assert.Equal(2, csv.Count)
             Assert.Contains(r.ID, csv(1))
 

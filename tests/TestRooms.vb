@@ -35,11 +35,20 @@ Public Module TestRooms
     End Function
 
     ''' <summary>
-    ''' Calls a form's event handler, as a click on its control does.
+    ''' Raises an event as Windows Forms does: through a form's handler (sender, e) or a control's
+    ''' protected On* method (e); e is EventArgs.Empty unless given.
     ''' </summary>
-    Public Sub Raise(f As Object, handler As String)
-        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+    Public Sub Raise(o As Object, method As String, Optional e As EventArgs = Nothing)
+        Dim m As Reflection.MethodInfo = o.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(o, If(m.GetParameters.Length = 2, {Nothing, If(e, EventArgs.Empty)}, {If(e, EventArgs.Empty)}))
     End Sub
+
+    ''' <summary>
+    ''' Calls a shared method of the program, Public or not.
+    ''' </summary>
+    Public Function CallShared(t As Type, name As String, ParamArray args As Object()) As Object
+        Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).Invoke(Nothing, args)
+    End Function
 
     ''' <summary>
     ''' A TCP port on this machine that nothing listens on.
@@ -55,13 +64,14 @@ End Module
 
 ''' <summary>
 ''' Closes every dialog the program opens while it is alive (a message box would wait for a click)
-''' and keeps their titles.
+''' and keeps their titles; the one handed to Reply is answered there instead.
 ''' </summary>
 Public Class DialogCatcher
     Implements IDisposable
     Public ReadOnly Titles As New List(Of String)
     ''' <summary>The answer given to each dialog; None closes it (Cancel).</summary>
     Public Property Answer As DialogResult = DialogResult.None
+    Private handOver As Func(Of Form, Boolean)
     Private running As Boolean = True
     Private ReadOnly closed As New HashSet(Of Form)
     Private ReadOnly t As Threading.Thread
@@ -77,6 +87,7 @@ Public Class DialogCatcher
                                                           Titles.Add(f.Text)
                                                       End SyncLock
                                                       f.BeginInvoke(Sub()
+                                                                        If handOver IsNot Nothing AndAlso handOver(f) Then Return
                                                                         If Answer = DialogResult.None Then f.Close() Else f.DialogResult = Answer
                                                                     End Sub)
                                                   End If
@@ -84,6 +95,18 @@ Public Class DialogCatcher
                                           End While
                                       End Sub) With {.IsBackground = True}
         t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' The first modal T the program opens goes to handle instead, on the window's thread.
+    ''' </summary>
+    Public Sub Reply(Of T As Form)(handle As Action(Of T))
+        handOver = Function(f As Form)
+                       If Not TypeOf f Is T Then Return False
+                       handOver = Nothing
+                       handle(CType(f, T))
+                       Return True
+                   End Function
     End Sub
 
     ''' <summary>
