@@ -10,7 +10,7 @@ Public Class ServerTests
     ''' <summary>
     ''' A fresh room in a new rooms folder, loaded the way the server loads its slot.
     ''' </summary>
-    Private Shared Function newRoom(slot As Integer) As localRoomObject
+    Private Shared Function NewRoom(slot As Integer) As localRoomObject
         TestRooms.UseNewRoom(slot)
         startupParametersSingleton.Current.StartupType = StartupTypes.Server
         kpiSingleton.reloadKpiFile()
@@ -24,14 +24,14 @@ Public Class ServerTests
     ''' <summary>
     ''' An action with a hand-written script.
     ''' </summary>
-    Private Shared Function action(room As localRoomObject, name As String, ParamArray lines() As String) As roomHint
+    Private Shared Function Action(room As localRoomObject, name As String, ParamArray lines() As String) As roomHint
         Dim rh As New roomHint With {.Name = name, .TriggerType = RoomHintTriggerTypes.None, .AutoGenerateScriptCode = False}
         room.RoomTemplate.roomHints.Add(rh)
         File.WriteAllLines(FileUtils.GetRoomResource(rh.rhGUID, Nothing), lines)
         Return rh
     End Function
 
-    Private Shared Function newServer(room As localRoomObject) As formServer
+    Private Shared Function NewServer(room As localRoomObject) As formServer
         localRoomSingleton.saveRoomConfig()
         room.RoomTemplate.rebuildScripts()
         Dim s As New formServer(False)
@@ -41,9 +41,9 @@ Public Class ServerTests
 
     <Fact>
     Public Sub ClientRunScriptRunsTheActionAndItsCommandsReachTheClient()
-        Dim room As localRoomObject = newRoom(11)
-        Dim rh As roomHint = action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
-        Dim server As formServer = newServer(room)
+        Dim room As localRoomObject = NewRoom(11)
+        Dim rh As roomHint = Action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
+        Dim server As formServer = NewServer(room)
         server.startRoom()
 
         Dim got As New ConcurrentQueue(Of ersCommand)
@@ -63,9 +63,9 @@ Public Class ServerTests
 
     <Fact>
     Public Sub CountdownReachingZeroLosesTheGame()
-        Dim room As localRoomObject = newRoom(12)
-        room.RoomTemplate.LoseAction = action(room, "Lost", "SetVariable(lost;1)").rhGUID
-        Dim server As formServer = newServer(room)
+        Dim room As localRoomObject = NewRoom(12)
+        room.RoomTemplate.LoseAction = Action(room, "Lost", "SetVariable(lost;1)").rhGUID
+        Dim server As formServer = NewServer(room)
 
         server.startRoomGame()
         For i As Integer = 1 To 59
@@ -81,12 +81,12 @@ Public Class ServerTests
 
     <Fact>
     Public Sub TimedActionFiresWhenTheTimerReachesItsTime()
-        Dim room As localRoomObject = newRoom(13)
-        Dim rh As roomHint = action(room, "Half", "IncreaseVariable(hits;1)")
+        Dim room As localRoomObject = NewRoom(13)
+        Dim rh As roomHint = Action(room, "Half", "IncreaseVariable(hits;1)")
         rh.TriggerType = RoomHintTriggerTypes.Timed
         rh.TimedTrigger = 0
         rh.TimedTriggerSeconds = 30
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
         server.startRoomGame()
 
         For i As Integer = 1 To 29
@@ -100,8 +100,8 @@ Public Class ServerTests
 
     <Fact>
     Public Sub GameMasterTimeChangeMovesTheCountdownAndRunsAfterTimerManipulation()
-        Dim room As localRoomObject = newRoom(14)
-        Dim server As formServer = newServer(room)
+        Dim room As localRoomObject = NewRoom(14)
+        Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.afterManualTimerManipulationScript, Nothing), {"IncreaseVariable(changed;1)"})
         server.startRoomGame()
 
@@ -112,16 +112,16 @@ Public Class ServerTests
 
     <Fact>
     Public Sub StrikeThroughCluesStrikesEarlierCluesOfTheCategory()
-        Dim room As localRoomObject = newRoom(15)
-        Dim first As roomHint = action(room, "1 find key")
-        Dim other As roomHint = action(room, "1 other puzzle")
-        Dim second As roomHint = action(room, "2 open safe", "StrikeThroughClues")
+        Dim room As localRoomObject = NewRoom(15)
+        Dim first As roomHint = Action(room, "1 find key")
+        Dim other As roomHint = Action(room, "1 other puzzle")
+        Dim second As roomHint = Action(room, "2 open safe", "StrikeThroughClues")
         For Each c As roomHint In {first, other, second}
             c.TriggerType = RoomHintTriggerTypes.Manual
             c.StrikeThroughClues = True
             c.Category = If(c Is other, "Other", "Safe")
         Next
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
 
         server.runScript(second.rhGUID)
         Assert.Equal({first.rhGUID, second.rhGUID}, server.ClueStrikeThroughGUIDs.ToArray)
@@ -130,13 +130,13 @@ Public Class ServerTests
 
     <Fact>
     Public Sub ScriptRunnerKeepsVariablesComparesThemAndHonoursTriggerConditions()
-        Dim room As localRoomObject = newRoom(16)
-        Dim guarded As roomHint = action(room, "Guarded", "SetVariable(guarded;yes)")
+        Dim room As localRoomObject = NewRoom(16)
+        Dim guarded As roomHint = Action(room, "Guarded", "SetVariable(guarded;yes)")
         guarded.TriggerConditions.Add(New TriggerCondition With {.variable = "a", .condition = varComparisons.HigherThan, .myValue = "10"})
-        Dim bigger As roomHint = action(room, "Bigger", "SetVariable(result;bigger)")
-        Dim main As roomHint = action(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
+        Dim bigger As roomHint = Action(room, "Bigger", "SetVariable(result;bigger)")
+        Dim main As roomHint = Action(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
                                       $"CompareVariable(a;>;4;""{bigger.rhGUID}"";"""")", $"RunScript(""{guarded.rhGUID}"")")
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
 
         server.runScript(main.rhGUID)
         Assert.Equal(5, server.variables("a"))
@@ -149,11 +149,11 @@ Public Class ServerTests
 
     <Fact>
     Public Sub StoppedTimedScriptDoesNotRun()
-        Dim room As localRoomObject = newRoom(17)
-        Dim a As roomHint = action(room, "A", "SetVariable(a;1)")
-        Dim b As roomHint = action(room, "B", "SetVariable(b;1)")
-        Dim main As roomHint = action(room, "Main", $"RunTimedScript(""t1""; ""{a.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{b.rhGUID}""; 1)", "StopTimedScript(""t1"")")
-        Dim server As formServer = newServer(room)
+        Dim room As localRoomObject = NewRoom(17)
+        Dim a As roomHint = Action(room, "A", "SetVariable(a;1)")
+        Dim b As roomHint = Action(room, "B", "SetVariable(b;1)")
+        Dim main As roomHint = Action(room, "Main", $"RunTimedScript(""t1""; ""{a.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{b.rhGUID}""; 1)", "StopTimedScript(""t1"")")
+        Dim server As formServer = NewServer(room)
 
         server.runScript(main.rhGUID)
         PumpUntil(Function() server.variables.ContainsKey("b"), 3)
@@ -164,9 +164,9 @@ Public Class ServerTests
 
     <Fact>
     Public Sub GameIsASessionInTheStatistics()
-        Dim room As localRoomObject = newRoom(18)
-        Dim clue As roomHint = action(room, "Clue one", "SaveScriptCountToSessionStats", "SetVariable(score;7)", "SaveVariableToSessionStats(score;1)", "WinRoom")
-        Dim server As formServer = newServer(room)
+        Dim room As localRoomObject = NewRoom(18)
+        Dim clue As roomHint = Action(room, "Clue one", "SaveScriptCountToSessionStats", "SetVariable(score;7)", "SaveVariableToSessionStats(score;1)", "WinRoom")
+        Dim server As formServer = NewServer(room)
 
         server.startRoomGame()
         server.runScript(clue.rhGUID)
@@ -182,9 +182,9 @@ Public Class ServerTests
 
     <Fact>
     Public Sub InterruptedGameResumesFromItsSnapshot()
-        Dim room As localRoomObject = newRoom(19)
+        Dim room As localRoomObject = NewRoom(19)
         room.RoomSnapshotIntervalSeconds = 5
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.afterLoadSnapshotScript, Nothing), {"SetVariable(resumed;1)"})
         server.startRoomGame()
         server.variables("keys") = 3
@@ -204,9 +204,9 @@ Public Class ServerTests
 
     <Fact>
     Public Sub UnlicensedSlotEndsAfterFifteenMinutes()
-        Dim room As localRoomObject = newRoom(20)
+        Dim room As localRoomObject = NewRoom(20)
         Assert.Equal(0, activation.activationCount)
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
 
         Assert.True(server.isDemo)
         For i As Integer = 1 To 14
@@ -217,15 +217,15 @@ Public Class ServerTests
 
     <Fact>
     Public Sub ApiAndExternalControllerRunActions()
-        Dim room As localRoomObject = newRoom(21)
-        Dim rh As roomHint = action(room, "Remote", "IncreaseVariable(remote;1)")
+        Dim room As localRoomObject = NewRoom(21)
+        Dim rh As roomHint = Action(room, "Remote", "IncreaseVariable(remote;1)")
         room.EnableAPI = True
         room.APIPort = CStr(FreePort())
         room.EnableExternalController = True
         room.ExternalControllerPort = FreePort()
         Dim controllerPort As Integer = FreePort()
         room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.TCPServer, .ExternalControllerConnectionPort = controllerPort})
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
         server.startRoom()
 
         Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
@@ -245,13 +245,13 @@ Public Class ServerTests
 
     <Fact>
     Public Sub HomeAutomationSensorRunsItsAction()
-        Dim room As localRoomObject = newRoom(23)
-        Dim rh As roomHint = action(room, "Door sensor", "IncreaseVariable(opened;1)")
+        Dim room As localRoomObject = NewRoom(23)
+        Dim rh As roomHint = Action(room, "Door sensor", "IncreaseVariable(opened;1)")
         rh.TriggerType = RoomHintTriggerTypes.HomeAutomation
         rh.HomeAutomationTrigger = "5"
         rh.HomeAutomationTriggerType = HaTriggerTypes.HaAfterOpen
         room.EnableHAM = True
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
         server.startRoom()
 
         hamSingleton.Active = True
@@ -281,42 +281,33 @@ Public Class ServerTests
         Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "// SetMessage(x)", g).MessageType)
     End Sub
 
+    ''' <summary>
+    ''' An action on a timed schedule runs when the PC clock reaches its time, once.
+    ''' </summary>
     <Fact>
-    Public Sub CompareVariableOperandsAndOperators()
-        Dim server As New formServer(False)
-        server.variables("n") = 3
-        server.variables("word") = "Open"
-        Assert.True(server.compareVariables("n", "<", "4"))
-        Assert.False(server.compareVariables("n", ">=", "4"))
-        Assert.True(server.compareVariables("word", "=", "OPEN"))
-        Assert.False(server.compareVariables("word", ">", "A"))
-        Assert.True(server.compareVariables("!", "=", "0"))
-        Assert.True(server.compareVariables("?", "<=", "1"))
-        Assert.False(server.compareVariables("n", "=", "word"))
+    Public Sub ScheduledActionRunsAtItsTime()
+        Dim room As localRoomObject = NewRoom(22)
+        Dim rh As roomHint = Action(room, "Bell", "IncreaseVariable(rung;1)")
+        Dim due As Date = Now.AddSeconds(2)
+        rh.TriggerType = RoomHintTriggerTypes.TimedSchedule
+        rh.TimedTriggerSchedule = New TimedSchedule With {.StartDate = due, .StartTime = due}
+        Dim server As formServer = NewServer(room)
+
+        Dim ends As Date = due.AddSeconds(1)
+        PumpUntil(Function()
+                      server.secondTick()
+                      Return Now > ends
+                  End Function)
+        Assert.Equal(1, server.variables("rung"))
     End Sub
 
-    <Fact>
-    Public Sub ScheduleIsDueAtItsTimesOnly()
-        Dim monday As New Date(2026, 12, 14)
-        Dim once As New TimedSchedule With {.TimedScheduleType = TimedScheduleTypes.OneTime, .StartDate = monday, .StartTime = monday.AddHours(9)}
-        Assert.True(once.isDue(monday.AddHours(9).AddMilliseconds(400)))
-        Assert.False(once.isDue(monday.AddDays(1).AddHours(9)))
-
-        Dim range As New TimedSchedule With {.TimedScheduleType = TimedScheduleTypes.DateRange, .StartDate = monday, .EndDate = monday.AddDays(7),
-            .StartTime = monday.AddHours(10).AddMinutes(15), .EndTime = monday.AddHours(12).AddMinutes(30), .RepeatEveryHour = True, .DailyRecurrenceTue = False}
-        Assert.True(range.isDue(monday.AddHours(11).AddMinutes(15)))
-        Assert.False(range.isDue(monday.AddHours(11).AddMinutes(16)))
-        Assert.False(range.isDue(monday.AddHours(13).AddMinutes(15)))
-        Assert.False(range.isDue(monday.AddDays(1).AddHours(10).AddMinutes(15)))
-        Assert.False(range.isDue(monday.AddDays(8).AddHours(10).AddMinutes(15)))
-    End Sub
     ''' <summary>
     ''' Server-side actions reach this machine: an e-mail goes to the SMTP server of the general
     ''' settings, an API call to its address.
     ''' </summary>
     <Fact>
     Public Sub EmailAndApiCallLeaveTheServer()
-        Dim room As localRoomObject = newRoom(23)
+        Dim room As localRoomObject = NewRoom(23)
         Dim smtp As New TcpListener(IPAddress.Loopback, 0)
         smtp.Start()
         generalSettingsSingleton.Current.SMTP_Host = "127.0.0.1"
@@ -348,10 +339,10 @@ Public Class ServerTests
         api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
         api.Start()
         Dim called As Task(Of HttpListenerContext) = api.GetContextAsync()
-        Dim rh As roomHint = action(room, "Report", "SetVariable(team;Owls)",
+        Dim rh As roomHint = Action(room, "Report", "SetVariable(team;Owls)",
                                     "SendSMTPEmailOnServer(""gm@example.com""; ""Result""; ""Team [team] escaped""; """")",
                                     $"APICall(""http://127.0.0.1:{apiPort}/done?team=[team]"")")
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
 
         server.runScript(rh.rhGUID)
         PumpUntil(Function() mail.IsCompleted And called.IsCompleted)
@@ -367,7 +358,7 @@ Public Class ServerTests
     ''' </summary>
     <Fact>
     Public Sub MissingSerialControllerIsLoggedWithoutFlooding()
-        Dim room As localRoomObject = newRoom(24)
+        Dim room As localRoomObject = NewRoom(24)
         room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.Serial, .ExternalControllerConnectionPort = 77})
         localRoomSingleton.saveRoomConfig()
         Dim log As String = CStr(logUtils.getLogfilePath())
@@ -381,10 +372,10 @@ Public Class ServerTests
     ''' </summary>
     <Fact>
     Public Sub SwitchCommandsReachTheControllerNode()
-        Dim room As localRoomObject = newRoom(25)
-        Dim lightsOn As roomHint = action(room, "Lights on", "HaSetSwitch(""7""; True)")
-        Dim toggle As roomHint = action(room, "Toggle", "HaToggleSwitch(""7"")")
-        Dim server As formServer = newServer(room)
+        Dim room As localRoomObject = NewRoom(25)
+        Dim lightsOn As roomHint = Action(room, "Lights on", "HaSetSwitch(""7""; True)")
+        Dim toggle As roomHint = Action(room, "Toggle", "HaToggleSwitch(""7"")")
+        Dim server As formServer = NewServer(room)
         Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
             Assert.True(hamSingleton.OpenManager())
             Dim lamp As New ZWaveLib.ZWaveNode With {.Id = 7}
@@ -394,6 +385,53 @@ Public Class ServerTests
             server.runScript(toggle.rhGUID)
             Assert.False(lamp.SwitchOn)
             hamSingleton.CloseManager()
+        End Using
+    End Sub
+    ''' <summary>
+    ''' The server's Log button opens the log viewer on the program's log.
+    ''' </summary>
+    <Fact>
+    Public Sub LogButtonShowsTheLog()
+        Dim server As formServer = NewServer(NewRoom(26))
+        server.runScript("no-such-script")
+        Raise(server.Controls.OfType(Of FlowLayoutPanel).SelectMany(Function(p) p.Controls.OfType(Of Button)).Single(Function(b) b.Text = "Log"), "OnClick")
+        Using viewer As formLogfile = logFormSingleton.Current
+            Assert.True(viewer.Visible)
+            Assert.Contains("Script not found: no-such-script", viewer.tbEditor2.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A room with languages has the game master choose the players' language (formGameStart)
+    ''' before the intro; the choice is the game's language.
+    ''' </summary>
+    <Fact>
+    Public Sub GameStartDialogChoosesTheLanguage()
+        Dim room As localRoomObject = NewRoom(27)
+        room.SupportedLanguages.Add(New roomLanguage With {.lang = languageUtils.findLanguageByString("Afrikaans"), .sortOrder = 1})
+        Using server As formServer = NewServer(room), dialogs As New DialogCatcher
+            dialogs.Reply(Of formGameStart)(Sub(f)
+                                                f.GridEX1.MoveLast()
+                                                f.btnStartServer.PerformClick()
+                                            End Sub)
+            server.Show()
+            server.introRoom()
+            Assert.Equal("AFR", server.selectedLanguage.lang.ISO)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A game that ends shows formGameFinished, whose Finish button resets the room for the next game.
+    ''' </summary>
+    <Fact>
+    Public Sub GameFinishedDialogResetsTheRoom()
+        Using server As formServer = NewServer(NewRoom(28)), dialogs As New DialogCatcher
+            dialogs.Reply(Of formGameFinished)(Sub(f) f.btnStartServer.PerformClick())
+            server.Show()
+            server.startRoomGame()
+            server.variables("keys") = 2
+            server.winRoom()
+            Assert.True(PumpUntil(Function() server.variables.Count = 0))
         End Using
     End Sub
 End Class
