@@ -3,20 +3,8 @@
 ''' its actions against its translation. Save keeps the filled ones in RoomTranslations.
 ''' </summary>
 Public Class formLanguageEditor
-    Inherits Form
 
     Private rl As roomLanguage
-    Friend WithEvents dgvTranslations As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
-    Friend WithEvents btnSave As New Button With {.Text = "Save", .Dock = DockStyle.Bottom}
-
-    Public Sub New()
-        ClientSize = New Size(600, 400)
-        StartPosition = FormStartPosition.CenterParent
-        dgvTranslations.Columns.Add("Original", "Original")
-        dgvTranslations.Columns.Add("Translation", "Translation")
-        dgvTranslations.Columns(0).ReadOnly = True
-        Controls.AddRange({dgvTranslations, btnSave})
-    End Sub
 
     Public Sub prepareLanguage(lang As roomLanguage)
         rl = lang
