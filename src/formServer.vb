@@ -635,8 +635,7 @@ Public Class formServer
                 Dim rt As roomTranslation = localRoomSingleton.Current.RoomTranslations.FirstOrDefault(Function(x) x.originalString = first AndAlso x.roomLang.lang.ISO = selectedLanguage.lang.ISO)
                 If rt IsNot Nothing Then p(0) = If(c.MessageType = ersMessageTypes.umtSetMessage, """" & rt.translatedString & """", rt.translatedString)
             Case ersMessageTypes.umtPlayAudioFile, ersMessageTypes.umtPlayVideoFile, ersMessageTypes.umtSetImage, ersMessageTypes.umtSetScreenBackgroundImage
-                Dim ml As String = $"{Path.GetFileNameWithoutExtension(first)}_{selectedLanguage.lang.ISO}{Path.GetExtension(first)}"
-                If File.Exists(localRoomSingleton.Current.CurrentRoomPathML & ml) Then p(0) = "MultiLanguageResources\" & ml
+                p(0) = FileUtils.GetRoomResource(first, selectedLanguage).Substring(localRoomSingleton.Current.CurrentRoomPath.Length)
         End Select
         Return String.Join(constants.varSeparator, p)
     End Function
