@@ -265,22 +265,25 @@ Public Class formClient
         l.TextAlign = getAlignment(arg(a, 4, "TopCenter"))
     End Sub
 
-    Private Function withVariables(s As String) As String
-        For Each kv As KeyValuePair(Of String, String) In clientVariables
-            s = s.Replace(constants.varStart & kv.Key & constants.varStop, kv.Value)
+    ''' <summary>
+    ''' [name] in a text is the variable's value: on the players' screen and in the server's own texts.
+    ''' </summary>
+    Friend Shared Function withVariables(s As String, values As IDictionary) As String
+        For Each kv As DictionaryEntry In values
+            s = s.Replace(constants.varStart & CStr(kv.Key) & constants.varStop, utils.getStringFromObject(kv.Value))
         Next
         Return s
     End Function
 
     Private Sub refreshCaptions()
-        lblHeader.Text = withVariables(headerCaption)
-        lblTimeRemaining.Text = withVariables(timeRemainingCaption)
-        lblMessage.Text = withVariables(messageText).Replace("#", vbCrLf)
+        lblHeader.Text = withVariables(headerCaption, clientVariables)
+        lblTimeRemaining.Text = withVariables(timeRemainingCaption, clientVariables)
+        lblMessage.Text = withVariables(messageText, clientVariables).Replace("#", vbCrLf)
         For Each l As Label In {lblHeader, lblSubtimer, lblTimeRemaining, lblMessage}
             l.Visible = l.Text <> ""
         Next
         For Each b As clientButton In buttons
-            If b.lb IsNot Nothing Then b.lb.Text = withVariables(b.caption)
+            If b.lb IsNot Nothing Then b.lb.Text = withVariables(b.caption, clientVariables)
         Next
     End Sub
 

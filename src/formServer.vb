@@ -543,13 +543,6 @@ Public Class formServer
         If file = "" Or (Not isServerAlert And (startupParametersSingleton.Current.Mute Or startupParametersSingleton.Current.Same)) Then Exit Sub
         mediaUtils.PlayBackgroundSoundFileOnce(FileUtils.GetRoomResource(file, Nothing), False)
     End Sub
-
-    Private Function getPosition(v As String, total As Integer) As Integer
-        v = v.Trim.ToUpper
-        If v.StartsWith("C") Then Return total \ 2 + CInt(Val(v.Substring(1)))
-        If v.EndsWith("%") Then Return CInt(total * Val(v.TrimEnd("%"c)) / 100)
-        Return CInt(Val(v))
-    End Function
 #End Region
 
 #Region "The script runner"
@@ -603,16 +596,6 @@ Public Class formServer
         If name = "!" Then Return SecondsElapsed
         If variables.ContainsKey(name) Then Return variables(name)
         Return name
-    End Function
-
-    ''' <summary>
-    ''' [name] in a server-side text is the variable's value.
-    ''' </summary>
-    Private Function replaceVariables(s As String) As String
-        For Each v As KeyValuePair(Of String, Object) In variables
-            s = s.Replace(constants.varStart & v.Key & constants.varStop, utils.getStringFromObject(v.Value))
-        Next
-        Return s
     End Function
 
     Private Sub sendVariables()
@@ -678,12 +661,12 @@ Public Class formServer
             Case ersMessageTypes.umtLoseRoom
                 loseRoom(True)
             Case ersMessageTypes.umtAlertServerOnly
-                lblAlertServerOnly.Text = replaceVariables(c.Value)
+                lblAlertServerOnly.Text = formClient.withVariables(c.Value, variables)
                 lblAlertServerOnly.Visible = True
                 lblAlertServerOnly.BringToFront()
                 playAlert(If(serverAlertFile <> "", serverAlertFile, alertFile), True)
             Case ersMessageTypes.umtSetAlertServerOnlyLocationSize
-                lblAlertServerOnly.Bounds = New Rectangle(getPosition(arg(0), ClientSize.Width), getPosition(arg(1), ClientSize.Height), getPosition(arg(2), ClientSize.Width), getPosition(arg(3), ClientSize.Height))
+                lblAlertServerOnly.Bounds = formClient.layoutRect(p.ToList, ClientSize)
                 If arg(4) <> "" Then lblAlertServerOnly.TextAlign = utils.getAlignment(arg(4))
             Case ersMessageTypes.umtSetServerAlertFile
                 serverAlertFile = c.Value
@@ -694,11 +677,11 @@ Public Class formServer
                 playAlert(alertFile, False)
                 send(c.MessageType, c.Value)
             Case ersMessageTypes.umtShellOnServer
-                FileUtils.Shell(replaceVariables(c.Value))
+                FileUtils.Shell(formClient.withVariables(c.Value, variables))
             Case ersMessageTypes.umtSendSMTPEmailOnServer
-                utils.sendEmail(replaceVariables(arg(0)), replaceVariables(arg(1)), replaceVariables(arg(2)), If(arg(3) = "", "", FileUtils.GetRoomResource(arg(3), Nothing)))
+                utils.sendEmail(formClient.withVariables(arg(0), variables), formClient.withVariables(arg(1), variables), formClient.withVariables(arg(2), variables), If(arg(3) = "", "", FileUtils.GetRoomResource(arg(3), Nothing)))
             Case ersMessageTypes.umtAPICall
-                APICallUtils.APICall(replaceVariables(c.Value))
+                APICallUtils.APICall(formClient.withVariables(c.Value, variables))
             Case ersMessageTypes.umtPrintDocumentOnServer
                 FileUtils.PrintDocument(FileUtils.GetRoomResource(c.Value, Nothing))
             Case ersMessageTypes.umtBroadcastSimpleCommand
