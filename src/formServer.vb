@@ -5,7 +5,6 @@ Imports System.Collections.Concurrent
 ''' The game master's screen: runs the room of the slot and its scripts.
 ''' </summary>
 Public Class formServer
-    Inherits Form
 
     Private isDebug As Boolean
 
@@ -34,26 +33,11 @@ Public Class formServer
     Private received As New ConcurrentQueue(Of ersCommand)
     Private api As SimpleWebService
 
-    ' The window
-    Private WithEvents secondTimer As New Timer With {.Interval = 1000}
-    Private WithEvents receiveTimer As New Timer With {.Interval = 100}
-    Private WithEvents demoTimer As New Timer With {.Interval = 60000}
-    Private pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
-    Private pnlClues As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
-    Private pnlMessage As New Panel With {.Dock = DockStyle.Bottom, .Height = 30}
-    Private WithEvents txtMessage As New TextBox With {.Dock = DockStyle.Fill}
-    Private WithEvents btnSend As New Button With {.Text = "Send", .Dock = DockStyle.Right}
-    Private lblTimer As New Label With {.Dock = DockStyle.Top, .Height = 60, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font(constants.defaultFont, 32, FontStyle.Bold)}
-    Private lblClients As New Label With {.AutoSize = True, .Padding = New Padding(8)}
-    Private WithEvents lblAlertServerOnly As New Label With {.Visible = False, .BackColor = Color.Red, .ForeColor = Color.White, .TextAlign = ContentAlignment.MiddleCenter,
-        .Font = New Font(constants.defaultFont, 18, FontStyle.Bold), .Bounds = New Rectangle(130, 220, 500, 120)}
-
     Public Sub New(debug As Boolean)
+        InitializeComponent()
         isDebug = debug
         Dim slot As Integer = startupParametersSingleton.Current.Slot
         isDemo = Not (slot > 0 And slot <= activation.activationCount)
-        Text = "Brisazo server"
-        ClientSize = New Size(760, 560)
         For Each b As KeyValuePair(Of String, EventHandler) In New Dictionary(Of String, EventHandler) From {
                 {"Reset", Sub() resetRoom()}, {"Intro", Sub() introRoom()}, {"Start", Sub() startRoomGame()},
                 {"Pause", Sub() gmTimer(ersMessageTypes.umtToggleTimer, "")}, {"+1 min", Sub() gmTimer(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1")},
@@ -64,9 +48,6 @@ Public Class formServer
             pnlButtons.Controls.Add(btn)
         Next
         pnlButtons.Controls.Add(lblClients)
-        pnlMessage.Controls.AddRange(New Control() {txtMessage, btnSend})
-        Controls.AddRange(New Control() {lblAlertServerOnly, pnlClues, pnlMessage, lblTimer, pnlButtons})
-        lblAlertServerOnly.BringToFront()
     End Sub
 
 #Region "Start"
