@@ -135,7 +135,7 @@ Public Class formClient
     ''' Splits a command's value on ";" outside quotes, trims each argument and drops the quotes.
     ''' SetMessage keeps its quotes through ersCommand, so a message may hold a ";".
     ''' </summary>
-    Public Shared Function splitArguments(value As String) As List(Of String)
+    Private Shared Function splitArguments(value As String) As List(Of String)
         Dim result As New List(Of String)
         Dim part As String = ""
         Dim inQuotes As Boolean = False
@@ -166,7 +166,7 @@ Public Class formClient
     ''' Left, top, width and height (a(0) to a(3)) within area: pixels, % of the area, or for left
     ''' and top C with an offset, which centres the box and then moves it ("C-100", "C+100", "C").
     ''' </summary>
-    Public Shared Function layoutRect(a As List(Of String), area As Size) As Rectangle
+    Friend Shared Function layoutRect(a As List(Of String), area As Size) As Rectangle
         Dim w As Integer = measure(arg(a, 2), area.Width, 0)
         Dim h As Integer = measure(arg(a, 3), area.Height, 0)
         Return New Rectangle(measure(arg(a, 0), area.Width, w), measure(arg(a, 1), area.Height, h), w, h)

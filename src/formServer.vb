@@ -509,15 +509,6 @@ Public Class formServer
         lblAlertServerOnly.Text = ""
     End Sub
 
-    ''' <summary>
-    ''' The alert shown to the game master, "" once clicked away.
-    ''' </summary>
-    Public ReadOnly Property AlertServerOnlyText As String
-        Get
-            Return lblAlertServerOnly.Text
-        End Get
-    End Property
-
     Private Sub playAlert(file As String, isServerAlert As Boolean)
         ' The server alert sounds even when muted; other alerts sound here unless muted or
         ' the client plays them on this same computer.
@@ -691,7 +682,7 @@ Public Class formServer
         End Select
     End Sub
 
-    Public Function compareVariables(a As String, op As String, b As String) As Boolean
+    Private Function compareVariables(a As String, op As String, b As String) As Boolean
         Dim conditions As New Dictionary(Of String, varComparisons) From {{"=", varComparisons.EqualsTo}, {"<>", varComparisons.NotEqualsTo}, {">", varComparisons.HigherThan},
             {">=", varComparisons.HigherThanOrEqualsTo}, {"<", varComparisons.LowerThan}, {"<=", varComparisons.LowerThanOrEqualsTo}}
         If Not conditions.ContainsKey(op) Then Return False

@@ -55,7 +55,7 @@ Public Class ServerTests
         PumpUntil(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
                         got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5"))
         Assert.Equal(5, server.variables("x"))
-        Assert.Equal("Door 5", server.AlertServerOnlyText)
+        Assert.Equal("Door 5", server.lblAlertServerOnly.Text)
         Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5")
         Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""" And c.transferSequence > 0)
         Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
