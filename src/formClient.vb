@@ -135,7 +135,7 @@ Public Class formClient
     ''' Splits a command's value on ";" outside quotes, trims each argument and drops the quotes.
     ''' SetMessage keeps its quotes through ersCommand, so a message may hold a ";".
     ''' </summary>
-    Public Shared Function splitArguments(value As String) As List(Of String)
+    Private Shared Function splitArguments(value As String) As List(Of String)
         Dim result As New List(Of String)
         Dim part As String = ""
         Dim inQuotes As Boolean = False
@@ -166,7 +166,7 @@ Public Class formClient
     ''' Left, top, width and height (a(0) to a(3)) within area: pixels, % of the area, or for left
     ''' and top C with an offset, which centres the box and then moves it ("C-100", "C+100", "C").
     ''' </summary>
-    Public Shared Function layoutRect(a As List(Of String), area As Size) As Rectangle
+    Friend Shared Function layoutRect(a As List(Of String), area As Size) As Rectangle
         Dim w As Integer = measure(arg(a, 2), area.Width, 0)
         Dim h As Integer = measure(arg(a, 3), area.Height, 0)
         Return New Rectangle(measure(arg(a, 0), area.Width, w), measure(arg(a, 1), area.Height, h), w, h)
@@ -265,22 +265,25 @@ Public Class formClient
         l.TextAlign = getAlignment(arg(a, 4, "TopCenter"))
     End Sub
 
-    Private Function withVariables(s As String) As String
-        For Each kv As KeyValuePair(Of String, String) In clientVariables
-            s = s.Replace(constants.varStart & kv.Key & constants.varStop, kv.Value)
+    ''' <summary>
+    ''' [name] in a text is the variable's value: on the players' screen and in the server's own texts.
+    ''' </summary>
+    Friend Shared Function withVariables(s As String, values As IDictionary) As String
+        For Each kv As DictionaryEntry In values
+            s = s.Replace(constants.varStart & CStr(kv.Key) & constants.varStop, utils.getStringFromObject(kv.Value))
         Next
         Return s
     End Function
 
     Private Sub refreshCaptions()
-        lblHeader.Text = withVariables(headerCaption)
-        lblTimeRemaining.Text = withVariables(timeRemainingCaption)
-        lblMessage.Text = withVariables(messageText).Replace("#", vbCrLf)
+        lblHeader.Text = withVariables(headerCaption, clientVariables)
+        lblTimeRemaining.Text = withVariables(timeRemainingCaption, clientVariables)
+        lblMessage.Text = withVariables(messageText, clientVariables).Replace("#", vbCrLf)
         For Each l As Label In {lblHeader, lblSubtimer, lblTimeRemaining, lblMessage}
             l.Visible = l.Text <> ""
         Next
         For Each b As clientButton In buttons
-            If b.lb IsNot Nothing Then b.lb.Text = withVariables(b.caption)
+            If b.lb IsNot Nothing Then b.lb.Text = withVariables(b.caption, clientVariables)
         Next
     End Sub
 

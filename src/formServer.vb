@@ -5,7 +5,6 @@ Imports System.Collections.Concurrent
 ''' The game master's screen: runs the room of the slot and its scripts.
 ''' </summary>
 Public Class formServer
-    Inherits Form
 
     Private isDebug As Boolean
 
@@ -34,26 +33,11 @@ Public Class formServer
     Private received As New ConcurrentQueue(Of ersCommand)
     Private api As SimpleWebService
 
-    ' The window
-    Private WithEvents secondTimer As New Timer With {.Interval = 1000}
-    Private WithEvents receiveTimer As New Timer With {.Interval = 100}
-    Private WithEvents demoTimer As New Timer With {.Interval = 60000}
-    Private pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
-    Private pnlClues As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
-    Private pnlMessage As New Panel With {.Dock = DockStyle.Bottom, .Height = 30}
-    Private WithEvents txtMessage As New TextBox With {.Dock = DockStyle.Fill}
-    Private WithEvents btnSend As New Button With {.Text = "Send", .Dock = DockStyle.Right}
-    Private lblTimer As New Label With {.Dock = DockStyle.Top, .Height = 60, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font(constants.defaultFont, 32, FontStyle.Bold)}
-    Private lblClients As New Label With {.AutoSize = True, .Padding = New Padding(8)}
-    Private WithEvents lblAlertServerOnly As New Label With {.Visible = False, .BackColor = Color.Red, .ForeColor = Color.White, .TextAlign = ContentAlignment.MiddleCenter,
-        .Font = New Font(constants.defaultFont, 18, FontStyle.Bold), .Bounds = New Rectangle(130, 220, 500, 120)}
-
     Public Sub New(debug As Boolean)
+        InitializeComponent()
         isDebug = debug
         Dim slot As Integer = startupParametersSingleton.Current.Slot
         isDemo = Not (slot > 0 And slot <= activation.activationCount)
-        Text = "Brisazo server"
-        ClientSize = New Size(760, 560)
         For Each b As KeyValuePair(Of String, EventHandler) In New Dictionary(Of String, EventHandler) From {
                 {"Reset", Sub() resetRoom()}, {"Intro", Sub() introRoom()}, {"Start", Sub() startRoomGame()},
                 {"Pause", Sub() gmTimer(ersMessageTypes.umtToggleTimer, "")}, {"+1 min", Sub() gmTimer(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1")},
@@ -64,9 +48,6 @@ Public Class formServer
             pnlButtons.Controls.Add(btn)
         Next
         pnlButtons.Controls.Add(lblClients)
-        pnlMessage.Controls.AddRange(New Control() {txtMessage, btnSend})
-        Controls.AddRange(New Control() {lblAlertServerOnly, pnlClues, pnlMessage, lblTimer, pnlButtons})
-        lblAlertServerOnly.BringToFront()
     End Sub
 
 #Region "Start"
@@ -528,28 +509,12 @@ Public Class formServer
         lblAlertServerOnly.Text = ""
     End Sub
 
-    ''' <summary>
-    ''' The alert shown to the game master, "" once clicked away.
-    ''' </summary>
-    Public ReadOnly Property AlertServerOnlyText As String
-        Get
-            Return lblAlertServerOnly.Text
-        End Get
-    End Property
-
     Private Sub playAlert(file As String, isServerAlert As Boolean)
         ' The server alert sounds even when muted; other alerts sound here unless muted or
         ' the client plays them on this same computer.
         If file = "" Or (Not isServerAlert And (startupParametersSingleton.Current.Mute Or startupParametersSingleton.Current.Same)) Then Exit Sub
         mediaUtils.PlayBackgroundSoundFileOnce(FileUtils.GetRoomResource(file, Nothing), False)
     End Sub
-
-    Private Function getPosition(v As String, total As Integer) As Integer
-        v = v.Trim.ToUpper
-        If v.StartsWith("C") Then Return total \ 2 + CInt(Val(v.Substring(1)))
-        If v.EndsWith("%") Then Return CInt(total * Val(v.TrimEnd("%"c)) / 100)
-        Return CInt(Val(v))
-    End Function
 #End Region
 
 #Region "The script runner"
@@ -605,16 +570,6 @@ Public Class formServer
         Return name
     End Function
 
-    ''' <summary>
-    ''' [name] in a server-side text is the variable's value.
-    ''' </summary>
-    Private Function replaceVariables(s As String) As String
-        For Each v As KeyValuePair(Of String, Object) In variables
-            s = s.Replace(constants.varStart & v.Key & constants.varStop, utils.getStringFromObject(v.Value))
-        Next
-        Return s
-    End Function
-
     Private Sub sendVariables()
         send(ersMessageTypes.umtUpdateClientVariables, String.Join(constants.varLineSeparator, variables.Select(Function(v) v.Key & constants.varSeparator & utils.getStringFromObject(v.Value))))
     End Sub
@@ -635,8 +590,7 @@ Public Class formServer
                 Dim rt As roomTranslation = localRoomSingleton.Current.RoomTranslations.FirstOrDefault(Function(x) x.originalString = first AndAlso x.roomLang.lang.ISO = selectedLanguage.lang.ISO)
                 If rt IsNot Nothing Then p(0) = If(c.MessageType = ersMessageTypes.umtSetMessage, """" & rt.translatedString & """", rt.translatedString)
             Case ersMessageTypes.umtPlayAudioFile, ersMessageTypes.umtPlayVideoFile, ersMessageTypes.umtSetImage, ersMessageTypes.umtSetScreenBackgroundImage
-                Dim ml As String = $"{Path.GetFileNameWithoutExtension(first)}_{selectedLanguage.lang.ISO}{Path.GetExtension(first)}"
-                If File.Exists(localRoomSingleton.Current.CurrentRoomPathML & ml) Then p(0) = "MultiLanguageResources\" & ml
+                p(0) = FileUtils.GetRoomResource(first, selectedLanguage).Substring(localRoomSingleton.Current.CurrentRoomPath.Length)
         End Select
         Return String.Join(constants.varSeparator, p)
     End Function
@@ -679,12 +633,12 @@ Public Class formServer
             Case ersMessageTypes.umtLoseRoom
                 loseRoom(True)
             Case ersMessageTypes.umtAlertServerOnly
-                lblAlertServerOnly.Text = replaceVariables(c.Value)
+                lblAlertServerOnly.Text = formClient.withVariables(c.Value, variables)
                 lblAlertServerOnly.Visible = True
                 lblAlertServerOnly.BringToFront()
                 playAlert(If(serverAlertFile <> "", serverAlertFile, alertFile), True)
             Case ersMessageTypes.umtSetAlertServerOnlyLocationSize
-                lblAlertServerOnly.Bounds = New Rectangle(getPosition(arg(0), ClientSize.Width), getPosition(arg(1), ClientSize.Height), getPosition(arg(2), ClientSize.Width), getPosition(arg(3), ClientSize.Height))
+                lblAlertServerOnly.Bounds = formClient.layoutRect(p.ToList, ClientSize)
                 If arg(4) <> "" Then lblAlertServerOnly.TextAlign = utils.getAlignment(arg(4))
             Case ersMessageTypes.umtSetServerAlertFile
                 serverAlertFile = c.Value
@@ -695,11 +649,11 @@ Public Class formServer
                 playAlert(alertFile, False)
                 send(c.MessageType, c.Value)
             Case ersMessageTypes.umtShellOnServer
-                FileUtils.Shell(replaceVariables(c.Value))
+                FileUtils.Shell(formClient.withVariables(c.Value, variables))
             Case ersMessageTypes.umtSendSMTPEmailOnServer
-                utils.sendEmail(replaceVariables(arg(0)), replaceVariables(arg(1)), replaceVariables(arg(2)), If(arg(3) = "", "", FileUtils.GetRoomResource(arg(3), Nothing)))
+                utils.sendEmail(formClient.withVariables(arg(0), variables), formClient.withVariables(arg(1), variables), formClient.withVariables(arg(2), variables), If(arg(3) = "", "", FileUtils.GetRoomResource(arg(3), Nothing)))
             Case ersMessageTypes.umtAPICall
-                APICallUtils.APICall(replaceVariables(c.Value))
+                APICallUtils.APICall(formClient.withVariables(c.Value, variables))
             Case ersMessageTypes.umtPrintDocumentOnServer
                 FileUtils.PrintDocument(FileUtils.GetRoomResource(c.Value, Nothing))
             Case ersMessageTypes.umtBroadcastSimpleCommand
@@ -728,7 +682,7 @@ Public Class formServer
         End Select
     End Sub
 
-    Public Function compareVariables(a As String, op As String, b As String) As Boolean
+    Private Function compareVariables(a As String, op As String, b As String) As Boolean
         Dim conditions As New Dictionary(Of String, varComparisons) From {{"=", varComparisons.EqualsTo}, {"<>", varComparisons.NotEqualsTo}, {">", varComparisons.HigherThan},
             {">=", varComparisons.HigherThanOrEqualsTo}, {"<", varComparisons.LowerThan}, {"<=", varComparisons.LowerThanOrEqualsTo}}
         If Not conditions.ContainsKey(op) Then Return False
