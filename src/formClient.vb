@@ -115,7 +115,8 @@ Public Class formClient
         buttonFont = makeFont(tp.buttonLabel, tp.roomFont)
         refreshCaptions()
 
-        remainingSeconds = tp.RemainingMinutes * 60
+        initialSeconds = tp.RemainingMinutes * 60
+        remainingSeconds = initialSeconds
         timerFormat = tp.TimerFormat
         showTimer()
         ci.connect()
@@ -341,7 +342,6 @@ Public Class formClient
             Case ersMessageTypes.umtInitialRemainingTimeMinutes
                 initialSeconds = CInt(Val(v) * 60)
                 remainingSeconds = initialSeconds
-                timerRunning = False
                 loopTimer = False
             Case ersMessageTypes.umtStartTimer
                 timerRunning = True

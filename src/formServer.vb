@@ -195,10 +195,12 @@ Public Class formServer
     End Sub
 
     ''' <summary>
-    ''' A client that joins before the game starts gets the waiting screen.
+    ''' A client that joins before the game starts gets the waiting screen; every client that joins
+    ''' gets the game's timer and variables.
     ''' </summary>
     Private Sub clientConnected(sender As Object, e As BaseMessageEventArgs)
         If Not roomActive And SecondsElapsed = 0 Then received.Enqueue(New ersCommand(CStr(startupParametersSingleton.Current.Slot), ersMessageTypes.umtRunScript, constants.resetScript, localRoomSingleton.Current.GUID))
+        received.Enqueue(New ersCommand(CStr(startupParametersSingleton.Current.Slot), ersMessageTypes.umtUpdateClientVariables, "", localRoomSingleton.Current.GUID))
     End Sub
 
     Private Sub apiRunAction(roomID As String, actionGUID As String)
@@ -238,8 +240,16 @@ Public Class formServer
                 Case ersMessageTypes.umtRunScript
                     runScript(c.Value)
                 Case ersMessageTypes.umtStartTimer
-                    ' a client's intro media finished (PlayVideoFileAndStartTimer)
-                    If Not roomActive Then startTimer()
+                    ' a client's intro media finished (PlayVideoFileAndStartTimer): the game starts as with Start
+                    startRoomGame()
+                Case ersMessageTypes.umtUpdateClientVariables
+                    ' a client joined (clientConnected): it takes the game's timer and variables
+                    send(ersMessageTypes.umtTimerFormat, TimeFormat)
+                    send(ersMessageTypes.umtInitialRemainingTimeMinutes, CStr(InitialSeconds \ 60))
+                    send(ersMessageTypes.umtDecreaseRemainingTimeSeconds, CStr(SecondsElapsed))
+                    If LoopTimer Then send(ersMessageTypes.umtLoopTimer)
+                    send(If(roomActive And Not roomPaused, ersMessageTypes.umtStartTimer, ersMessageTypes.umtPauseTimer))
+                    sendVariables()
                 Case ersMessageTypes.umtAskServerIP
                     send(ersMessageTypes.umtReturnServerIP, utils.getStringFromObject(networkUtils.getLocalIP))
                 Case ersMessageTypes.umtAskServerApplicationVersion
@@ -268,6 +278,8 @@ Public Class formServer
         lblAlertServerOnly_Click(Nothing, Nothing)
         roomSessionSnapshot.deleteSnapshotFile()
         activeKpiRecord = kpiSingleton.newRoomSession()
+        ' The players' timer stops with the game's.
+        send(ersMessageTypes.umtPauseTimer)
         runScript(constants.resetScript)
         refreshClues()
         updateTimerLabel()
@@ -347,7 +359,7 @@ Public Class formServer
     Private Sub applyTimer(t As ersMessageTypes, value As String)
         Dim n As Integer = CInt(Val(value))
         Select Case t
-            Case ersMessageTypes.umtInitialRemainingTimeMinutes : InitialSeconds = n * 60 : SecondsElapsed = 0
+            Case ersMessageTypes.umtInitialRemainingTimeMinutes : InitialSeconds = n * 60 : SecondsElapsed = 0 : LoopTimer = False
             Case ersMessageTypes.umtLoopTimer : LoopTimer = True
             Case ersMessageTypes.umtTimerFormat : TimeFormat = value
             Case ersMessageTypes.umtStartTimer : startTimer()

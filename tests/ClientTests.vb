@@ -140,6 +140,21 @@ Public Class ClientTests
     End Sub
 
     <Fact>
+    Public Sub ClockFollowsTheServer()
+        withClient(Sub()
+            Dim roomTime As Integer = localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60
+            send(ersMessageTypes.umtTimerFormat, "HHMMSS")
+            send(ersMessageTypes.umtLoopTimer, "")
+            send(ersMessageTypes.umtJumpToTimer, "0.05")
+            send(ersMessageTypes.umtStartTimer, "")
+            ' three seconds, then round again from the room's time
+            Assert.True(PumpUntil(Function() shown("lblTimer").Text = formatUtils.GetTime(roomTime - 1, "HHMMSS"), 8))
+            send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
+            Assert.True(PumpUntil(Function() shown("lblTimer").Text = "00:09:59"))
+        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TypedKeycodeRunsItsScriptOrTheNotFoundOne()
         withClient(Sub()
             send(ersMessageTypes.umtAddKeyCode, "4711; door-script")

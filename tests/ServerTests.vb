@@ -61,6 +61,44 @@ Public Class ServerTests
         Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
     End Sub
 
+    ''' <summary>
+    ''' The end of a client's intro starts the game as Start does; a client that joins later gets the
+    ''' game's timer and variables; a reset stops the players' clock.
+    ''' </summary>
+    <Fact>
+    Public Sub IntroEndStartsTheGameAndClientsFollowItsTimer()
+        Dim room As localRoomObject = newRoom(26)
+        Dim server As formServer = newServer(room)
+        File.AppendAllLines(FileUtils.GetRoomResource(constants.startScript, Nothing), {"SetVariable(started;1)", "LoopTimer"})
+        server.startRoom()
+        Dim got As New ConcurrentQueue(Of ersCommand)
+        Dim sent = Function(t As ersMessageTypes, v As String) got.Any(Function(c) c.MessageType = t And c.Value = v)
+        Dim connect = Function()
+                          Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
+                          AddHandler client.OnReceive, Sub(s, e) got.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
+                          Assert.True(client.tryConnect(True).isConnected)
+                          Return client
+                      End Function
+
+        connect().sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
+        Assert.True(PumpUntil(Function() server.roomActive))
+        Assert.Equal(1, server.variables("started"))
+        For i As Integer = 1 To 5
+            server.secondTick()
+        Next
+        got = New ConcurrentQueue(Of ersCommand)
+        connect()
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtDecreaseRemainingTimeSeconds, "5") And sent(ersMessageTypes.umtStartTimer, "") And
+                                  sent(ersMessageTypes.umtLoopTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "started;1")))
+        Assert.True(sent(ersMessageTypes.umtInitialRemainingTimeMinutes, "1"))
+
+        server.runCommand(New ersCommand("26", "InitialRemainingTimeMinutes(2)", room.GUID), "")
+        Assert.False(server.LoopTimer)
+        got = New ConcurrentQueue(Of ersCommand)
+        server.resetRoom()
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "")))
+    End Sub
+
     <Fact>
     Public Sub CountdownReachingZeroLosesTheGame()
         Dim room As localRoomObject = newRoom(12)
