@@ -508,7 +508,8 @@ Public Class formClient
                 keyCodeNotFoundScript = ""
 
             Case ersMessageTypes.umtUpdateClientVariables
-                ' name;value$name;value
+                ' name;value$name;value, all of the server's variables
+                clientVariables.Clear()
                 For Each pair As String In c.Value.Split(constants.varLineSeparator)
                     Dim nv() As String = pair.Split(constants.varSeparator)
                     If nv.Length = 2 Then clientVariables(nv(0).Trim) = nv(1).Trim

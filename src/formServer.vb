@@ -271,6 +271,7 @@ Public Class formServer
         TimeFormat = localRoomSingleton.Current.RoomTemplate.TimerFormat
         LoopTimer = False
         variables.Clear()
+        sendVariables()
         processedRoomHintsTimedGUID.Clear()
         ClueStrikeThroughGUIDs.Clear()
         selectedLanguage = Nothing
@@ -750,7 +751,7 @@ Public Class formServer
 
     Private Function testCondition(tc As TriggerCondition, value As String) As Boolean
         Try
-            Return TriggerCondition.testVariable(tc, value)
+            Return If(IsNumeric(tc.myValue), TriggerCondition.testVariable(tc, value), TriggerCondition.testStringValue(tc, value))
         Catch
             Return False
         End Try

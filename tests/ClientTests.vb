@@ -140,7 +140,7 @@ Public Class ClientTests
     End Sub
 
     <Fact>
-    Public Sub ClockFollowsTheServer()
+    Public Sub ClockAndVariablesFollowTheServer()
         withClient(Sub()
             Dim roomTime As Integer = localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60
             send(ersMessageTypes.umtTimerFormat, "HHMMSS")
@@ -151,6 +151,12 @@ Public Class ClientTests
             Assert.True(PumpUntil(Function() shown("lblTimer").Text = formatUtils.GetTime(roomTime - 1, "HHMMSS"), 8))
             send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
             Assert.True(PumpUntil(Function() shown("lblTimer").Text = "00:09:59"))
+
+            send(ersMessageTypes.umtSetHeaderCaption, "[a][b]")
+            send(ersMessageTypes.umtUpdateClientVariables, "a;1")
+            Assert.True(PumpUntil(Function() shown("lblHeader").Text = "1[b]"))
+            send(ersMessageTypes.umtUpdateClientVariables, "b;2")
+            Assert.True(PumpUntil(Function() shown("lblHeader").Text = "[a]2"))
         End Sub)
     End Sub
 

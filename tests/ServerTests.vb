@@ -63,7 +63,7 @@ Public Class ServerTests
 
     ''' <summary>
     ''' The end of a client's intro starts the game as Start does; a client that joins later gets the
-    ''' game's timer and variables; a reset stops the players' clock.
+    ''' game's timer and variables; a reset stops the players' clock and empties their variables.
     ''' </summary>
     <Fact>
     Public Sub IntroEndStartsTheGameAndClientsFollowItsTimer()
@@ -96,7 +96,7 @@ Public Class ServerTests
         Assert.False(server.LoopTimer)
         got = New ConcurrentQueue(Of ersCommand)
         server.resetRoom()
-        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "")))
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "")))
     End Sub
 
     <Fact>
@@ -331,6 +331,7 @@ Public Class ServerTests
         Assert.True(server.compareVariables("!", "=", "0"))
         Assert.True(server.compareVariables("?", "<=", "1"))
         Assert.False(server.compareVariables("n", "=", "word"))
+        Assert.True(server.compareVariables("n", "<>", "word"))
     End Sub
 
     <Fact>
