@@ -31,6 +31,7 @@ Public Class formClient
     Private design As Size
     Private lblHeader, lblTimer, lblSubtimer, lblMessage, lblTimeRemaining As Label
     Private pbImage As New PictureBox With {.Name = "pbImage", .SizeMode = PictureBoxSizeMode.Zoom, .BackColor = Color.Transparent, .Visible = False}
+    Private imageRect As Rectangle
     Private pnlVideo As New Panel With {.Name = "pnlVideo", .BackColor = Color.Black, .Visible = False}
     Private videoPlayer As mediaPlayer
     Private fonts As New Dictionary(Of Label, labelFont)
@@ -109,7 +110,8 @@ Public Class formClient
         lblTimeRemaining = addLabel(Me, "lblTimeRemaining", New localRoomLayoutLabelObject, tp.roomFont)
         Controls.Add(pbImage)
         Controls.Add(pnlVideo)
-        place(pbImage, percentRect(tp.imageLabel))
+        imageRect = percentRect(tp.imageLabel)
+        place(pbImage, imageRect)
         place(pnlVideo, percentRect(tp.videoLabel))
         lblMessage = addLabel(Me, "lblMessage", tp.messageLabel, tp.roomFont)
         buttonFont = makeFont(tp.buttonLabel, tp.roomFont)
@@ -249,6 +251,12 @@ Public Class formClient
         For Each l As Label In fonts.Keys
             applyFont(l)
         Next
+        For Each b As clientButton In buttons.Where(Function(x) x.lb IsNot Nothing)
+            b.defaultForeColor = buttonFont.myForeColor
+            b.lb.ForeColor = b.defaultForeColor
+            b.lb.BackColor = buttonFont.myBackColor
+            b.lb.Font = If(keepAspectRatio, rs.updateOriginalFontSize(b.lb, buttonFont.myFont), buttonFont.myFont)
+        Next
     End Sub
 
     Private Sub setLabelFont(l As Label, a As List(Of String))
@@ -312,7 +320,7 @@ Public Class formClient
         Dim v As String = a(0)
         Select Case c.MessageType
             Case ersMessageTypes.umtAlert
-                PlayBackgroundSoundFileOnce(GetRoomResource(alertFile, Nothing) & ";" & alertVolume, startupParametersSingleton.Current.Mute)
+                PlayBackgroundSoundFileOnce(GetRoomResource(alertFile, Nothing) & ";" & alertVolume, startupParametersSingleton.Current.Mute, 0)
                 For Each l As Label In fonts.Keys
                     l.ForeColor = Color.Red
                 Next
@@ -371,7 +379,7 @@ Public Class formClient
                 timerFormat = v
 
             Case ersMessageTypes.umtSetImage
-                If isTrue(arg(a, 1)) Then place(pbImage, New Rectangle(Point.Empty, design))
+                place(pbImage, If(isTrue(arg(a, 1)), New Rectangle(Point.Empty, design), imageRect))
                 peviewImage(pbImage, GetRoomResource(v, Nothing))
                 pbImage.Visible = pbImage.Image IsNot Nothing
             Case ersMessageTypes.umtFlickerImage
@@ -381,7 +389,8 @@ Public Class formClient
                 pbImage.Image = Nothing
                 pbImage.Visible = False
             Case ersMessageTypes.umtSetImageLocationSize
-                place(pbImage, layoutRect(a, design))
+                imageRect = layoutRect(a, design)
+                place(pbImage, imageRect)
 
             Case ersMessageTypes.umtPlayAudioFile
                 Dim sound As String = GetRoomResource(v, Nothing) & ";" & arg(a, 1, "100")

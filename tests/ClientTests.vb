@@ -116,12 +116,27 @@ Public Class ClientTests
             Assert.InRange(message.Left, client.ClientSize.Width \ 4 - 1, client.ClientSize.Width \ 4 + 1)
             Assert.InRange(message.Width, client.ClientSize.Width \ 2 - 1, client.ClientSize.Width \ 2 + 1)
 
+            Using pic As New Bitmap(4, 4), f As FileStream = File.Create(localRoomSingleton.Current.CurrentRoomPath & "pic.png")
+                pic.Save(f, Imaging.ImageFormat.Png)
+            End Using
+            Dim image As Control = shown("pbImage")
+            send(ersMessageTypes.umtSetImage, "pic.png; True")
+            Assert.True(PumpUntil(Function() image.Visible AndAlso image.Width >= client.ClientSize.Width))
+            send(ersMessageTypes.umtSetImage, "pic.png; False")
+            Assert.True(PumpUntil(Function() image.Width < client.ClientSize.Width \ 2))
+
             File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "bell.mp3", "")
+            send(ersMessageTypes.umtPlayAudioFile, "bell.mp3; 100; True; 1")
             send(ersMessageTypes.umtSetAlertFile, "bell.mp3; 80")
+            Dim sounds As Integer = mediaUtils.SingleSoundsPlaying.Count
             send(ersMessageTypes.umtAlert, "")
             Assert.True(PumpUntil(Function() shown("lblHeader").ForeColor.ToArgb = Color.Red.ToArgb))
-            Assert.True(mediaPlayers.GetMediaPlayer(1).mediaIsPlaying)
+            Assert.Equal(sounds + 1, mediaUtils.SingleSoundsPlaying.Count)
             Assert.True(PumpUntil(Function() shown("lblHeader").ForeColor.ToArgb = Color.White.ToArgb))
+            ' The alert (two seconds in the stand-in) has not taken the looped music's channel.
+            PumpUntil(Function() False, 1.5)
+            Assert.True(mediaPlayers.GetMediaPlayer(1).mediaIsPlaying)
+            mediaUtils.StopAllSounds()
         End Sub)
     End Sub
 
@@ -136,6 +151,8 @@ Public Class ClientTests
                                 End Function))
             fire(button, "OnClick", EventArgs.Empty)
             Assert.True(PumpUntil(Function() ran("press-script")))
+            send(ersMessageTypes.umtSetFontColor, "Yellow")
+            Assert.True(PumpUntil(Function() button.ForeColor.ToArgb = Color.Yellow.ToArgb))
         End Sub)
     End Sub
 
