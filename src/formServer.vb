@@ -26,7 +26,7 @@ Public Class formServer
     Private languageChosen As Boolean = False
     Private demoMinutesRemaining As Integer = 15
     Private alertFile As String = ""
-    Private serverAlertFile As String = ""
+    Private serverAlertFile As String = constants.alertServerFileName
     Private scriptDepth As Integer = 0
     Private inTimerChange As Boolean = False
     Private lastScheduleCheck As Date = Now
@@ -490,7 +490,7 @@ Public Class formServer
         pnlClues.Controls.Clear()
         Dim category As String = Nothing
         For Each rh As roomHint In clueList()
-            If rh.Category <> category Then
+            If pnlClues.Controls.Count = 0 OrElse rh.Category <> category Then
                 category = rh.Category
                 pnlClues.Controls.Add(New Label With {.Text = If(category = "", constants.categoryClues, category), .AutoSize = True, .Font = New Font(Font, FontStyle.Bold),
                                       .Image = reslib.getClueCategoryImages(If(rh.CategoryImage, "")), .ImageAlign = ContentAlignment.MiddleLeft, .Padding = New Padding(20, 4, 0, 4)})
@@ -695,7 +695,7 @@ Public Class formServer
                 lblAlertServerOnly.Text = replaceVariables(c.Value)
                 lblAlertServerOnly.Visible = True
                 lblAlertServerOnly.BringToFront()
-                playAlert(If(serverAlertFile <> "", serverAlertFile, alertFile), True)
+                playAlert(If(File.Exists(FileUtils.GetRoomResource(serverAlertFile.Split(constants.varSeparator)(0), Nothing)), serverAlertFile, alertFile), True)
             Case ersMessageTypes.umtSetAlertServerOnlyLocationSize
                 lblAlertServerOnly.Bounds = New Rectangle(getPosition(arg(0), ClientSize.Width), getPosition(arg(1), ClientSize.Height), getPosition(arg(2), ClientSize.Width), getPosition(arg(3), ClientSize.Height))
                 If arg(4) <> "" Then lblAlertServerOnly.TextAlign = utils.getAlignment(arg(4))
