@@ -103,7 +103,7 @@ Public Class formServer
             api.Start($"http://localhost:{room.APIPort}/", $"http://{lan}:{room.APIPort}/")
         End If
 
-        If room.EnableExternalController Then
+        If room.EnabledExternalControllers.Count > 0 Then
             AddHandler UdpExternalConnector.Current.OnReceive, AddressOf externalReceived
             externalTCPConnectorFactory.InitializeConnections()
             externalSerialConnectorFactory.InitializeConnections()
@@ -758,7 +758,7 @@ Public Class formServer
     End Function
 
     Private Sub broadcastExternal(value As String)
-        If Not localRoomSingleton.Current.EnableExternalController Then Exit Sub
+        If localRoomSingleton.Current.EnabledExternalControllers.Count = 0 Then Exit Sub
         Dim id As Integer = 0
         If value.Contains(constants.varSeparator) AndAlso IsNumeric(value.Split(constants.varSeparator)(0)) Then
             id = CInt(value.Split(constants.varSeparator)(0))

@@ -259,12 +259,15 @@ Public Class ServerTests
         Dim rh As roomHint = action(room, "Remote", "IncreaseVariable(remote;1)")
         room.EnableAPI = True
         room.APIPort = CStr(FreePort())
-        room.EnableExternalController = True
         room.ExternalControllerPort = FreePort()
         Dim controllerPort As Integer = FreePort()
         room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.TCPServer, .ExternalControllerConnectionPort = controllerPort})
+        Dim device As New TcpListener(IPAddress.Loopback, 0)
+        device.Start()
+        room.ExternalControllers.Add(New externalController With {.ID = 2, .ExternalControllerConnectionType = ExternalControllerConnectionType.TCPClient, .ServerIP = "127.0.0.1", .ExternalControllerConnectionPort = CType(device.LocalEndpoint, IPEndPoint).Port})
         Dim server As formServer = newServer(room)
         server.startRoom()
+        Dim deviceLink As Task(Of TcpClient) = device.AcceptTcpClientAsync()
 
         Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
         For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
@@ -279,6 +282,13 @@ Public Class ServerTests
         Assert.True(controller.sendExternalControllerCommand(rh.rhGUID))
         PumpUntil(Function() CInt(server.variables("remote")) = 2)
         Assert.Equal(2, server.variables("remote"))
+
+        server.runCommand(New ersCommand("21", "BroadcastExternalControllerCommand(2; open)", room.GUID), "")
+        Dim buffer(99) As Byte
+        Assert.True(deviceLink.Wait(5000))
+        deviceLink.Result.ReceiveTimeout = 5000
+        Assert.StartsWith("open", Text.Encoding.Unicode.GetString(buffer, 0, deviceLink.Result.GetStream().Read(buffer, 0, 100)))
+        device.Stop()
     End Sub
 
     <Fact>
