@@ -25,7 +25,7 @@ Public Class formServer
     Private languageChosen As Boolean = False
     Private demoMinutesRemaining As Integer = 15
     Private alertFile As String = ""
-    Private serverAlertFile As String = ""
+    Private serverAlertFile As String = constants.alertServerFileName
     Private scriptDepth As Integer = 0
     Private inTimerChange As Boolean = False
     Private lastScheduleCheck As Date = Now
@@ -84,7 +84,7 @@ Public Class formServer
             api.Start($"http://localhost:{room.APIPort}/", $"http://{lan}:{room.APIPort}/")
         End If
 
-        If room.EnableExternalController Then
+        If room.EnabledExternalControllers.Count > 0 Then
             AddHandler UdpExternalConnector.Current.OnReceive, AddressOf externalReceived
             externalTCPConnectorFactory.InitializeConnections()
             externalSerialConnectorFactory.InitializeConnections()
@@ -176,10 +176,12 @@ Public Class formServer
     End Sub
 
     ''' <summary>
-    ''' A client that joins before the game starts gets the waiting screen.
+    ''' A client that joins before the game starts gets the waiting screen; every client that joins
+    ''' gets the game's timer and variables.
     ''' </summary>
     Private Sub clientConnected(sender As Object, e As BaseMessageEventArgs)
         If Not roomActive And SecondsElapsed = 0 Then received.Enqueue(New ersCommand(CStr(startupParametersSingleton.Current.Slot), ersMessageTypes.umtRunScript, constants.resetScript, localRoomSingleton.Current.GUID))
+        received.Enqueue(New ersCommand(CStr(startupParametersSingleton.Current.Slot), ersMessageTypes.umtUpdateClientVariables, "", localRoomSingleton.Current.GUID))
     End Sub
 
     Private Sub apiRunAction(roomID As String, actionGUID As String)
@@ -219,8 +221,16 @@ Public Class formServer
                 Case ersMessageTypes.umtRunScript
                     runScript(c.Value)
                 Case ersMessageTypes.umtStartTimer
-                    ' a client's intro media finished (PlayVideoFileAndStartTimer)
-                    If Not roomActive Then startTimer()
+                    ' a client's intro media finished (PlayVideoFileAndStartTimer): the game starts as with Start
+                    startRoomGame()
+                Case ersMessageTypes.umtUpdateClientVariables
+                    ' a client joined (clientConnected): it takes the game's timer and variables
+                    send(ersMessageTypes.umtTimerFormat, TimeFormat)
+                    send(ersMessageTypes.umtInitialRemainingTimeMinutes, CStr(InitialSeconds \ 60))
+                    send(ersMessageTypes.umtDecreaseRemainingTimeSeconds, CStr(SecondsElapsed))
+                    If LoopTimer Then send(ersMessageTypes.umtLoopTimer)
+                    send(If(roomActive And Not roomPaused, ersMessageTypes.umtStartTimer, ersMessageTypes.umtPauseTimer))
+                    sendVariables()
                 Case ersMessageTypes.umtAskServerIP
                     send(ersMessageTypes.umtReturnServerIP, utils.getStringFromObject(networkUtils.getLocalIP))
                 Case ersMessageTypes.umtAskServerApplicationVersion
@@ -242,6 +252,7 @@ Public Class formServer
         TimeFormat = localRoomSingleton.Current.RoomTemplate.TimerFormat
         LoopTimer = False
         variables.Clear()
+        sendVariables()
         processedRoomHintsTimedGUID.Clear()
         ClueStrikeThroughGUIDs.Clear()
         selectedLanguage = Nothing
@@ -249,6 +260,8 @@ Public Class formServer
         lblAlertServerOnly_Click(Nothing, Nothing)
         roomSessionSnapshot.deleteSnapshotFile()
         activeKpiRecord = kpiSingleton.newRoomSession()
+        ' The players' timer stops with the game's.
+        send(ersMessageTypes.umtPauseTimer)
         runScript(constants.resetScript)
         refreshClues()
         updateTimerLabel()
@@ -328,7 +341,7 @@ Public Class formServer
     Private Sub applyTimer(t As ersMessageTypes, value As String)
         Dim n As Integer = CInt(Val(value))
         Select Case t
-            Case ersMessageTypes.umtInitialRemainingTimeMinutes : InitialSeconds = n * 60 : SecondsElapsed = 0
+            Case ersMessageTypes.umtInitialRemainingTimeMinutes : InitialSeconds = n * 60 : SecondsElapsed = 0 : LoopTimer = False
             Case ersMessageTypes.umtLoopTimer : LoopTimer = True
             Case ersMessageTypes.umtTimerFormat : TimeFormat = value
             Case ersMessageTypes.umtStartTimer : startTimer()
@@ -458,7 +471,7 @@ Public Class formServer
         pnlClues.Controls.Clear()
         Dim category As String = Nothing
         For Each rh As roomHint In clueList()
-            If rh.Category <> category Then
+            If pnlClues.Controls.Count = 0 OrElse rh.Category <> category Then
                 category = rh.Category
                 pnlClues.Controls.Add(New Label With {.Text = If(category = "", constants.categoryClues, category), .AutoSize = True, .Font = New Font(Font, FontStyle.Bold),
                                       .Image = reslib.getClueCategoryImages(If(rh.CategoryImage, "")), .ImageAlign = ContentAlignment.MiddleLeft, .Padding = New Padding(20, 4, 0, 4)})
@@ -636,7 +649,7 @@ Public Class formServer
                 lblAlertServerOnly.Text = formClient.withVariables(c.Value, variables)
                 lblAlertServerOnly.Visible = True
                 lblAlertServerOnly.BringToFront()
-                playAlert(If(serverAlertFile <> "", serverAlertFile, alertFile), True)
+                playAlert(If(File.Exists(FileUtils.GetRoomResource(serverAlertFile.Split(constants.varSeparator)(0), Nothing)), serverAlertFile, alertFile), True)
             Case ersMessageTypes.umtSetAlertServerOnlyLocationSize
                 lblAlertServerOnly.Bounds = formClient.layoutRect(p.ToList, ClientSize)
                 If arg(4) <> "" Then lblAlertServerOnly.TextAlign = utils.getAlignment(arg(4))
@@ -692,14 +705,14 @@ Public Class formServer
 
     Private Function testCondition(tc As TriggerCondition, value As String) As Boolean
         Try
-            Return TriggerCondition.testVariable(tc, value)
+            Return If(IsNumeric(tc.myValue) AndAlso IsNumeric(value), TriggerCondition.testVariable(tc, value), TriggerCondition.testStringValue(tc, value))
         Catch
             Return False
         End Try
     End Function
 
     Private Sub broadcastExternal(value As String)
-        If Not localRoomSingleton.Current.EnableExternalController Then Exit Sub
+        If localRoomSingleton.Current.EnabledExternalControllers.Count = 0 Then Exit Sub
         Dim id As Integer = 0
         If value.Contains(constants.varSeparator) AndAlso IsNumeric(value.Split(constants.varSeparator)(0)) Then
             id = CInt(value.Split(constants.varSeparator)(0))

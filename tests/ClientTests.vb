@@ -109,12 +109,27 @@ Public Class ClientTests
             Assert.InRange(message.Left, client.ClientSize.Width \ 4 - 1, client.ClientSize.Width \ 4 + 1)
             Assert.InRange(message.Width, client.ClientSize.Width \ 2 - 1, client.ClientSize.Width \ 2 + 1)
 
+            Using pic As New Bitmap(4, 4), f As FileStream = File.Create(localRoomSingleton.Current.CurrentRoomPath & "pic.png")
+                pic.Save(f, Imaging.ImageFormat.Png)
+            End Using
+            Dim image As Control = Shown("pbImage")
+            Send(ersMessageTypes.umtSetImage, "pic.png; True")
+            Assert.True(PumpUntil(Function() image.Visible AndAlso image.Width >= client.ClientSize.Width))
+            Send(ersMessageTypes.umtSetImage, "pic.png; False")
+            Assert.True(PumpUntil(Function() image.Width < client.ClientSize.Width \ 2))
+
             File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "bell.mp3", "")
+            Send(ersMessageTypes.umtPlayAudioFile, "bell.mp3; 100; True; 1")
             Send(ersMessageTypes.umtSetAlertFile, "bell.mp3; 80")
+            Dim sounds As Integer = mediaUtils.SingleSoundsPlaying.Count
             Send(ersMessageTypes.umtAlert, "")
             Assert.True(PumpUntil(Function() Shown("lblHeader").ForeColor.ToArgb = Color.Red.ToArgb))
-            Assert.True(mediaPlayers.GetMediaPlayer(1).mediaIsPlaying)
+            Assert.Equal(sounds + 1, mediaUtils.SingleSoundsPlaying.Count)
             Assert.True(PumpUntil(Function() Shown("lblHeader").ForeColor.ToArgb = Color.White.ToArgb))
+            ' The alert (two seconds in the stand-in) has not taken the looped music's channel.
+            PumpUntil(Function() False, 1.5)
+            Assert.True(mediaPlayers.GetMediaPlayer(1).mediaIsPlaying)
+            mediaUtils.StopAllSounds()
         End Sub)
     End Sub
 
@@ -129,6 +144,29 @@ Public Class ClientTests
                                 End Function))
             Raise(button, "OnClick")
             Assert.True(PumpUntil(Function() Ran("press-script")))
+            Send(ersMessageTypes.umtSetFontColor, "Yellow")
+            Assert.True(PumpUntil(Function() button.ForeColor.ToArgb = Color.Yellow.ToArgb))
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClockAndVariablesFollowTheServer()
+        WithClient(Sub()
+            Dim roomTime As Integer = localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60
+            Send(ersMessageTypes.umtTimerFormat, "HHMMSS")
+            Send(ersMessageTypes.umtLoopTimer, "")
+            Send(ersMessageTypes.umtJumpToTimer, "0.05")
+            Send(ersMessageTypes.umtStartTimer, "")
+            ' three seconds, then round again from the room's time
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = formatUtils.GetTime(roomTime - 1, "HHMMSS"), 8))
+            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:09:59"))
+
+            Send(ersMessageTypes.umtSetHeaderCaption, "[a][b]")
+            Send(ersMessageTypes.umtUpdateClientVariables, "a;1")
+            Assert.True(PumpUntil(Function() Shown("lblHeader").Text = "1[b]"))
+            Send(ersMessageTypes.umtUpdateClientVariables, "b;2")
+            Assert.True(PumpUntil(Function() Shown("lblHeader").Text = "[a]2"))
         End Sub)
     End Sub
 

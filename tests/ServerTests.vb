@@ -61,6 +61,44 @@ Public Class ServerTests
         Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
     End Sub
 
+    ''' <summary>
+    ''' The end of a client's intro starts the game as Start does; a client that joins later gets the
+    ''' game's timer and variables; a reset stops the players' clock and empties their variables.
+    ''' </summary>
+    <Fact>
+    Public Sub IntroEndStartsTheGameAndClientsFollowItsTimer()
+        Dim room As localRoomObject = NewRoom(26)
+        Dim server As formServer = NewServer(room)
+        File.AppendAllLines(FileUtils.GetRoomResource(constants.startScript, Nothing), {"SetVariable(started;1)", "LoopTimer"})
+        server.startRoom()
+        Dim got As New ConcurrentQueue(Of ersCommand)
+        Dim sent = Function(t As ersMessageTypes, v As String) got.Any(Function(c) c.MessageType = t And c.Value = v)
+        Dim connect = Function()
+                          Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
+                          AddHandler client.OnReceive, Sub(s, e) got.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
+                          Assert.True(client.tryConnect(True).isConnected)
+                          Return client
+                      End Function
+
+        connect().sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
+        Assert.True(PumpUntil(Function() server.roomActive))
+        Assert.Equal(1, server.variables("started"))
+        For i As Integer = 1 To 5
+            server.secondTick()
+        Next
+        got = New ConcurrentQueue(Of ersCommand)
+        connect()
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtDecreaseRemainingTimeSeconds, "5") And sent(ersMessageTypes.umtStartTimer, "") And
+                                  sent(ersMessageTypes.umtLoopTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "started;1")))
+        Assert.True(sent(ersMessageTypes.umtInitialRemainingTimeMinutes, "1"))
+
+        server.runCommand(New ersCommand("26", "InitialRemainingTimeMinutes(2)", room.GUID), "")
+        Assert.False(server.LoopTimer)
+        got = New ConcurrentQueue(Of ersCommand)
+        server.resetRoom()
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "")))
+    End Sub
+
     <Fact>
     Public Sub CountdownReachingZeroLosesTheGame()
         Dim room As localRoomObject = NewRoom(12)
@@ -134,13 +172,16 @@ Public Class ServerTests
         Dim guarded As roomHint = Action(room, "Guarded", "SetVariable(guarded;yes)")
         guarded.TriggerConditions.Add(New TriggerCondition With {.variable = "a", .condition = varComparisons.HigherThan, .myValue = "10"})
         Dim bigger As roomHint = Action(room, "Bigger", "SetVariable(result;bigger)")
+        Dim text As roomHint = Action(room, "Text", "IncreaseVariable(differs;1)")
         Dim main As roomHint = Action(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
-                                      $"CompareVariable(a;>;4;""{bigger.rhGUID}"";"""")", $"RunScript(""{guarded.rhGUID}"")")
+                                      $"CompareVariable(a;>;4;""{bigger.rhGUID}"";"""")", $"RunScript(""{guarded.rhGUID}"")",
+                                      "SetVariable(word;Open)", $"CompareVariable(a;<>;Open;""{text.rhGUID}"";"""")", $"CompareVariable(word;<>;3;""{text.rhGUID}"";"""")")
         Dim server As formServer = NewServer(room)
 
         server.runScript(main.rhGUID)
         Assert.Equal(5, server.variables("a"))
         Assert.Equal("bigger", server.variables("result"))
+        Assert.Equal(2, server.variables("differs"))
         Assert.False(server.variables.ContainsKey("guarded"))
         server.variables("a") = 11
         server.runScript(guarded.rhGUID)
@@ -221,12 +262,15 @@ Public Class ServerTests
         Dim rh As roomHint = Action(room, "Remote", "IncreaseVariable(remote;1)")
         room.EnableAPI = True
         room.APIPort = CStr(FreePort())
-        room.EnableExternalController = True
         room.ExternalControllerPort = FreePort()
         Dim controllerPort As Integer = FreePort()
         room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.TCPServer, .ExternalControllerConnectionPort = controllerPort})
+        Dim device As New TcpListener(IPAddress.Loopback, 0)
+        device.Start()
+        room.ExternalControllers.Add(New externalController With {.ID = 2, .ExternalControllerConnectionType = ExternalControllerConnectionType.TCPClient, .ServerIP = "127.0.0.1", .ExternalControllerConnectionPort = CType(device.LocalEndpoint, IPEndPoint).Port})
         Dim server As formServer = NewServer(room)
         server.startRoom()
+        Dim deviceLink As Task(Of TcpClient) = device.AcceptTcpClientAsync()
 
         Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
         For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
@@ -241,6 +285,13 @@ Public Class ServerTests
         Assert.True(controller.sendExternalControllerCommand(rh.rhGUID))
         PumpUntil(Function() CInt(server.variables("remote")) = 2)
         Assert.Equal(2, server.variables("remote"))
+
+        server.runCommand(New ersCommand("21", "BroadcastExternalControllerCommand(2; open)", room.GUID), "")
+        Dim buffer(99) As Byte
+        Assert.True(deviceLink.Wait(5000))
+        deviceLink.Result.ReceiveTimeout = 5000
+        Assert.StartsWith("open", Text.Encoding.Unicode.GetString(buffer, 0, deviceLink.Result.GetStream().Read(buffer, 0, 100)))
+        device.Stop()
     End Sub
 
     <Fact>
