@@ -529,7 +529,6 @@ Partial Class formActionWizard2
         Me.cbFollowUpAction.Location = New System.Drawing.Point(154, 45)
         Me.cbFollowUpAction.Name = "cbFollowUpAction"
         Me.cbFollowUpAction.Size = New System.Drawing.Size(200, 21)
-        Me.cbFollowUpAction.Sorted = True
         Me.cbFollowUpAction.TabIndex = 6
         '
         'Label11
@@ -1573,7 +1572,6 @@ Partial Class formActionWizard2
         Me.cKeyPadFalse.Location = New System.Drawing.Point(170, 73)
         Me.cKeyPadFalse.Name = "cKeyPadFalse"
         Me.cKeyPadFalse.Size = New System.Drawing.Size(137, 21)
-        Me.cKeyPadFalse.Sorted = True
         Me.cKeyPadFalse.TabIndex = 2
         '
         'bClearKeyPadFalse
@@ -2338,7 +2336,6 @@ Partial Class formActionWizard2
         Me.cbEmExternalMessageDevice.Location = New System.Drawing.Point(155, 111)
         Me.cbEmExternalMessageDevice.Name = "cbEmExternalMessageDevice"
         Me.cbEmExternalMessageDevice.Size = New System.Drawing.Size(104, 21)
-        Me.cbEmExternalMessageDevice.Sorted = True
         Me.cbEmExternalMessageDevice.TabIndex = 9
         '
         'Label27

@@ -599,7 +599,6 @@ Partial Class newRoomWizard4
         Me.cbLoseAction.Location = New System.Drawing.Point(121, 89)
         Me.cbLoseAction.Name = "cbLoseAction"
         Me.cbLoseAction.Size = New System.Drawing.Size(124, 21)
-        Me.cbLoseAction.Sorted = True
         Me.cbLoseAction.TabIndex = 9
         '
         'cbWinAction
@@ -610,7 +609,6 @@ Partial Class newRoomWizard4
         Me.cbWinAction.Location = New System.Drawing.Point(121, 40)
         Me.cbWinAction.Name = "cbWinAction"
         Me.cbWinAction.Size = New System.Drawing.Size(124, 21)
-        Me.cbWinAction.Sorted = True
         Me.cbWinAction.TabIndex = 4
         '
         'Label26

@@ -150,6 +150,42 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The win, lose and follow-up lists show the action whose GUID they hold: what is picked (or
+    ''' stored) is what gets saved.
+    ''' </summary>
+    <Fact>
+    Public Sub PickedActionsAreWhatGetsSaved()
+        Using w As newRoomWizard4 = NewWizard()
+            Dim t As localRoomTemplate = localRoomSingleton.Current.RoomTemplate
+            For Each n As String In {"Zulu", "Light switch", "Alpha", "Bonus time", "Mike"}
+                t.roomHints.Add(New roomHint With {.Name = n})
+            Next
+            Dim guidOf = Function(n As String) t.roomHints.Single(Function(h) h.Name = n).rhGUID
+            t.WinAction = guidOf("Alpha")
+            t.LoseAction = guidOf("Zulu")
+            Run(w, "resetWizard")
+            Assert.Equal({"Alpha", "Zulu"}, {w.cbWinAction.Text, w.cbLoseAction.Text})
+
+            localRoomSingleton.Current.ExternalControllers.AddRange({New externalController With {.ID = 2}, New externalController With {.ID = 10}})
+            Answer(Of formActionWizard2)(Sub(f)
+                                             f.tbName.Text = "Door"
+                                             f.cbEmExternalMessageDevice.SelectedIndex = f.cbEmExternalMessageDevice.FindStringExact("10 - New microcontroller")
+                                             f.cbFollowUpAction.SelectedIndex = f.cbFollowUpAction.FindStringExact("Light switch")
+                                             f.cKeyPadFalse.SelectedIndex = f.cKeyPadFalse.FindStringExact("Mike")
+                                             f.btnSave.PerformClick()
+                                         End Sub)
+            Fire(w.tsmAddHint, "OnClick")
+
+            localRoomSingleton.Free()
+            t = localRoomSingleton.Current.RoomTemplate
+            Assert.Equal({guidOf("Alpha"), guidOf("Zulu")}, {t.WinAction, t.LoseAction})
+            Dim door As roomHint = t.roomHints.Single(Function(h) h.Name = "Door")
+            Assert.Equal({guidOf("Light switch"), guidOf("Mike")}, {door.FollowUpScript, door.KeypadTriggerIncorrectScript})
+            Assert.Equal(10, door.ExternalDeviceID)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RemovingAnActionByGuidDeletesItsScript()
         Dim room As String = TestRooms.UseNewRoom()
