@@ -50,7 +50,7 @@ Partial Public Class formActionWizard2
         updateFontControls()
         loadFontDatas()
 
-        ' The restart path selects the tab while isRestarting is true and skips refreshControls.
+        ' The restart path selects the tab with isRestarting set, so refreshControls only loads the new script.
         ' The flag is cleared afterwards so the next call does a standard load.
         If RebuildAndRestartMyself Then
             isRestarting = True

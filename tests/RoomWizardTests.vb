@@ -186,6 +186,29 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' After "Advanced" rebuilt a generated script, the reopened editor shows it, so Save after
+    ''' unticking "Automatically generate" keeps the generated lines.
+    ''' </summary>
+    <Fact>
+    Public Sub RebuiltScriptIsShownAndKeptAfterUnticking()
+        Using w As newRoomWizard4 = NewWizard()
+            Dim rh As New roomHint With {.Name = "Greet", .MessageTextAction = "Hello"}
+            localRoomSingleton.Current.RoomTemplate.roomHints.Add(rh)
+            localRoomSingleton.Current.RoomTemplate.rebuildScripts()
+            Dim shown As String = ""
+            Answer(Of formActionWizard2)(Sub(f)
+                                             shown = f.tbEditor.Text
+                                             f.cbAutogenerateActionScript.Checked = False
+                                             f.btnSave.PerformClick()
+                                         End Sub)
+            Run(w, "EditHint", rh, True)
+
+            Assert.Contains(":autogen:SetMessage(""Hello""", shown)
+            Assert.Contains(":autogen:SetMessage(""Hello""", File.ReadAllText(localRoomSingleton.Current.CurrentRoomPath & rh.rhGUID))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RemovingAnActionByGuidDeletesItsScript()
         Dim room As String = TestRooms.UseNewRoom()

@@ -38,6 +38,13 @@ Namespace Global.Janus.Windows.UI.Tab
             e.Cancel = e.Cancel OrElse a.Cancel
         End Sub
 
+        ''' <summary>Raises ChangingSelectedTab for a page selected while this has no window (TabControl skips OnSelecting then); True when cancelled.</summary>
+        Friend Function ChangingCancelled(page As UITabPage) As Boolean
+            Dim a As New TabCancelEventArgs(page)
+            RaiseEvent ChangingSelectedTab(Me, a)
+            Return a.Cancel
+        End Function
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -55,6 +62,7 @@ Namespace Global.Janus.Windows.UI.Tab
             End Get
             Set(value As Boolean)
                 Dim t = TryCast(Parent, TabControl)
+                If value AndAlso TypeOf t Is UITab AndAlso Not t.IsHandleCreated AndAlso t.SelectedTab IsNot Me AndAlso CType(t, UITab).ChangingCancelled(Me) Then Return
                 If value AndAlso t IsNot Nothing Then t.SelectedTab = Me
             End Set
         End Property
