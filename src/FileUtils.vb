@@ -633,10 +633,11 @@ Public Class FileUtils
                         Return False
                     End If
                 Case RoomExportStyles.ScriptsOnly
-                    ' With invert set, only ERS and XML files are exported.
+                    ' With invert set, only ERS and XML files and the action scripts (no extension) are exported.
                     Dim ft As New List(Of String)
                     ft.Add("ERS")
                     ft.Add("XML")
+                    ft.Add("")
 
                     If Not AdvancedZipFolder(localRoomSingleton.Current.CurrentRoomPath(), fName, ft, True) Then
                         Return False

@@ -138,6 +138,25 @@ Public Class ScriptEditorTests
     End Sub
 
     ''' <summary>
+    ''' The "Scripts & settings only" export holds the General scripts and each action's script
+    ''' (named by its GUID, without extension), but no media.
+    ''' </summary>
+    <Fact>
+    Public Sub ScriptsOnlyExportHoldsActionScripts()
+        Dim rh As roomHint = NewRoomWithAction()
+        File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "door.png", "x")
+        Dim zip As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
+        Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Using dialogs As New DialogCatcher
+            Assert.True(GetType(FileUtils).GetMethod("SaveRoomFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {RoomExportStyles.ScriptsOnly, zip}))
+            Assert.True(FileUtils.UnZipRoomFolder(zip, target))
+        End Using
+        Assert.True(File.Exists(Path.Combine(target, "General.Intro.ers")))
+        Assert.Equal("SetMessage(""The door opens"")", File.ReadAllText(Path.Combine(target, rh.rhGUID)).Trim())
+        Assert.False(File.Exists(Path.Combine(target, "door.png")))
+    End Sub
+
+    ''' <summary>
     ''' The rule the resource jobs rest on: a full path is copied into the room and its name
     ''' returned; a file already in the room, or a bare name, is returned unchanged and not copied.
     ''' </summary>
