@@ -213,6 +213,7 @@ Public Class formScriptEditor
         addTvNodesAdvanced(tvRoomScripts, "Timed event (schedule)", 7, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.TimedSchedule).ToList)
         addTvNodesAdvanced(tvRoomScripts, "Timed event (every second)", 7, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.TimedEverySecond).ToList)
         addTvNodesAdvanced(tvRoomScripts, "Clue", 9, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.Manual).ToList)
+        addTvNodesAdvanced(tvRoomScripts, "Keypad entry", 8, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.KeypadEntry).ToList)
         addTvNodesAdvanced(tvRoomScripts, "Home automation", 10, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.HomeAutomation).ToList)
 
         If Not checkRoomFile() Then Me.Close()
@@ -235,6 +236,7 @@ Public Class formScriptEditor
         addTvNodesAdvanced(tvSavedRoomScripts, "Timed event (schedule)", 7, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.TimedSchedule).ToList)
         addTvNodesAdvanced(tvSavedRoomScripts, "Timed event (every second)", 7, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.TimedEverySecond).ToList)
         addTvNodesAdvanced(tvSavedRoomScripts, "Clue", 9, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.Manual).ToList)
+        addTvNodesAdvanced(tvSavedRoomScripts, "Keypad entry", 8, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.KeypadEntry).ToList)
         addTvNodesAdvanced(tvSavedRoomScripts, "Home automation", 10, localRoomSingleton.Current.RoomTemplate.roomHints.Where(Function(x) x.TriggerType = RoomHintTriggerTypes.HomeAutomation).ToList)
         Return tvSavedRoomScripts
     End Function

@@ -87,6 +87,22 @@ Public Class ScriptEditorTests
     End Sub
 
     ''' <summary>
+    ''' A keypad-entry action is in the tree, where choosing it opens its script, and in the
+    ''' "Insert GUID from..." menus of the script editor and the action editor.
+    ''' </summary>
+    <Fact>
+    Public Sub KeypadEntryActionIsListed()
+        Dim rh As roomHint = NewRoomWithAction()
+        rh.TriggerType = RoomHintTriggerTypes.KeypadEntry
+        Dim guidIn = Function(m As ContextMenuStrip) m.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Keypad entry").DropDownItems(0).Tag
+        Using f As formScriptEditor = OpenEditor(), w As New formActionWizard2
+            f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "Keypad entry", "Open the door")
+            Assert.Equal("SetMessage(""The door opens"")", f.tbEditor.Lines(0))
+            Assert.Equal({rh.rhGUID, rh.rhGUID}, {guidIn(f.cmEditor), guidIn(w.cmEditor)})
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Job 3: the glossary lists every offered command once under its group with its signature
     ''' and help, and a double click inserts its example into the open script.
     ''' </summary>
