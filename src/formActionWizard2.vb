@@ -31,9 +31,9 @@ Partial Public Class formActionWizard2
     ''' FastColoredTextBox allows at most 16 styles per text box, so create these five once and
     ''' reuse them on every highlighting pass. Each new TextStyle instance takes another style slot.
     ''' </summary>
-    Private PurpleStyle As TextStyle
-    Private MaroonStyle As TextStyle
-    Private GreenStyle As TextStyle
-    Private GrayStyle As TextStyle
-    Private BlueStyle As TextStyle
+    Private PurpleStyle As New TextStyle(Brushes.Purple, Nothing, FontStyle.Regular)
+    Private MaroonStyle As New TextStyle(Brushes.Maroon, Nothing, FontStyle.Regular)
+    Private GreenStyle As New TextStyle(Brushes.Green, Nothing, FontStyle.Italic)
+    Private GrayStyle As New TextStyle(Brushes.Gray, Nothing, FontStyle.Italic)
+    Private BlueStyle As New TextStyle(Brushes.Blue, Nothing, FontStyle.Regular)
 End Class

@@ -87,6 +87,21 @@ Public Class ScriptEditorTests
     End Sub
 
     ''' <summary>
+    ''' The action editor's script box is coloured as the script editor's.
+    ''' </summary>
+    <Fact>
+    Public Sub ActionEditorScriptIsHighlighted()
+        NewRoomWithAction()
+        Using f As New formActionWizard2
+            f.tbEditor.Text = "SetMessage(""Alert me"") // note" & vbCrLf & ":autogen:WinRoom"
+            Assert.Equal(Color.Blue.ToArgb, ColorAt(f.tbEditor, "SetMessage").ToArgb)
+            Assert.Equal(Color.Maroon.ToArgb, ColorAt(f.tbEditor, "Alert").ToArgb)
+            Assert.Equal(Color.Green.ToArgb, ColorAt(f.tbEditor, "note").ToArgb)
+            Assert.Equal(Color.Gray.ToArgb, ColorAt(f.tbEditor, "autogen").ToArgb)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A keypad-entry action is in the tree, where choosing it opens its script, and in the
     ''' "Insert GUID from..." menus of the script editor and the action editor.
     ''' </summary>
