@@ -147,6 +147,14 @@ Namespace Global.FastColoredTextBoxNS
             End Try
         End Sub
 
+        ''' <summary>Mono paints colours given before the window exists as plain text, so they are given again then.</summary>
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            raisingTextChanged = True
+            ShowStyles(0, TextLength, True)
+            raisingTextChanged = False
+        End Sub
+
         ''' <summary>Formats the characters from startIndex to endIndex as charStyles says, keeping the caret and selection.
         ''' A new whole text is written at once as rich text, because formatting piece by piece is slow under mono;
         ''' backgrounds are still set piece by piece, as mono's rich text reader skips them.</summary>
