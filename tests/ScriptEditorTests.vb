@@ -87,6 +87,37 @@ Public Class ScriptEditorTests
     End Sub
 
     ''' <summary>
+    ''' The action editor's script box is coloured as the script editor's.
+    ''' </summary>
+    <Fact>
+    Public Sub ActionEditorScriptIsHighlighted()
+        NewRoomWithAction()
+        Using f As New formActionWizard2
+            f.tbEditor.Text = "SetMessage(""Alert me"") // note" & vbCrLf & ":autogen:WinRoom"
+            Assert.Equal(Color.Blue.ToArgb, ColorAt(f.tbEditor, "SetMessage").ToArgb)
+            Assert.Equal(Color.Maroon.ToArgb, ColorAt(f.tbEditor, "Alert").ToArgb)
+            Assert.Equal(Color.Green.ToArgb, ColorAt(f.tbEditor, "note").ToArgb)
+            Assert.Equal(Color.Gray.ToArgb, ColorAt(f.tbEditor, "autogen").ToArgb)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A keypad-entry action is in the tree, where choosing it opens its script, and in the
+    ''' "Insert GUID from..." menus of the script editor and the action editor.
+    ''' </summary>
+    <Fact>
+    Public Sub KeypadEntryActionIsListed()
+        Dim rh As roomHint = NewRoomWithAction()
+        rh.TriggerType = RoomHintTriggerTypes.KeypadEntry
+        Dim guidIn = Function(m As ContextMenuStrip) m.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Keypad entry").DropDownItems(0).Tag
+        Using f As formScriptEditor = OpenEditor(), w As New formActionWizard2
+            f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "Keypad entry", "Open the door")
+            Assert.Equal("SetMessage(""The door opens"")", f.tbEditor.Lines(0))
+            Assert.Equal({rh.rhGUID, rh.rhGUID}, {guidIn(f.cmEditor), guidIn(w.cmEditor)})
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Job 3: the glossary lists every offered command once under its group with its signature
     ''' and help, and a double click inserts its example into the open script.
     ''' </summary>
@@ -135,6 +166,25 @@ Public Class ScriptEditorTests
             Assert.False(File.Exists(roomFile))
             Assert.Empty(f.tvResources.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Images").Nodes)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The "Scripts & settings only" export holds the General scripts and each action's script
+    ''' (named by its GUID, without extension), but no media.
+    ''' </summary>
+    <Fact>
+    Public Sub ScriptsOnlyExportHoldsActionScripts()
+        Dim rh As roomHint = NewRoomWithAction()
+        File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "door.png", "x")
+        Dim zip As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
+        Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Using dialogs As New DialogCatcher
+            Assert.True(GetType(FileUtils).GetMethod("SaveRoomFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {RoomExportStyles.ScriptsOnly, zip}))
+            Assert.True(FileUtils.UnZipRoomFolder(zip, target))
+        End Using
+        Assert.True(File.Exists(Path.Combine(target, "General.Intro.ers")))
+        Assert.Equal("SetMessage(""The door opens"")", File.ReadAllText(Path.Combine(target, rh.rhGUID)).Trim())
+        Assert.False(File.Exists(Path.Combine(target, "door.png")))
     End Sub
 
     ''' <summary>

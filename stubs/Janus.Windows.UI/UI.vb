@@ -33,10 +33,16 @@ Namespace Global.Janus.Windows.UI.Tab
 
         Protected Overrides Sub OnSelecting(e As TabControlCancelEventArgs)
             MyBase.OnSelecting(e)
-            Dim a As New TabCancelEventArgs(TryCast(e.TabPage, UITabPage))
-            If a.Page IsNot Nothing Then RaiseEvent ChangingSelectedTab(Me, a)
-            e.Cancel = e.Cancel OrElse a.Cancel
+            Dim page As UITabPage = TryCast(e.TabPage, UITabPage)
+            If page IsNot Nothing AndAlso ChangingCancelled(page) Then e.Cancel = True
         End Sub
+
+        ''' <summary>Raises ChangingSelectedTab for a page, also one selected while this has no window (TabControl skips OnSelecting then); True when cancelled.</summary>
+        Friend Function ChangingCancelled(page As UITabPage) As Boolean
+            Dim a As New TabCancelEventArgs(page)
+            RaiseEvent ChangingSelectedTab(Me, a)
+            Return a.Cancel
+        End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -55,6 +61,7 @@ Namespace Global.Janus.Windows.UI.Tab
             End Get
             Set(value As Boolean)
                 Dim t As TabControl = TryCast(Parent, TabControl)
+                If value AndAlso TypeOf t Is UITab AndAlso Not t.IsHandleCreated AndAlso t.SelectedTab IsNot Me AndAlso CType(t, UITab).ChangingCancelled(Me) Then Return
                 If value AndAlso t IsNot Nothing Then t.SelectedTab = Me
             End Set
         End Property
