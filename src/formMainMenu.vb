@@ -363,10 +363,10 @@ Public Class formMainMenu
         If count = 0 Then
             startSelectedRoom(True)
         Else
-            For Each r As Janus.Windows.GridEX.GridEXRow In GridEX1.GetRows
-                If r.Cells("start").Value Then
-                    startGridExRoom(r, False, True, True)
-                End If
+            ' The first start closes this menu (Application.Exit disposes the grid), so the flagged
+            ' rooms are read before it.
+            For Each r In GridEX1.GetRows.Where(Function(x) x.Cells("start").Value).Select(Function(x) {x.Cells("slot").Value, x.Cells("same").Value}).ToList
+                FileUtils.StartRoomServer(r(0), r(1), True, True)
             Next
 
             ' The menu closes after launching the flagged rooms, and only on this path.
