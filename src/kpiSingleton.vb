@@ -88,8 +88,11 @@ Public Class kpiSingleton
     End Sub
 
     ''' <summary>
-    ''' Writes the whole collection over the file. On failure it waits one second and tries once
-    ''' more. A second failure is dropped without a message.
+    ''' Writes the whole collection over the file, with the records that other processes (the
+    ''' servers of other rooms) saved there since. One save at a time holds the lock on
+    ''' SESSIONS.XML.LOCK, and the file is written beside and then put in place, so a reader never
+    ''' meets half a file. On failure it waits one second and tries once more. A second failure is
+    ''' dropped without a message.
     ''' </summary>
     Public Shared Sub saveKpiFile(Optional retrySave As Boolean = True)
 
@@ -98,13 +101,22 @@ Public Class kpiSingleton
 
         ' Current() was called first so that _Current is loaded before it is serialized.
         Dim filePath As String = getFileName()
-        Dim writer As StreamWriter = New StreamWriter(filePath)
+        Dim lock As FileStream = New FileStream(filePath & ".LOCK", FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.ReadWrite)
+        Dim writer As StreamWriter = Nothing
         Try
+            lock.Lock(0, 1)
+            reloadKpiFile()
+            l.sessionRecordItems.AddRange(_Current.sessionRecordItems.Where(Function(x) Not l.sessionRecordItems.Exists(Function(y) y.ID = x.ID)).ToList)
+            _Current = l
+            writer = New StreamWriter(filePath & ".NEW")
             Dim serializer As XmlSerializer = New XmlSerializer(_Current.GetType)
             serializer.Serialize(writer, _Current)
             writer.Close()
+            If File.Exists(filePath) Then File.Replace(filePath & ".NEW", filePath, Nothing) Else File.Move(filePath & ".NEW", filePath)
 
         Catch ex As Exception
+            _Current = l
+            lock.Close()
             If retrySave Then
                 System.Threading.Thread.Sleep(1000)
                 saveKpiFile(False)
@@ -112,7 +124,8 @@ Public Class kpiSingleton
         Finally
             ' Close also runs after a successful write. Closing a StreamWriter twice has no
             ' effect.
-            writer.Close()
+            writer?.Close()
+            lock.Close()
 
         End Try
 

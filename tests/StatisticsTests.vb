@@ -30,4 +30,25 @@ Public Class StatisticsTests
         End Using
         Assert.False(File.Exists(kpiSingleton.getFileName()))
     End Sub
+
+    ''' <summary>
+    ''' Each room's server keeps its own copy of SESSIONS.XML: a save keeps the game another
+    ''' server wrote there meanwhile.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveKeepsAnotherServersGames()
+        UseNewRoom(1)
+        kpiSingleton.reloadKpiFile()
+        Dim r As sessionRecord = kpiSingleton.startRoomSession(Nothing)
+        Dim other As New sessionRecords
+        other.sessionRecordItems.Add(New sessionRecord(Guid.NewGuid, "Other room"))
+        Using w As New StreamWriter(kpiSingleton.getFileName())
+            Call New Xml.Serialization.XmlSerializer(GetType(sessionRecords)).Serialize(w, other)
+        End Using
+
+        kpiSingleton.finishRoomSession(r, sessionRoomResult.Win)
+        kpiSingleton.reloadKpiFile()
+        Assert.Contains(kpiSingleton.Current.sessionRecordItems, Function(x) x.roomName = "Other room")
+        Assert.Contains(kpiSingleton.Current.sessionRecordItems, Function(x) x.ID = r.ID And x.roomResult = sessionRoomResult.Win)
+    End Sub
 End Class
