@@ -187,7 +187,13 @@ Public Class formConfiguration
         sbMail.Append("&body=Please describe how to reproduce the issue. Add screenshots (if needed) and the most recent debug ZIP file for faster support.")
         sbMail.Append(String.Format("&attachment=""{0}""", zipfile))
 
-        If zipfile <> "" Then Process.Start(directory)
-        Process.Start(sbMail.ToString)
+        Try
+            ' Opens the folder and a mail draft. Failures are ignored (no program may open them)
+            ' because the ZIP file itself is already written.
+            If zipfile <> "" Then Process.Start(directory)
+            Process.Start(sbMail.ToString)
+        Catch ex As Exception
+
+        End Try
     End Sub
 End Class
