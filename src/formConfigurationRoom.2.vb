@@ -125,6 +125,9 @@ Partial Public Class formConfigurationRoom
             'give the editor something to start with...
             FileUtils.StartRoomEditor(CStr(startupParametersSingleton.Current().Slot))
             Application.Exit()
+            ' Under mono, Application.Exit run inside this dialog's loop ends only that loop, so the
+            ' process is ended here.
+            Environment.Exit(0)
         End If
 
     End Sub

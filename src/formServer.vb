@@ -178,6 +178,9 @@ Public Class formServer
                             $"Please purchase the full version to remove the {15} minute session limitation on rooms.",
                             "Brisazo Software", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Application.Exit()
+            ' Under mono, Application.Exit run inside a dialog's loop (the game-finished dialog may
+            ' be open) ends only that loop, so the process is ended here.
+            Environment.Exit(0)
         End If
     End Sub
 #End Region
