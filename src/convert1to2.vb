@@ -30,6 +30,7 @@ Public Class convert1to2
             'Store old zip file
             Dim newZipFile = GetZIPfilePath() & $"{DateTime.Now.ToString("yyyyMMdd HHmm")}.BACKUP.zip"
             ' The backup is taken before the rename below, so it holds the untouched v1.x room.
+            If Not Directory.Exists(GetZIPfilePath()) Then Directory.CreateDirectory(GetZIPfilePath())
             ZipFolder(oldProgramdataFolder, newZipFile)
 
             'Move to new folder structure

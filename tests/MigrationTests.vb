@@ -23,4 +23,26 @@ Public Class MigrationTests
         Assert.False(File.Exists(room & "Manual.Door.ers"))
         Assert.True(File.Exists(room & constants.afterTimerChangeScript))
     End Sub
+
+    ''' <summary>
+    ''' A v1.x room (the ActiveRoom folder) is first zipped into the ZIP folder, which is made when
+    ''' a fresh install has none yet, and becomes room 1.
+    ''' </summary>
+    <Fact>
+    Public Sub VersionOneRoomIsBackedUpAndBecomesRoomOne()
+        Dim folder As String = UseNewRoomsFolder()
+        Directory.CreateDirectory(Path.Combine(folder, "ActiveRoom"))
+        File.WriteAllText(Path.Combine(folder, "ActiveRoom", "Door.ers"), "SetFontSizeTimer(40)")
+        Dim started As Date = Now.AddSeconds(-1)
+
+        Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
+            startupClass.convertAll()
+            Assert.True(dialogs.Saw("v1.0 to v2.0 migration"))
+            Assert.DoesNotContain("An error occured", dialogs.Titles)
+        End Using
+        Dim backup As String = Directory.GetFiles(FileUtils.GetZIPfilePath(), "*.BACKUP.zip").Single(Function(f) File.GetLastWriteTime(f) >= started)
+        File.Delete(backup)
+        Assert.False(Directory.Exists(Path.Combine(folder, "ActiveRoom")))
+        Assert.True(File.Exists(Path.Combine(folder, "1", "SETTINGS.XML")))
+    End Sub
 End Class
