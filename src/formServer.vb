@@ -146,6 +146,7 @@ Public Class formServer
             roomSessionSnapshot.deleteSnapshotFile()
             resetRoom()
         End If
+        If room.AutomaticallyStartServerOnRun Then startRoomGame()
     End Sub
 
     Private Sub formServer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

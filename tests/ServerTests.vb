@@ -215,6 +215,18 @@ Public Class ServerTests
         Assert.True(server.demoMinuteTick())
     End Sub
 
+    ''' <summary>
+    ''' Room setting "Autostart room timer on server start": the game starts as the server opens.
+    ''' </summary>
+    <Fact>
+    Public Sub AutostartRoomStartsItsGameWithTheServer()
+        Dim room As localRoomObject = newRoom(26)
+        room.AutomaticallyStartServerOnRun = True
+        Dim server As formServer = newServer(room)
+        Raise(server, "formServer_Load")
+        Assert.True(server.roomActive)
+    End Sub
+
     <Fact>
     Public Sub ApiAndExternalControllerRunActions()
         Dim room As localRoomObject = newRoom(21)
