@@ -26,8 +26,8 @@ Namespace Global.LicenseServer
 
         Public Sub Main(args As String())
             Start(If(args.Length > 0, CInt(args(0)), 8765))
-            Console.WriteLine("Licence server stand-in: refusing every key. Enter ends it.")
-            Console.ReadLine()
+            Console.WriteLine("Licence server stand-in: refusing every key until it is ended (Ctrl+C).")
+            Threading.Thread.Sleep(Threading.Timeout.Infinite)
         End Sub
     End Module
 End Namespace
