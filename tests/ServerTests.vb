@@ -1,15 +1,11 @@
 Imports System.Collections.Concurrent
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Threading
-Imports System.Windows.Forms
 
 Public Class ServerTests
     Private Shared ReadOnly linkPort As Integer = FreePort()
 
-    ''' <summary>
-    ''' A fresh room in a new rooms folder, loaded the way the server loads its slot.
-    ''' </summary>
+    ''' <summary>A fresh room in a new rooms folder, loaded the way the server loads its slot.</summary>
     Private Shared Function NewRoom(slot As Integer) As localRoomObject
         TestRooms.UseNewRoom(slot)
         startupParametersSingleton.Current.StartupType = StartupTypes.Server
@@ -21,9 +17,7 @@ Public Class ServerTests
         Return room
     End Function
 
-    ''' <summary>
-    ''' An action with a hand-written script.
-    ''' </summary>
+    ''' <summary>An action with a hand-written script.</summary>
     Private Shared Function Action(room As localRoomObject, name As String, ParamArray lines() As String) As roomHint
         Dim rh As New roomHint With {.Name = name, .TriggerType = RoomHintTriggerTypes.None, .AutoGenerateScriptCode = False}
         room.RoomTemplate.roomHints.Add(rh)
@@ -39,6 +33,43 @@ Public Class ServerTests
         Return s
     End Function
 
+    ''' <summary>A client on the server's link that hands each command it receives to received.</summary>
+    Private Shared Function Connect(received As Action(Of ersCommand)) As simpleTcpConnectorClient
+        Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
+        AddHandler client.OnReceive, Sub(s, e) received(ersCommand.deserializeErsCommandFromString(e.Message))
+        Assert.True(client.tryConnect(True).isConnected)
+        Return client
+    End Function
+
+    Private Shared Sub Tick(server As formServer, seconds As Integer)
+        For i As Integer = 1 To seconds
+            server.secondTick()
+        Next
+    End Sub
+
+    ''' <summary>Answers one SMTP conversation on smtp and returns the mail's text.</summary>
+    Private Shared Function ReceiveMail(smtp As TcpListener) As String
+        Using c As TcpClient = smtp.AcceptTcpClient(), r As New StreamReader(c.GetStream), w As New StreamWriter(c.GetStream) With {.AutoFlush = True, .NewLine = vbCrLf}
+            Dim body As New Text.StringBuilder
+            w.WriteLine("220 test")
+            Dim line As String = r.ReadLine()
+            While line IsNot Nothing AndAlso Not line.StartsWith("QUIT")
+                If line = "DATA" Then
+                    w.WriteLine("354 go on")
+                    line = r.ReadLine()
+                    While line <> "."
+                        body.AppendLine(line)
+                        line = r.ReadLine()
+                    End While
+                End If
+                w.WriteLine("250 ok")
+                line = r.ReadLine()
+            End While
+            w.WriteLine("221 bye")
+            Return body.ToString
+        End Using
+    End Function
+
     <Fact>
     Public Sub ClientRunScriptRunsTheActionAndItsCommandsReachTheClient()
         Dim room As localRoomObject = NewRoom(11)
@@ -47,24 +78,17 @@ Public Class ServerTests
         server.startRoom()
 
         Dim got As New ConcurrentQueue(Of ersCommand)
-        Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
-        AddHandler client.OnReceive, Sub(s, e) got.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
-        Assert.True(client.tryConnect(True).isConnected)
-        client.sendCommand(New ersCommand("11", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
+        Connect(AddressOf got.Enqueue).sendCommand(New ersCommand("11", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
 
-        PumpUntil(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
-                        got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5"))
+        Assert.True(PumpUntil(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
+                        got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5")))
         Assert.Equal(5, server.variables("x"))
         Assert.Equal("Door 5", server.lblAlertServerOnly.Text)
-        Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5")
         Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""" And c.transferSequence > 0)
         Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
     End Sub
 
-    ''' <summary>
-    ''' The end of a client's intro starts the game as Start does; a client that joins later gets the
-    ''' game's timer and variables; a reset stops the players' clock and empties their variables.
-    ''' </summary>
+    ''' <summary>A client's intro end starts the game; a later client gets its timer and variables; a reset clears them.</summary>
     <Fact>
     Public Sub IntroEndStartsTheGameAndClientsFollowItsTimer()
         Dim room As localRoomObject = NewRoom(26)
@@ -73,21 +97,13 @@ Public Class ServerTests
         server.startRoom()
         Dim got As New ConcurrentQueue(Of ersCommand)
         Dim sent = Function(t As ersMessageTypes, v As String) got.Any(Function(c) c.MessageType = t And c.Value = v)
-        Dim connect = Function()
-                          Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
-                          AddHandler client.OnReceive, Sub(s, e) got.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
-                          Assert.True(client.tryConnect(True).isConnected)
-                          Return client
-                      End Function
 
-        connect().sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
+        Connect(Sub(c) got.Enqueue(c)).sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
         Assert.True(PumpUntil(Function() server.roomActive))
         Assert.Equal(1, server.variables("started"))
-        For i As Integer = 1 To 5
-            server.secondTick()
-        Next
+        Tick(server, 5)
         got = New ConcurrentQueue(Of ersCommand)
-        connect()
+        Connect(Sub(c) got.Enqueue(c))
         Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtDecreaseRemainingTimeSeconds, "5") And sent(ersMessageTypes.umtStartTimer, "") And
                                   sent(ersMessageTypes.umtLoopTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "started;1")))
         Assert.True(sent(ersMessageTypes.umtInitialRemainingTimeMinutes, "1"))
@@ -99,53 +115,32 @@ Public Class ServerTests
         Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "")))
     End Sub
 
+    ''' <summary>The countdown runs timed actions at their time, moves with the game master (running AfterTimerManipulation) and loses at zero.</summary>
     <Fact>
-    Public Sub CountdownReachingZeroLosesTheGame()
+    Public Sub CountdownRunsTimedActionsMovesAndLosesAtZero()
         Dim room As localRoomObject = NewRoom(12)
         room.RoomTemplate.LoseAction = Action(room, "Lost", "SetVariable(lost;1)").rhGUID
-        Dim server As formServer = NewServer(room)
-
-        server.startRoomGame()
-        For i As Integer = 1 To 59
-            server.secondTick()
-        Next
-        Assert.True(server.roomActive)
-        server.secondTick()
-
-        Assert.False(server.roomActive)
-        Assert.Equal(1, server.variables("lost"))
-        Assert.Equal(sessionRoomResult.Lose, server.activeKpiRecord.roomResult)
-    End Sub
-
-    <Fact>
-    Public Sub TimedActionFiresWhenTheTimerReachesItsTime()
-        Dim room As localRoomObject = NewRoom(13)
         Dim rh As roomHint = Action(room, "Half", "IncreaseVariable(hits;1)")
         rh.TriggerType = RoomHintTriggerTypes.Timed
         rh.TimedTrigger = 0
         rh.TimedTriggerSeconds = 30
         Dim server As formServer = NewServer(room)
-        server.startRoomGame()
-
-        For i As Integer = 1 To 29
-            server.secondTick()
-        Next
-        Assert.False(server.variables.ContainsKey("hits"))
-        server.secondTick()
-        server.secondTick()
-        Assert.Equal(1, server.variables("hits"))
-    End Sub
-
-    <Fact>
-    Public Sub GameMasterTimeChangeMovesTheCountdownAndRunsAfterTimerManipulation()
-        Dim room As localRoomObject = NewRoom(14)
-        Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.afterManualTimerManipulationScript, Nothing), {"IncreaseVariable(changed;1)"})
         server.startRoomGame()
 
+        Tick(server, 29)
+        Assert.False(server.variables.ContainsKey("hits"))
+        Tick(server, 2)
+        Assert.Equal(1, server.variables("hits"))
         server.gmTimer(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1")
-        Assert.Equal(120, server.RemainingSeconds)
+        Assert.Equal(89, server.RemainingSeconds)
         Assert.Equal(1, server.variables("changed"))
+        Tick(server, 88)
+        Assert.True(server.roomActive)
+        server.secondTick()
+        Assert.False(server.roomActive)
+        Assert.Equal(1, server.variables("lost"))
+        Assert.Equal(sessionRoomResult.Lose, server.activeKpiRecord.roomResult)
     End Sub
 
     <Fact>
@@ -229,9 +224,7 @@ Public Class ServerTests
         File.AppendAllLines(FileUtils.GetRoomResource(constants.afterLoadSnapshotScript, Nothing), {"SetVariable(resumed;1)"})
         server.startRoomGame()
         server.variables("keys") = 3
-        For i As Integer = 1 To 7
-            server.secondTick()
-        Next
+        Tick(server, 7)
 
         Assert.True(roomSessionSnapshot.CheckForSnapshot.SnapShotDetected)
         Dim resumed As New formServer(False)
@@ -256,14 +249,12 @@ Public Class ServerTests
         Assert.True(server.demoMinuteTick())
     End Sub
 
-    ''' <summary>
-    ''' Room setting "Autostart room timer on server start": the game starts as the server opens.
-    ''' </summary>
+    ''' <summary>Room setting "Autostart room timer on server start": the game starts as the server opens.</summary>
     <Fact>
     Public Sub AutostartRoomStartsItsGameWithTheServer()
-        Dim room As localRoomObject = newRoom(26)
+        Dim room As localRoomObject = NewRoom(26)
         room.AutomaticallyStartServerOnRun = True
-        Dim server As formServer = newServer(room)
+        Dim server As formServer = NewServer(room)
         Raise(server, "formServer_Load")
         Assert.True(server.roomActive)
     End Sub
@@ -287,14 +278,12 @@ Public Class ServerTests
         Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
         For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
             Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString(url & a))
-            PumpUntil(Function() request.IsCompleted)
-            Assert.True(request.IsCompleted)
+            Assert.True(PumpUntil(Function() request.IsCompleted))
         Next
         PumpUntil(Function() server.variables.ContainsKey("remote"))
         Assert.Equal(1, server.variables("remote"))
 
-        Dim controller As New simpleTcpConnectorClient("127.0.0.1", controllerPort)
-        Assert.True(controller.sendExternalControllerCommand(rh.rhGUID))
+        Assert.True(New simpleTcpConnectorClient("127.0.0.1", controllerPort).sendExternalControllerCommand(rh.rhGUID))
         PumpUntil(Function() CInt(server.variables("remote")) = 2)
         Assert.Equal(2, server.variables("remote"))
 
@@ -344,9 +333,7 @@ Public Class ServerTests
         Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "// SetMessage(x)", g).MessageType)
     End Sub
 
-    ''' <summary>
-    ''' An action on a timed schedule runs when the PC clock reaches its time, once.
-    ''' </summary>
+    ''' <summary>An action on a timed schedule runs when the PC clock reaches its time, once.</summary>
     <Fact>
     Public Sub ScheduledActionRunsAtItsTime()
         Dim room As localRoomObject = NewRoom(22)
@@ -364,10 +351,7 @@ Public Class ServerTests
         Assert.Equal(1, server.variables("rung"))
     End Sub
 
-    ''' <summary>
-    ''' Server-side actions reach this machine: an e-mail goes to the SMTP server of the general
-    ''' settings, an API call to its address.
-    ''' </summary>
+    ''' <summary>An e-mail goes to the general settings' SMTP server, an API call to its address.</summary>
     <Fact>
     Public Sub EmailAndApiCallLeaveTheServer()
         Dim room As localRoomObject = NewRoom(23)
@@ -376,27 +360,7 @@ Public Class ServerTests
         generalSettingsSingleton.Current.SMTP_Host = "127.0.0.1"
         generalSettingsSingleton.Current.SMTP_Port = CType(smtp.LocalEndpoint, IPEndPoint).Port
         generalSettingsSingleton.Current.SMTP_FromAddress = "room@example.com"
-        Dim mail As Task(Of String) = Task.Run(Function()
-                                                   Using c As TcpClient = smtp.AcceptTcpClient(), r As New StreamReader(c.GetStream), w As New StreamWriter(c.GetStream) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                                       Dim body As New Text.StringBuilder
-                                                       w.WriteLine("220 test")
-                                                       Dim line As String = r.ReadLine()
-                                                       While line IsNot Nothing AndAlso Not line.StartsWith("QUIT")
-                                                           If line = "DATA" Then
-                                                               w.WriteLine("354 go on")
-                                                               line = r.ReadLine()
-                                                               While line <> "."
-                                                                   body.AppendLine(line)
-                                                                   line = r.ReadLine()
-                                                               End While
-                                                           End If
-                                                           w.WriteLine("250 ok")
-                                                           line = r.ReadLine()
-                                                       End While
-                                                       w.WriteLine("221 bye")
-                                                       Return body.ToString
-                                                   End Using
-                                               End Function)
+        Dim mail As Task(Of String) = Task.Run(Function() ReceiveMail(smtp))
         Dim api As New HttpListener
         Dim apiPort As Integer = FreePort()
         api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
@@ -415,24 +379,22 @@ Public Class ServerTests
         api.Stop()
         smtp.Stop()
     End Sub
-    ''' <summary>
-    ''' A serial controller whose port is not there is reported in the log, and tried again
-    ''' later rather than many times a second.
-    ''' </summary>
+
+    ''' <summary>A missing serial controller's port is logged once, not many times a second.</summary>
     <Fact>
     Public Sub MissingSerialControllerIsLoggedWithoutFlooding()
         Dim room As localRoomObject = NewRoom(24)
         room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.Serial, .ExternalControllerConnectionPort = 77})
         localRoomSingleton.saveRoomConfig()
         Dim log As String = CStr(logUtils.getLogfilePath())
-        Dim before As Integer = If(File.Exists(log), File.ReadAllText(log), "").Split({"Serial port not found COM77"}, StringSplitOptions.None).Length
+        Dim reports = Function() If(File.Exists(log), File.ReadAllText(log), "").Split({"Serial port not found COM77"}, StringSplitOptions.None).Length
+        Dim before As Integer = reports()
         externalSerialConnectorFactory.InitializeConnections()
         PumpUntil(Function() False, 1.5)
-        Assert.Equal(before + 1, File.ReadAllText(log).Split({"Serial port not found COM77"}, StringSplitOptions.None).Length)
+        Assert.Equal(before + 1, reports())
     End Sub
-    ''' <summary>
-    ''' HaSetSwitch and HaToggleSwitch reach the node of the open home-automation controller.
-    ''' </summary>
+
+    ''' <summary>HaSetSwitch and HaToggleSwitch reach the node of the open home-automation controller.</summary>
     <Fact>
     Public Sub SwitchCommandsReachTheControllerNode()
         Dim room As localRoomObject = NewRoom(25)
@@ -450,9 +412,8 @@ Public Class ServerTests
             hamSingleton.CloseManager()
         End Using
     End Sub
-    ''' <summary>
-    ''' The server's Log button opens the log viewer on the program's log.
-    ''' </summary>
+
+    ''' <summary>The server's Log button opens the log viewer on the program's log.</summary>
     <Fact>
     Public Sub LogButtonShowsTheLog()
         Dim server As formServer = NewServer(NewRoom(26))
@@ -464,10 +425,7 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A room with languages has the game master choose the players' language (formGameStart)
-    ''' before the intro; the choice is the game's language.
-    ''' </summary>
+    ''' <summary>In a room with languages the game master's choice in formGameStart is the game's language.</summary>
     <Fact>
     Public Sub GameStartDialogChoosesTheLanguage()
         Dim room As localRoomObject = NewRoom(27)
@@ -483,9 +441,7 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A game that ends shows formGameFinished, whose Finish button resets the room for the next game.
-    ''' </summary>
+    ''' <summary>A game that ends shows formGameFinished, whose Finish button resets the room.</summary>
     <Fact>
     Public Sub GameFinishedDialogResetsTheRoom()
         Using server As formServer = NewServer(NewRoom(28)), dialogs As New DialogCatcher
