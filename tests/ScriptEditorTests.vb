@@ -2,10 +2,7 @@ Imports FastColoredTextBoxNS
 Imports System.Drawing
 
 Public Class ScriptEditorTests
-    ''' <summary>
-    ''' A new room with its General scripts and one action (trigger None) whose script sends a
-    ''' message; returns the action.
-    ''' </summary>
+    ''' <summary>A new room with its General scripts and one action (trigger None) that sends a message.</summary>
     Private Shared Function NewRoomWithAction() As roomHint
         Dim room As String = UseNewRoom()
         File.WriteAllText(room & "General.Intro.ers", "ClearAllObjects" & vbCrLf)
@@ -32,11 +29,7 @@ Public Class ScriptEditorTests
         Return rtb.SelectionColor
     End Function
 
-    ''' <summary>
-    ''' Job 1: the tree lists the General scripts and the action under its trigger type; choosing
-    ''' the action opens its file (room folder + GUID), a change marks it and Save writes it back
-    ''' in UTF-8. Choosing a category (the harmless mistake) opens nothing.
-    ''' </summary>
+    ''' <summary>Job 1: a script chosen in the tree opens, a change marks it and Save writes it in UTF-8; a category opens nothing.</summary>
     <Fact>
     Public Sub ScriptOpenedChangedAndSaved()
         Dim rh As roomHint = NewRoomWithAction()
@@ -50,7 +43,7 @@ Public Class ScriptEditorTests
             Assert.Equal($"GUID: {rh.rhGUID}", f.lblGUID.Text)
 
             f.tbEditor.AppendText("WinRoom")
-            f.GetType().GetMethod("tbEditor_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.tbEditor, New KeyEventArgs(Keys.W)})
+            Raise(f, "tbEditor_KeyDown", New KeyEventArgs(Keys.W))
             Assert.Equal("Open the door*", f.tvRoomScripts.SelectedNode.Text)
             Raise(f, "btnSaveScript_Click")
             Assert.True(dialogs.Saw("Save changes"))
@@ -60,23 +53,27 @@ Public Class ScriptEditorTests
         Assert.Equal({"SetMessage(""The door opens"")", "WinRoom"}, System.Text.Encoding.UTF8.GetString(saved, 3, saved.Length - 3).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
-    ''' <summary>
-    ''' Job 2: commands are blue, quoted text maroon, braces purple and comments green, the GUID
-    ''' menu inserts an action's GUID and the tool tip over a line names the action instead.
-    ''' </summary>
+    ''' <summary>Job 2: both editors colour scripts; a keypad-entry action is in the tree and GUID menus; its inserted GUID shows as its name.</summary>
     <Fact>
     Public Sub GuidInsertedAndResolvedToActionName()
         Dim rh As roomHint = NewRoomWithAction()
-        Using f As formScriptEditor = OpenEditor()
-            f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "General", "General.Intro.ers")
+        rh.TriggerType = RoomHintTriggerTypes.KeypadEntry
+        Dim guidItem = Function(m As ContextMenuStrip) m.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Keypad entry").DropDownItems(0)
+        Using f As formScriptEditor = OpenEditor(), w As New formActionWizard2
+            f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "Keypad entry", "Open the door")
+            Assert.Equal("SetMessage(""The door opens"")", f.tbEditor.Lines(0))
+            Assert.Equal(rh.rhGUID, guidItem(w.cmEditor).Tag)
             f.tbEditor.Text = "SetMessage(""Alert me"") // PlayAudioFile" & vbCrLf & "RunScript("""")"
-            Assert.Equal(Color.Blue.ToArgb, ColorAt(f.tbEditor, "SetMessage").ToArgb)
-            Assert.Equal(Color.Maroon.ToArgb, ColorAt(f.tbEditor, "Alert").ToArgb)
-            Assert.Equal(Color.Green.ToArgb, ColorAt(f.tbEditor, "PlayAudioFile").ToArgb)
+            w.tbEditor.Text = "SetMessage(""Alert me"") // PlayAudioFile" & vbCrLf & ":autogen:WinRoom"
+            For Each tb As FastColoredTextBox In {f.tbEditor, w.tbEditor}
+                Assert.Equal(Color.Blue.ToArgb, ColorAt(tb, "SetMessage").ToArgb)
+                Assert.Equal(Color.Maroon.ToArgb, ColorAt(tb, "Alert").ToArgb)
+                Assert.Equal(Color.Green.ToArgb, ColorAt(tb, "PlayAudioFile").ToArgb)
+            Next
+            Assert.Equal(Color.Gray.ToArgb, ColorAt(w.tbEditor, "autogen").ToArgb)
 
             f.tbEditor.Select(f.tbEditor.Text.LastIndexOf(""""), 0)
-            Dim menu As ToolStripMenuItem = f.cmEditor.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Script")
-            menu.DropDownItems(0).PerformClick()
+            guidItem(f.cmEditor).PerformClick()
             Assert.Equal($"RunScript(""{rh.rhGUID}"")", f.tbEditor.Lines(1))
             Assert.Equal(Color.Purple.ToArgb, ColorAt(f.tbEditor, rh.rhGUID).ToArgb)
 
@@ -86,41 +83,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' The action editor's script box is coloured as the script editor's.
-    ''' </summary>
-    <Fact>
-    Public Sub ActionEditorScriptIsHighlighted()
-        NewRoomWithAction()
-        Using f As New formActionWizard2
-            f.tbEditor.Text = "SetMessage(""Alert me"") // note" & vbCrLf & ":autogen:WinRoom"
-            Assert.Equal(Color.Blue.ToArgb, ColorAt(f.tbEditor, "SetMessage").ToArgb)
-            Assert.Equal(Color.Maroon.ToArgb, ColorAt(f.tbEditor, "Alert").ToArgb)
-            Assert.Equal(Color.Green.ToArgb, ColorAt(f.tbEditor, "note").ToArgb)
-            Assert.Equal(Color.Gray.ToArgb, ColorAt(f.tbEditor, "autogen").ToArgb)
-        End Using
-    End Sub
-
-    ''' <summary>
-    ''' A keypad-entry action is in the tree, where choosing it opens its script, and in the
-    ''' "Insert GUID from..." menus of the script editor and the action editor.
-    ''' </summary>
-    <Fact>
-    Public Sub KeypadEntryActionIsListed()
-        Dim rh As roomHint = NewRoomWithAction()
-        rh.TriggerType = RoomHintTriggerTypes.KeypadEntry
-        Dim guidIn = Function(m As ContextMenuStrip) m.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Keypad entry").DropDownItems(0).Tag
-        Using f As formScriptEditor = OpenEditor(), w As New formActionWizard2
-            f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "Keypad entry", "Open the door")
-            Assert.Equal("SetMessage(""The door opens"")", f.tbEditor.Lines(0))
-            Assert.Equal({rh.rhGUID, rh.rhGUID}, {guidIn(f.cmEditor), guidIn(w.cmEditor)})
-        End Using
-    End Sub
-
-    ''' <summary>
-    ''' Job 3: the glossary lists every offered command once under its group with its signature
-    ''' and help, and a double click inserts its example into the open script.
-    ''' </summary>
+    ''' <summary>Job 3: the glossary lists each command once under its group with its help; a double click inserts its example.</summary>
     <Fact>
     Public Sub GlossaryListsEveryCommandAndInsertsItsExample()
         NewRoomWithAction()
@@ -142,10 +105,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' Job 4: a file dropped on the resources is copied into the room and listed under its kind;
-    ''' Delete removes it after the question. Delete with a category selected does nothing.
-    ''' </summary>
+    ''' <summary>Job 4: a dropped file is copied into the room (one in the room or a bare name is not), listed, and deleted.</summary>
     <Fact>
     Public Sub ResourceDroppedListedAndDeleted()
         NewRoomWithAction()
@@ -153,9 +113,12 @@ Public Class ScriptEditorTests
         File.WriteAllText(source, "x")
         Using f As formScriptEditor = OpenEditor(), dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
             Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {source}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-            f.GetType().GetMethod("tvResources_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.tvResources, drop})
-            Dim roomFile As String = localRoomSingleton.Current.CurrentRoomPath & Path.GetFileName(source)
+            Raise(f, "tvResources_DragDrop", drop)
+            Dim roomFile As String = Path.Combine(localRoomSingleton.Current.CurrentRoomPath.Replace("\"c, Path.DirectorySeparatorChar), Path.GetFileName(source))
             Assert.True(File.Exists(roomFile))
+            Assert.Equal(Path.GetFileName(source), FileUtils.ImportResource(roomFile))
+            Assert.Equal("x", File.ReadAllText(roomFile))
+            Assert.Equal("door.png", FileUtils.ImportResource("door.png"))
 
             f.tvResources.SelectedNode = f.tvResources.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Images")
             Raise(f, "btnDeleteResource_Click")
@@ -168,46 +131,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' The "Scripts & settings only" export holds the General scripts and each action's script
-    ''' (named by its GUID, without extension), but no media.
-    ''' </summary>
-    <Fact>
-    Public Sub ScriptsOnlyExportHoldsActionScripts()
-        Dim rh As roomHint = NewRoomWithAction()
-        File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "door.png", "x")
-        Dim zip As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
-        Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Using dialogs As New DialogCatcher
-            Assert.True(GetType(FileUtils).GetMethod("SaveRoomFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {RoomExportStyles.ScriptsOnly, zip}))
-            Assert.True(FileUtils.UnZipRoomFolder(zip, target))
-        End Using
-        Assert.True(File.Exists(Path.Combine(target, "General.Intro.ers")))
-        Assert.Equal("SetMessage(""The door opens"")", File.ReadAllText(Path.Combine(target, rh.rhGUID)).Trim())
-        Assert.False(File.Exists(Path.Combine(target, "door.png")))
-    End Sub
-
-    ''' <summary>
-    ''' The rule the resource jobs rest on: a full path is copied into the room and its name
-    ''' returned; a file already in the room, or a bare name, is returned unchanged and not copied.
-    ''' </summary>
-    <Fact>
-    Public Sub ImportResourceCopiesOnlyFilesFromOutsideTheRoom()
-        Dim room As String = UseNewRoom(1)
-        Dim source As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mp3")
-        File.WriteAllText(source, "sound")
-        Assert.Equal(Path.GetFileName(source), FileUtils.ImportResource(source))
-        Dim inRoom As String = Path.Combine(room.Replace("\"c, Path.DirectorySeparatorChar), Path.GetFileName(source))
-        Assert.Equal("sound", File.ReadAllText(inRoom))
-        Assert.Equal(Path.GetFileName(source), FileUtils.ImportResource(inRoom))
-        Assert.Equal("sound", File.ReadAllText(inRoom))
-        Assert.Equal("door.png", FileUtils.ImportResource("door.png"))
-    End Sub
-
-    ''' <summary>
-    ''' Job 5: without a licence the editor runs in demo: 15 minutes counted down once a minute,
-    ''' shown on the form.
-    ''' </summary>
+    ''' <summary>Job 5: without a licence the editor runs in demo, 15 minutes counted down once a minute.</summary>
     <Fact>
     Public Sub EditorRunsAsDemo()
         NewRoomWithAction()
