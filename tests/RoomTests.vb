@@ -1,8 +1,5 @@
 Public Class RoomTests
-    ''' <summary>
-    ''' The room settings dialog opens on the room's settings and saves them back: what the user
-    ''' leaves alone stays as it was.
-    ''' </summary>
+    ''' <summary>Room settings open on the room's and save back what changed; "Start when Windows starts" toggles the Run value.</summary>
     <Fact>
     Public Sub RoomSettingsLoadAndSave()
         UseNewRoom(3)
@@ -10,10 +7,18 @@ Public Class RoomTests
         localRoomSingleton.Current.ServerBroadcastPort = 13003
         localRoomSingleton.Current.ConnectionType = ConnectionTypes.UDP
         localRoomSingleton.saveRoomConfig()
+        Dim rk As String = "Brisazo_" & localRoomSingleton.Current.GUID.ToString
 
-        Using f As New formConfigurationRoom, dialogs As New DialogCatcher
+        Using f As New formConfigurationRoom, dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
             f.Show()
             Assert.Equal("Laboratory", f.tbRoomName.Text)
+            Assert.Equal("Start when Windows starts", f.btnAutoStart.Text)
+            Raise(f, "btnAutoStart_Click")
+            Dim run = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+            Assert.EndsWith("/CLIENT /SLOT;3", CStr(run.GetValue(rk)))
+            Assert.Equal("Don't start when Windows starts", f.btnAutoStart.Text)
+            Raise(f, "btnAutoStart_Click")
+            Assert.Null(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").GetValue(rk))
             f.tbRoomName.Text = "Laboratory 2"
             Raise(f, "btnSave_Click")
         End Using
@@ -23,52 +28,35 @@ Public Class RoomTests
         Assert.Equal(ConnectionTypes.UDP, localRoomSingleton.Current.ConnectionType)
     End Sub
 
-    ''' <summary>
-    ''' A room exported as a full ZIP imports into another slot with its scripts and its
-    ''' subfolders; an export to a place that cannot be written reports the failure.
-    ''' </summary>
+    ''' <summary>A full export holds scripts, media and subfolders, a scripts-only one the scripts (GUID-named too); a bad place fails.</summary>
     <Fact>
     Public Sub RoomExportThenImport()
         Dim room As String = UseNewRoom(1)
+        Dim rh As New roomHint With {.Name = "Door"}
+        localRoomSingleton.Current.RoomTemplate.roomHints.Add(rh)
         localRoomSingleton.saveRoomConfig()
         File.WriteAllText(room & "General.Start.ers", "SetMessage(""Welcome"")")
+        File.WriteAllText(room & rh.rhGUID, "SetMessage(""The door opens"")")
+        File.WriteAllText(room & "door.png", "x")
         File.WriteAllText(localRoomSingleton.Current.CurrentRoomPathML & "intro_ENG.txt", "x")
-        Dim zip As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
         Using dialogs As New DialogCatcher
-            Assert.True(CallShared(GetType(FileUtils), "SaveRoomFile", RoomExportStyles.Complete, zip))
-            Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-            Assert.True(FileUtils.UnZipRoomFolder(zip, target))
-            Assert.Equal("SetMessage(""Welcome"")", File.ReadAllText(Path.Combine(target, "General.Start.ers")))
-            Assert.True(File.Exists(Path.Combine(target, "MultiLanguageResources", "intro_ENG.txt")))
+            For Each style As RoomExportStyles In {RoomExportStyles.Complete, RoomExportStyles.ScriptsOnly}
+                Dim zip As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
+                Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+                Assert.True(CallShared(GetType(FileUtils), "SaveRoomFile", style, zip))
+                Assert.True(FileUtils.UnZipRoomFolder(zip, target))
+                Assert.Equal("SetMessage(""Welcome"")", File.ReadAllText(Path.Combine(target, "General.Start.ers")))
+                Assert.Equal("SetMessage(""The door opens"")", File.ReadAllText(Path.Combine(target, rh.rhGUID)))
+                Assert.Equal(style = RoomExportStyles.Complete, File.Exists(Path.Combine(target, "door.png")))
+                Assert.Equal(style = RoomExportStyles.Complete, File.Exists(Path.Combine(target, "MultiLanguageResources", "intro_ENG.txt")))
+            Next
 
             Assert.False(CallShared(GetType(FileUtils), "SaveRoomFile", RoomExportStyles.Complete, "/proc/no/such/folder/x.zip"))
             Assert.True(dialogs.Saw("An error occured"))
         End Using
     End Sub
-    ''' <summary>
-    ''' "Start when Windows starts" writes the room's client start to the Run key, and a second
-    ''' click takes it away again.
-    ''' </summary>
-    <Fact>
-    Public Sub StartWithWindowsTogglesTheRunValue()
-        UseNewRoom(2)
-        localRoomSingleton.saveRoomConfig()
-        Dim rk As String = "Brisazo_" & localRoomSingleton.Current.GUID.ToString
-        Using f As New formConfigurationRoom, dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
-            f.Show()
-            Assert.Equal("Start when Windows starts", f.btnAutoStart.Text)
-            Raise(f, "btnAutoStart_Click")
-            Dim run = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-            Assert.EndsWith("/CLIENT /SLOT;2", CStr(run.GetValue(rk)))
-            Assert.Equal("Don't start when Windows starts", f.btnAutoStart.Text)
-            Raise(f, "btnAutoStart_Click")
-            Assert.Null(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").GetValue(rk))
-        End Using
-    End Sub
-    ''' <summary>
-    ''' A language added to the room gets its translations through formLanguageEditor, which lists
-    ''' the room's texts and keeps what the user translates.
-    ''' </summary>
+
+    ''' <summary>A language added to the room gets translations in formLanguageEditor, which keeps them.</summary>
     <Fact>
     Public Sub LanguageEditorKeepsTranslations()
         UseNewRoom(1)
