@@ -1,11 +1,7 @@
 Imports System.Drawing
 Imports System.Reflection
-Imports System.Windows.Forms
 
-''' <summary>
-''' The room wizard (newRoomWizard4) and its action editor (formActionWizard2), driven through their
-''' own controls and members.
-''' </summary>
+''' <summary>The room wizard (newRoomWizard4) and its action editor (formActionWizard2).</summary>
 Public Class RoomWizardTests
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
 
@@ -13,9 +9,7 @@ Public Class RoomWizardTests
         Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
     End Function
 
-    ''' <summary>
-    ''' A new room (in a folder of its own) with a font this computer has, and a wizard loaded on it.
-    ''' </summary>
+    ''' <summary>A new room with a font this computer has, and a wizard loaded on it.</summary>
     Private Shared Function NewWizard() As newRoomWizard4
         TestRooms.UseNewRoom()
         localRoomSingleton.Current.RoomTemplate.roomFont.FontFamily = "DejaVu Sans"
@@ -67,7 +61,6 @@ Public Class RoomWizardTests
             Assert.Equal("Keypad entry", rows("Open door"))
             Assert.Equal("Timed event (schedule)", rows("Every morning"))
 
-            ' A double click on the current row opens the action editor on that action.
             Dim shown As String = ""
             dialogs.Reply(Of formActionWizard2)(Sub(f)
                                                     shown = f.tbName.Text
@@ -79,36 +72,7 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub NewActionIsCopiedBackSavedAndScripted()
-        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
-            Dim picture As String = NewImage("clue.png")
-            dialogs.Reply(Of formActionWizard2)(Sub(f)
-                                                    f.tbName.Text = "Show clue"
-                                                    f.rbKeypad.Checked = True
-                                                    f.tbKeypadCode.Text = "1234"
-                                                    f.tbSceneImage.Text = picture
-                                                    f.btnSave.PerformClick()
-                                                End Sub)
-            Raise(w.tsmAddHint, "OnClick")
-
-            Dim room As String = localRoomSingleton.Current.CurrentRoomPath
-            localRoomSingleton.Free()
-            Dim rh As roomHint = localRoomSingleton.Current.RoomTemplate.roomHints.Single(Function(h) h.Name = "Show clue")
-            Assert.Equal(RoomHintTriggerTypes.KeypadEntry, rh.TriggerType)
-            Assert.Equal("clue.png", rh.ImageFileAction)
-            Assert.True(File.Exists(room & "clue.png"))
-            Assert.Contains(":autogen:SetImage(""clue.png"")", File.ReadAllText(room & rh.rhGUID))
-            Assert.Contains($"AddKeyCode(""1234""; ""{rh.rhGUID}"")", File.ReadAllText(room & "General.Start.ers"))
-            Dim grid As Janus.Windows.GridEX.GridEX = w.GridEX1
-            Assert.Equal("Show clue", grid.GetRows().Single().Cells("Action").Value)
-        End Using
-    End Sub
-
-    ''' <summary>
-    ''' The win, lose and follow-up lists show the action whose GUID they hold: what is picked (or
-    ''' stored) is what gets saved.
-    ''' </summary>
+    ''' <summary>A new action is saved with what was picked (keypad, image, device, follow-ups) and scripted; win and lose show what is stored.</summary>
     <Fact>
     Public Sub PickedActionsAreWhatGetsSaved()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
@@ -123,8 +87,12 @@ Public Class RoomWizardTests
             Assert.Equal({"Alpha", "Zulu"}, {w.cbWinAction.Text, w.cbLoseAction.Text})
 
             localRoomSingleton.Current.ExternalControllers.AddRange({New externalController With {.ID = 2}, New externalController With {.ID = 10}})
+            Dim picture As String = NewImage("clue.png")
             dialogs.Reply(Of formActionWizard2)(Sub(f)
                                                     f.tbName.Text = "Door"
+                                                    f.rbKeypad.Checked = True
+                                                    f.tbKeypadCode.Text = "1234"
+                                                    f.tbSceneImage.Text = picture
                                                     f.cbEmExternalMessageDevice.SelectedIndex = f.cbEmExternalMessageDevice.FindStringExact("10 - New microcontroller")
                                                     f.cbFollowUpAction.SelectedIndex = f.cbFollowUpAction.FindStringExact("Light switch")
                                                     f.cKeyPadFalse.SelectedIndex = f.cKeyPadFalse.FindStringExact("Mike")
@@ -132,19 +100,23 @@ Public Class RoomWizardTests
                                                 End Sub)
             Raise(w.tsmAddHint, "OnClick")
 
+            Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
             t = localRoomSingleton.Current.RoomTemplate
             Assert.Equal({guidOf("Alpha"), guidOf("Zulu")}, {t.WinAction, t.LoseAction})
             Dim door As roomHint = t.roomHints.Single(Function(h) h.Name = "Door")
             Assert.Equal({guidOf("Light switch"), guidOf("Mike")}, {door.FollowUpScript, door.KeypadTriggerIncorrectScript})
             Assert.Equal(10, door.ExternalDeviceID)
+            Assert.Equal(RoomHintTriggerTypes.KeypadEntry, door.TriggerType)
+            Assert.Equal("clue.png", door.ImageFileAction)
+            Assert.True(File.Exists(room & "clue.png"))
+            Assert.Contains(":autogen:SetImage(""clue.png"")", File.ReadAllText(room & door.rhGUID))
+            Assert.Contains($"AddKeyCode(""1234""; ""{door.rhGUID}"")", File.ReadAllText(room & "General.Start.ers"))
+            Assert.Single(w.GridEX1.GetRows(), Function(r) CStr(r.Cells("Action").Value) = "Door")
         End Using
     End Sub
 
-    ''' <summary>
-    ''' After "Advanced" rebuilt a generated script, the reopened editor shows it, so Save after
-    ''' unticking "Automatically generate" keeps the generated lines.
-    ''' </summary>
+    ''' <summary>A rebuilt generated script shows in the reopened editor and is kept after unticking "Automatically generate".</summary>
     <Fact>
     Public Sub RebuiltScriptIsShownAndKeptAfterUnticking()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
