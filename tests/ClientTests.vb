@@ -1,23 +1,15 @@
 Imports System.Collections.Concurrent
 Imports System.Drawing
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 
-''' <summary>
-''' The players' screen (formClient, roomClientInstance): live, fed by the program's own server
-''' connection on 127.0.0.1, and as the editors' preview.
-''' </summary>
+''' <summary>The players' screen (formClient): live, fed by the program's own server link on 127.0.0.1, and as preview.</summary>
 Public Class ClientTests
     Private Shared ReadOnly fromClient As New ConcurrentQueue(Of ersCommand)
     Private Shared server As simpletcpConnectorServer
     Private Shared port As Integer
     Private Shared client As formClient
 
-    ''' <summary>
-    ''' Runs a with a client of a room on 127.0.0.1 started as the program starts it, and closes it
-    ''' after. The first client starts while the server is away and connects once it is there.
-    ''' </summary>
+    ''' <summary>Runs a with a client started as the program starts it (the first while the server is away), then closes it.</summary>
     Private Shared Sub WithClient(a As Action)
         Dim startupType As StartupTypes = startupParametersSingleton.Current.StartupType
         client = Nothing
@@ -75,35 +67,19 @@ Public Class ClientTests
     End Function
 
     <Fact>
-    Public Sub ClientTakesEachCommandOfItsRoomOnce()
-        WithClient(Sub()
-            Send(ersMessageTypes.umtTimerFormat, "HHMMSS")
-            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
-            server.sendCommand(Send(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1"))
-            server.sendCommand(New ersCommand("1", ersMessageTypes.umtIncreaseRemainingTimeMinutes, "5", Guid.NewGuid))
-            Send(ersMessageTypes.umtSetHeaderCaption, "taken")
-            Assert.True(PumpUntil(Function() Shown("lblHeader").Text = "taken"))
-            Assert.Equal("00:11:00", Shown("lblTimer").Text)
-        End Sub)
-    End Sub
-
-    <Fact>
     Public Sub ServerCommandsChangeWhatTheClientShows()
         WithClient(Sub()
             File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "intro.mp3", "")
             Send(ersMessageTypes.umtTimerFormat, "MMSS")
-            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "1")
-            Send(ersMessageTypes.umtSetHeaderCaption, "Clues: [HintTokens]")
-            Send(ersMessageTypes.umtUpdateClientVariables, "HintTokens;3")
+            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "61")
             Send(ersMessageTypes.umtSetMessage, """Hello; you#there""; ""Red""")
             Send(ersMessageTypes.umtSetMessageLocationSize, "C; 10%; 50%; 20%; MiddleCenter")
             ' The media player starts the timer from its own thread when the audio has ended; the server is told.
             Send(ersMessageTypes.umtPlayAudioFileAndStartTimer, "intro.mp3; 100; False")
-            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:59"))
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "60:59"))
             Assert.True(PumpUntil(Function() fromClient.Any(Function(c) c.MessageType = ersMessageTypes.umtStartTimer)))
 
             Dim message As Control = Shown("lblMessage")
-            Assert.Equal("Clues: 3", Shown("lblHeader").Text)
             Assert.Equal("Hello; you" & vbCrLf & "there", message.Text)
             Assert.Equal(Color.Red.ToArgb, message.ForeColor.ToArgb)
             Assert.InRange(message.Left, client.ClientSize.Width \ 4 - 1, client.ClientSize.Width \ 4 + 1)
@@ -159,8 +135,11 @@ Public Class ClientTests
             Send(ersMessageTypes.umtStartTimer, "")
             ' three seconds, then round again from the room's time
             Assert.True(PumpUntil(Function() Shown("lblTimer").Text = formatUtils.GetTime(roomTime - 1, "HHMMSS"), 8))
+            ' the same command twice, and one of another room, are taken once and not at all
             Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
-            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:09:59"))
+            server.sendCommand(Send(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1"))
+            server.sendCommand(New ersCommand("1", ersMessageTypes.umtIncreaseRemainingTimeMinutes, "5", Guid.NewGuid))
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:10:59"))
 
             Send(ersMessageTypes.umtSetHeaderCaption, "[a][b]")
             Send(ersMessageTypes.umtUpdateClientVariables, "a;1")
@@ -200,11 +179,6 @@ Public Class ClientTests
             Assert.InRange(header.LocationYp, 19.5, 20.5)
             Assert.InRange(header.SizeWidthp, 49.5, 50.5)
         End Using
-    End Sub
-
-    <Fact>
-    Public Sub TimerWithoutHoursShowsAllMinutes()
-        Assert.Equal("60:00", formatUtils.GetTime(3600, "MMSS"))
     End Sub
 
     <Fact>
