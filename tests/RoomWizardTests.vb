@@ -150,14 +150,21 @@ Public Class RoomWizardTests
         Assert.Empty(localRoomSingleton.Current.RoomTemplate.roomHints)
     End Sub
 
+    ''' <summary>Closing the wizard saves the fields, their media and the text locations moved in the preview.</summary>
     <Fact>
     Public Sub SavedRoomHoldsTheFieldsAndItsMedia()
-        Using w As newRoomWizard4 = NewWizard()
+        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
             w.eHeaderLabel.Text = "Hurry up"
             w.nMinutes1.Value = 75
             w.cbShadow.Checked = True
             w.eBackgroundStart.Text = NewImage("cellar.png")
-            Run(w, "saveRoomTemplate")
+            dialogs.Reply(Of formClient)(Sub(f)
+                                             f.SceneHeaderObject.LocationXp = 42
+                                             f.DialogResult = DialogResult.OK
+                                         End Sub)
+            Raise(w.btnPreview, "OnClick")
+            w.Hide()
+            Raise(w, "newRoomWizard2_Closing", New System.ComponentModel.CancelEventArgs)
 
             Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
@@ -165,6 +172,7 @@ Public Class RoomWizardTests
             Assert.Equal("Hurry up", t.GameHeaderLabel)
             Assert.Equal(75, t.RemainingMinutes)
             Assert.True(t.roomFont.dropShadow)
+            Assert.Equal(42, t.headerLabel.LocationXp)
             Assert.Equal("cellar.png", t.GameBackgroundImageFile)
             Assert.Contains("SetScreenBackgroundImage(""cellar.png"")", File.ReadAllText(room & "General.Start.ers"))
             ' The field now holds the room's copy, and its preview shows it.
@@ -175,30 +183,13 @@ Public Class RoomWizardTests
     <Fact>
     Public Sub AudioSamplePlaysAndAClickStopsIt()
         Using w As newRoomWizard4 = NewWizard()
-            Dim sound As String = NewImage("alert.wav")
-            w.eAlertSound.Text = sound
+            w.eAlertSound.Text = NewImage("alert.wav")
             mediaUtils.stopSingleSoundsPlaying()
 
             Raise(w.btnPlayAlertAudio, "OnClick")
             Assert.Equal(1, mediaUtils.SingleSoundsPlaying.Count)
             Raise(w.btnPlayAlertAudio, "OnClick")
             Assert.Empty(mediaUtils.SingleSoundsPlaying)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub TextLocationsMovedInThePreviewAreTheRoomsAfterwards()
-        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
-            dialogs.Reply(Of formClient)(Sub(f)
-                                             f.SceneHeaderObject.LocationXp = 42
-                                             f.DialogResult = DialogResult.OK
-                                         End Sub)
-            Raise(w.btnPreview, "OnClick")
-            w.Hide()
-            Raise(w, "newRoomWizard2_Closing", New System.ComponentModel.CancelEventArgs)
-
-            localRoomSingleton.Free()
-            Assert.Equal(42, localRoomSingleton.Current.RoomTemplate.headerLabel.LocationXp)
         End Using
     End Sub
 
