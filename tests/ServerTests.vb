@@ -70,35 +70,19 @@ Public Class ServerTests
         End Using
     End Function
 
+    ''' <summary>A client's intro end starts the game, its RunScript runs the action; clients get the timer, variables and commands; a reset clears them.</summary>
     <Fact>
-    Public Sub ClientRunScriptRunsTheActionAndItsCommandsReachTheClient()
-        Dim room As localRoomObject = NewRoom(11)
-        Dim rh As roomHint = Action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
-        Dim server As formServer = NewServer(room)
-        server.startRoom()
-
-        Dim got As New ConcurrentQueue(Of ersCommand)
-        Connect(AddressOf got.Enqueue).sendCommand(New ersCommand("11", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
-
-        Assert.True(PumpUntil(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
-                        got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5")))
-        Assert.Equal(5, server.variables("x"))
-        Assert.Equal("Door 5", server.lblAlertServerOnly.Text)
-        Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""" And c.transferSequence > 0)
-        Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
-    End Sub
-
-    ''' <summary>A client's intro end starts the game; a later client gets its timer and variables; a reset clears them.</summary>
-    <Fact>
-    Public Sub IntroEndStartsTheGameAndClientsFollowItsTimer()
+    Public Sub ClientsStartTheGameRunActionsAndFollowItsTimer()
         Dim room As localRoomObject = NewRoom(26)
+        Dim rh As roomHint = Action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
         Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.startScript, Nothing), {"SetVariable(started;1)", "LoopTimer"})
         server.startRoom()
         Dim got As New ConcurrentQueue(Of ersCommand)
         Dim sent = Function(t As ersMessageTypes, v As String) got.Any(Function(c) c.MessageType = t And c.Value = v)
+        Dim client As simpleTcpConnectorClient = Connect(Sub(c) got.Enqueue(c))
 
-        Connect(Sub(c) got.Enqueue(c)).sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
+        client.sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
         Assert.True(PumpUntil(Function() server.roomActive))
         Assert.Equal(1, server.variables("started"))
         Tick(server, 5)
@@ -113,6 +97,13 @@ Public Class ServerTests
         got = New ConcurrentQueue(Of ersCommand)
         server.resetRoom()
         Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "")))
+
+        client.sendCommand(New ersCommand("26", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtSetMessage, """Hi""") And sent(ersMessageTypes.umtUpdateClientVariables, "x;5")))
+        Assert.Equal(5, server.variables("x"))
+        Assert.Equal("Door 5", server.lblAlertServerOnly.Text)
+        Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""" And c.transferSequence > 0)
+        Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
     End Sub
 
     ''' <summary>The countdown runs timed actions at their time, moves with the game master (running AfterTimerManipulation) and loses at zero.</summary>
@@ -161,6 +152,7 @@ Public Class ServerTests
         Assert.Equal({other.rhGUID, first.rhGUID, second.rhGUID}, server.clueList.Select(Function(x) x.rhGUID))
     End Sub
 
+    ''' <summary>The script runner keeps and compares variables, honours trigger conditions, and a stopped timed script does not run.</summary>
     <Fact>
     Public Sub ScriptRunnerKeepsVariablesComparesThemAndHonoursTriggerConditions()
         Dim room As localRoomObject = NewRoom(16)
@@ -168,9 +160,12 @@ Public Class ServerTests
         guarded.TriggerConditions.Add(New TriggerCondition With {.variable = "a", .condition = varComparisons.HigherThan, .myValue = "10"})
         Dim bigger As roomHint = Action(room, "Bigger", "SetVariable(result;bigger)")
         Dim text As roomHint = Action(room, "Text", "IncreaseVariable(differs;1)")
+        Dim stopped As roomHint = Action(room, "Stopped", "SetVariable(stopped;1)")
+        Dim later As roomHint = Action(room, "Later", "SetVariable(later;1)")
         Dim main As roomHint = Action(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
                                       $"CompareVariable(a;>;4;""{bigger.rhGUID}"";"""")", $"RunScript(""{guarded.rhGUID}"")",
-                                      "SetVariable(word;Open)", $"CompareVariable(a;<>;Open;""{text.rhGUID}"";"""")", $"CompareVariable(word;<>;3;""{text.rhGUID}"";"""")")
+                                      "SetVariable(word;Open)", $"CompareVariable(a;<>;Open;""{text.rhGUID}"";"""")", $"CompareVariable(word;<>;3;""{text.rhGUID}"";"""")",
+                                      $"RunTimedScript(""t1""; ""{stopped.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{later.rhGUID}""; 1)", "StopTimedScript(""t1"")")
         Dim server As formServer = NewServer(room)
 
         server.runScript(main.rhGUID)
@@ -181,21 +176,10 @@ Public Class ServerTests
         server.variables("a") = 11
         server.runScript(guarded.rhGUID)
         Assert.Equal("yes", server.variables("guarded"))
-    End Sub
-
-    <Fact>
-    Public Sub StoppedTimedScriptDoesNotRun()
-        Dim room As localRoomObject = NewRoom(17)
-        Dim a As roomHint = Action(room, "A", "SetVariable(a;1)")
-        Dim b As roomHint = Action(room, "B", "SetVariable(b;1)")
-        Dim main As roomHint = Action(room, "Main", $"RunTimedScript(""t1""; ""{a.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{b.rhGUID}""; 1)", "StopTimedScript(""t1"")")
-        Dim server As formServer = NewServer(room)
-
-        server.runScript(main.rhGUID)
-        PumpUntil(Function() server.variables.ContainsKey("b"), 3)
+        PumpUntil(Function() server.variables.ContainsKey("later"), 3)
         PumpUntil(Function() False, 0.5)
-        Assert.Equal(1, server.variables("b"))
-        Assert.False(server.variables.ContainsKey("a"))
+        Assert.Equal(1, server.variables("later"))
+        Assert.False(server.variables.ContainsKey("stopped"))
     End Sub
 
     <Fact>
@@ -238,9 +222,7 @@ Public Class ServerTests
 
     <Fact>
     Public Sub UnlicensedSlotEndsAfterFifteenMinutes()
-        Dim room As localRoomObject = NewRoom(20)
-        Assert.Equal(0, activation.activationCount)
-        Dim server As formServer = NewServer(room)
+        Dim server As formServer = NewServer(NewRoom(20))
 
         Assert.True(server.isDemo)
         For i As Integer = 1 To 14
@@ -295,13 +277,16 @@ Public Class ServerTests
         device.Stop()
     End Sub
 
+    ''' <summary>A home-automation sensor runs its action; HaSetSwitch and HaToggleSwitch reach the open controller's node.</summary>
     <Fact>
-    Public Sub HomeAutomationSensorRunsItsAction()
+    Public Sub HomeAutomationSensorRunsItsActionAndSwitchesReachTheNode()
         Dim room As localRoomObject = NewRoom(23)
         Dim rh As roomHint = Action(room, "Door sensor", "IncreaseVariable(opened;1)")
         rh.TriggerType = RoomHintTriggerTypes.HomeAutomation
         rh.HomeAutomationTrigger = "5"
         rh.HomeAutomationTriggerType = HaTriggerTypes.HaAfterOpen
+        Dim lightsOn As roomHint = Action(room, "Lights on", "HaSetSwitch(""7""; True)")
+        Dim toggle As roomHint = Action(room, "Toggle", "HaToggleSwitch(""7"")")
         room.EnableHAM = True
         Dim server As formServer = NewServer(room)
         server.startRoom()
@@ -315,6 +300,17 @@ Public Class ServerTests
         End Try
         server.processReceived()
         Assert.Equal(1, server.variables("opened"))
+
+        Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
+            Assert.True(hamSingleton.OpenManager())
+            Dim lamp As New ZWaveLib.ZWaveNode With {.Id = 7}
+            hamSingleton.Current.controller.Nodes.Add(lamp)
+            server.runScript(lightsOn.rhGUID)
+            Assert.True(lamp.SwitchOn)
+            server.runScript(toggle.rhGUID)
+            Assert.False(lamp.SwitchOn)
+            hamSingleton.CloseManager()
+        End Using
     End Sub
 
     <Fact>
@@ -392,25 +388,6 @@ Public Class ServerTests
         externalSerialConnectorFactory.InitializeConnections()
         PumpUntil(Function() False, 1.5)
         Assert.Equal(before + 1, reports())
-    End Sub
-
-    ''' <summary>HaSetSwitch and HaToggleSwitch reach the node of the open home-automation controller.</summary>
-    <Fact>
-    Public Sub SwitchCommandsReachTheControllerNode()
-        Dim room As localRoomObject = NewRoom(25)
-        Dim lightsOn As roomHint = Action(room, "Lights on", "HaSetSwitch(""7""; True)")
-        Dim toggle As roomHint = Action(room, "Toggle", "HaToggleSwitch(""7"")")
-        Dim server As formServer = NewServer(room)
-        Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
-            Assert.True(hamSingleton.OpenManager())
-            Dim lamp As New ZWaveLib.ZWaveNode With {.Id = 7}
-            hamSingleton.Current.controller.Nodes.Add(lamp)
-            server.runScript(lightsOn.rhGUID)
-            Assert.True(lamp.SwitchOn)
-            server.runScript(toggle.rhGUID)
-            Assert.False(lamp.SwitchOn)
-            hamSingleton.CloseManager()
-        End Using
     End Sub
 
     ''' <summary>The server's Log button opens the log viewer on the program's log.</summary>
