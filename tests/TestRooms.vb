@@ -2,9 +2,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module TestRooms
-    ''' <summary>
-    ''' Points the program at a new, empty rooms folder and returns it.
-    ''' </summary>
+    ''' <summary>Points the program at a new, empty rooms folder and returns it.</summary>
     Public Function UseNewRoomsFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "brisazo-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -13,18 +11,14 @@ Public Module TestRooms
         Return folder
     End Function
 
-    ''' <summary>
-    ''' A new rooms folder with the given slot as the current room; returns the room's folder.
-    ''' </summary>
+    ''' <summary>A new rooms folder with the given slot as the current room; returns the room's folder.</summary>
     Public Function UseNewRoom(Optional slot As Integer = 1) As String
         UseNewRoomsFolder()
         startupParametersSingleton.Current.Slot = slot
         Return localRoomSingleton.Current.CurrentRoomPath
     End Function
 
-    ''' <summary>
-    ''' Runs the window messages of this thread until the condition holds, ten seconds unless told.
-    ''' </summary>
+    ''' <summary>Runs the window messages of this thread until the condition holds, ten seconds unless told.</summary>
     Public Function PumpUntil(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
         Dim sw As Stopwatch = Stopwatch.StartNew()
         While Not condition() AndAlso sw.Elapsed.TotalSeconds < seconds
@@ -34,25 +28,18 @@ Public Module TestRooms
         Return condition()
     End Function
 
-    ''' <summary>
-    ''' Raises an event as Windows Forms does: through a form's handler (sender, e) or a control's
-    ''' protected On* method (e); e is EventArgs.Empty unless given.
-    ''' </summary>
+    ''' <summary>Raises an event as Windows Forms does: a form's handler (sender, e) or a control's On* method (e).</summary>
     Public Sub Raise(o As Object, method As String, Optional e As EventArgs = Nothing)
         Dim m As Reflection.MethodInfo = o.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         m.Invoke(o, If(m.GetParameters.Length = 2, {Nothing, If(e, EventArgs.Empty)}, {If(e, EventArgs.Empty)}))
     End Sub
 
-    ''' <summary>
-    ''' Calls a shared method of the program, Public or not.
-    ''' </summary>
+    ''' <summary>Calls a shared method of the program, Public or not.</summary>
     Public Function CallShared(t As Type, name As String, ParamArray args As Object()) As Object
         Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
-    ''' <summary>
-    ''' A TCP port on this machine that nothing listens on.
-    ''' </summary>
+    ''' <summary>A TCP port on this machine that nothing listens on.</summary>
     Public Function FreePort() As Integer
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
@@ -61,11 +48,7 @@ Public Module TestRooms
     End Function
 End Module
 
-
-''' <summary>
-''' Closes every dialog the program opens while it is alive (a message box would wait for a click)
-''' and keeps their titles; the one handed to Reply is answered there instead.
-''' </summary>
+''' <summary>Closes every dialog the program opens while it is alive and keeps their titles; Reply answers one instead.</summary>
 Public Class DialogCatcher
     Implements IDisposable
     Public ReadOnly Titles As New List(Of String)
@@ -97,9 +80,7 @@ Public Class DialogCatcher
         t.Start()
     End Sub
 
-    ''' <summary>
-    ''' The first modal T the program opens goes to handle instead, on the window's thread.
-    ''' </summary>
+    ''' <summary>The first modal T the program opens goes to handle instead, on the window's thread.</summary>
     Public Sub Reply(Of T As Form)(handle As Action(Of T))
         handOver = Function(f As Form)
                        If Not TypeOf f Is T Then Return False
@@ -109,9 +90,7 @@ Public Class DialogCatcher
                    End Function
     End Sub
 
-    ''' <summary>
-    ''' Waits up to five seconds for a dialog with this title.
-    ''' </summary>
+    ''' <summary>Waits up to five seconds for a dialog with this title.</summary>
     Public Function Saw(title As String) As Boolean
         For i As Integer = 1 To 50
             SyncLock Titles
