@@ -1,7 +1,5 @@
 Public Class MenuTests
-    ''' <summary>
-    ''' On a first start, formFirstRun creates room 1 with its default name and ports.
-    ''' </summary>
+    ''' <summary>On a first start, formFirstRun creates room 1 with its default name and ports.</summary>
     <Fact>
     Public Sub FirstRunCreatesRoomOne()
         Dim folder As String = UseNewRoomsFolder()
@@ -16,10 +14,7 @@ Public Class MenuTests
         Assert.Equal(13001, localRoomSingleton.Current.ServerBroadcastPort)
     End Sub
 
-    ''' <summary>
-    ''' The main menu lists each numbered room folder: DEMO without a licence, ERROR without a
-    ''' readable SETTINGS.XML; moving a room down swaps the two folders.
-    ''' </summary>
+    ''' <summary>The main menu lists numbered rooms (DEMO unlicensed, ERROR unreadable); moving one down swaps the folders.</summary>
     <Fact>
     Public Sub MainMenuListsRoomsAndMovesThem()
         Dim folder As String = UseNewRoomsFolder()
