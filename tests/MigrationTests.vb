@@ -1,8 +1,5 @@
 Public Class MigrationTests
-    ''' <summary>
-    ''' convertAll brings a v3.4 room to the current version: its named script files become
-    ''' GUID-named actions, and the general scripts are written.
-    ''' </summary>
+    ''' <summary>convertAll brings a v3.4 room up to date: named scripts become GUID-named actions, general scripts are written.</summary>
     <Fact>
     Public Sub OlderRoomIsBroughtUpToDate()
         Dim room As String = UseNewRoom(1)
@@ -11,7 +8,7 @@ Public Class MigrationTests
         File.WriteAllText(room & "Manual.Door.ers", "SetMessage(""Open the door"")")
         localRoomSingleton.Free()
 
-        ' Each step backs the room up first; a second backup in the same minute asks to overwrite.
+        ' A second backup in the same minute asks to overwrite.
         Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
             startupClass.convertAll()
         End Using
@@ -24,10 +21,7 @@ Public Class MigrationTests
         Assert.True(File.Exists(room & constants.afterTimerChangeScript))
     End Sub
 
-    ''' <summary>
-    ''' A v1.x room (the ActiveRoom folder) is first zipped into the ZIP folder, which is made when
-    ''' a fresh install has none yet, and becomes room 1.
-    ''' </summary>
+    ''' <summary>A v1.x room (ActiveRoom) is zipped into the ZIP folder, made if missing, and becomes room 1.</summary>
     <Fact>
     Public Sub VersionOneRoomIsBackedUpAndBecomesRoomOne()
         Dim folder As String = UseNewRoomsFolder()
