@@ -2,14 +2,14 @@ Imports System.Collections.Concurrent
 Imports System.Drawing
 Imports System.Reflection
 
-''' <summary>The players' screen (formClient): live, fed by the program's own server link on 127.0.0.1, and as preview.</summary>
+''' <summary>The players' screen (formClient): live on the program's own server link, and as preview.</summary>
 Public Class ClientTests
     Private Shared ReadOnly fromClient As New ConcurrentQueue(Of ersCommand)
     Private Shared server As simpletcpConnectorServer
     Private Shared port As Integer
     Private Shared client As formClient
 
-    ''' <summary>Runs a with a client started as the program starts it (the first while the server is away), then closes it.</summary>
+    ''' <summary>Runs a with a client started as the program does (the first before the server), then closes it.</summary>
     Private Shared Sub WithClient(a As Action)
         Dim startupType As StartupTypes = startupParametersSingleton.Current.StartupType
         client = Nothing
@@ -109,9 +109,12 @@ Public Class ClientTests
         End Sub)
     End Sub
 
+    ''' <summary>A pressed button, a typed keycode and a wrong one send their scripts to the server.</summary>
     <Fact>
-    Public Sub ButtonPressSendsItsScriptToTheServer()
+    Public Sub ButtonPressAndTypedKeycodeSendTheirScriptsToTheServer()
         WithClient(Sub()
+            Send(ersMessageTypes.umtAddKeyCode, "4711; door-script")
+            Send(ersMessageTypes.umtSetKeyCodeNotFoundScript, "wrong-script")
             Send(ersMessageTypes.umtAddButton, "clue; Ask a clue; ; 10; 10; 200; 100; press-script")
             Dim button As Control = Nothing
             Assert.True(PumpUntil(Function()
@@ -122,6 +125,10 @@ Public Class ClientTests
             Assert.True(PumpUntil(Function() Ran("press-script")))
             Send(ersMessageTypes.umtSetFontColor, "Yellow")
             Assert.True(PumpUntil(Function() button.ForeColor.ToArgb = Color.Yellow.ToArgb))
+            For Each ch As Char In "4711" & vbCr & "12" & vbCr
+                Raise(client, "OnKeyPress", New KeyPressEventArgs(ch))
+            Next
+            Assert.True(PumpUntil(Function() Ran("door-script") AndAlso Ran("wrong-script")))
         End Sub)
     End Sub
 
@@ -150,29 +157,16 @@ Public Class ClientTests
     End Sub
 
     <Fact>
-    Public Sub TypedKeycodeRunsItsScriptOrTheNotFoundOne()
-        WithClient(Sub()
-            Send(ersMessageTypes.umtAddKeyCode, "4711; door-script")
-            Send(ersMessageTypes.umtSetKeyCodeNotFoundScript, "wrong-script")
-            Send(ersMessageTypes.umtSetHeaderCaption, "keys")
-            Assert.True(PumpUntil(Function() Shown("lblHeader").Text = "keys"))
-            For Each ch As Char In "4711" & vbCr & "12" & vbCr
-                Raise(client, "OnKeyPress", New KeyPressEventArgs(ch))
-            Next
-            Assert.True(PumpUntil(Function() Ran("door-script") AndAlso Ran("wrong-script")))
-        End Sub)
-    End Sub
-
-    <Fact>
     Public Sub PreviewHandsTheMovedLabelBack()
         Dim header As New localRoomLayoutLabelObject(labelTypes.lblHeader, 0, 0, 50, 10, 24, "", "MiddleCenter")
         Using preview As New formClient(radPreviewMode.ActionWizard) With {.SceneHeaderObject = header}
             preview.Show()
             Dim label As Control = preview.Controls.Find("lblHeader", True)(0)
             Dim scene As Size = label.Parent.ClientSize
+            Dim moved As New MouseEventArgs(MouseButtons.Left, 1, 20 + scene.Width \ 4, 5 + scene.Height \ 5, 0)
             Raise(label, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 5, 0))
-            Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 20 + scene.Width \ 4, 5 + scene.Height \ 5, 0))
-            Raise(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 20 + scene.Width \ 4, 5 + scene.Height \ 5, 0))
+            Raise(label, "OnMouseMove", moved)
+            Raise(label, "OnMouseUp", moved)
             DirectCast(preview.Controls.Find("btnOK", True)(0), Button).PerformClick()
 
             Assert.InRange(header.LocationXp, 24.5, 25.5)
