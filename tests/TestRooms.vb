@@ -18,6 +18,17 @@ Public Module TestRooms
         Return localRoomSingleton.Current.CurrentRoomPath
     End Function
 
+    ''' <summary>A 4x4 PNG of this name in a new folder of its own.</summary>
+    Public Function NewImage(name As String) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "brisazo-tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim file As String = Path.Combine(folder, name)
+        Using b As New Drawing.Bitmap(4, 4)
+            b.Save(file, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return file
+    End Function
+
     ''' <summary>Runs the window messages of this thread until the condition holds, ten seconds unless told.</summary>
     Public Function PumpUntil(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
         Dim sw As Stopwatch = Stopwatch.StartNew()
