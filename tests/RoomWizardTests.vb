@@ -1,12 +1,9 @@
-Imports System.Drawing
 Imports System.Reflection
 
 ''' <summary>The room wizard (newRoomWizard4) and its action editor (formActionWizard2).</summary>
 Public Class RoomWizardTests
-    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-
     Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
-        Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
+        Return o.GetType().GetMethod(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
     End Function
 
     ''' <summary>A new room with a font this computer has, and a wizard loaded on it.</summary>
@@ -16,16 +13,6 @@ Public Class RoomWizardTests
         Dim w As New newRoomWizard4()
         Run(w, "resetWizard")
         Return w
-    End Function
-
-    Private Shared Function NewImage(name As String) As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "brisazo-tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Dim file As String = Path.Combine(folder, name)
-        Using b As New Bitmap(4, 4)
-            b.Save(file, Imaging.ImageFormat.Png)
-        End Using
-        Return file
     End Function
 
     <Fact>
@@ -72,7 +59,7 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
-    ''' <summary>A new action is saved with what was picked (keypad, image, device, follow-ups) and scripted; win and lose show what is stored.</summary>
+    ''' <summary>A new action is saved and scripted with what was picked; win and lose show what is stored.</summary>
     <Fact>
     Public Sub PickedActionsAreWhatGetsSaved()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
@@ -116,7 +103,7 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
-    ''' <summary>A rebuilt generated script shows in the reopened editor and is kept after unticking "Automatically generate".</summary>
+    ''' <summary>A rebuilt script shows in the reopened editor, is kept after unticking "Automatically generate", and goes with its action.</summary>
     <Fact>
     Public Sub RebuiltScriptIsShownAndKeptAfterUnticking()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
@@ -132,25 +119,15 @@ Public Class RoomWizardTests
             Run(w, "EditHint", rh, True)
 
             Assert.Contains(":autogen:SetMessage(""Hello""", shown)
-            Assert.Contains(":autogen:SetMessage(""Hello""", File.ReadAllText(localRoomSingleton.Current.CurrentRoomPath & rh.rhGUID))
+            Dim script As String = localRoomSingleton.Current.CurrentRoomPath & rh.rhGUID
+            Assert.Contains(":autogen:SetMessage(""Hello""", File.ReadAllText(script))
+
+            Assert.True(localRoomSingleton.Current.removeHintWithGUID(rh.rhGUID.ToLower(), True))
+            Assert.False(File.Exists(script))
+            Assert.Empty(localRoomSingleton.Current.RoomTemplate.roomHints)
         End Using
     End Sub
 
-    <Fact>
-    Public Sub RemovingAnActionByGuidDeletesItsScript()
-        Dim room As String = TestRooms.UseNewRoom()
-        Dim rh As New roomHint With {.Name = "Alarm"}
-        localRoomSingleton.Current.RoomTemplate.roomHints.Add(rh)
-        localRoomSingleton.Current.RoomTemplate.rebuildScripts()
-        Assert.True(File.Exists(room & rh.rhGUID))
-
-        Assert.True(localRoomSingleton.Current.removeHintWithGUID(rh.rhGUID.ToLower(), True))
-
-        Assert.False(File.Exists(room & rh.rhGUID))
-        Assert.Empty(localRoomSingleton.Current.RoomTemplate.roomHints)
-    End Sub
-
-    ''' <summary>Closing the wizard saves the fields, their media and the text locations moved in the preview.</summary>
     <Fact>
     Public Sub SavedRoomHoldsTheFieldsAndItsMedia()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
