@@ -85,9 +85,7 @@ Public Class ClientTests
             Assert.InRange(message.Left, client.ClientSize.Width \ 4 - 1, client.ClientSize.Width \ 4 + 1)
             Assert.InRange(message.Width, client.ClientSize.Width \ 2 - 1, client.ClientSize.Width \ 2 + 1)
 
-            Using pic As New Bitmap(4, 4), f As FileStream = File.Create(localRoomSingleton.Current.CurrentRoomPath & "pic.png")
-                pic.Save(f, Imaging.ImageFormat.Png)
-            End Using
+            File.Copy(NewImage("pic.png"), localRoomSingleton.Current.CurrentRoomPath & "pic.png", True)
             Dim image As Control = Shown("pbImage")
             Send(ersMessageTypes.umtSetImage, "pic.png; True")
             Assert.True(PumpUntil(Function() image.Visible AndAlso image.Width >= client.ClientSize.Width))
