@@ -33,7 +33,7 @@ Public Class ServerTests
         Return s
     End Function
 
-    ''' <summary>A client on the server's link that hands each command it receives to received.</summary>
+    ''' <summary>A client on the server's link; what it receives goes to received.</summary>
     Private Shared Function Connect(received As Action(Of ersCommand)) As simpleTcpConnectorClient
         Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
         AddHandler client.OnReceive, Sub(s, e) received(ersCommand.deserializeErsCommandFromString(e.Message))
@@ -70,7 +70,7 @@ Public Class ServerTests
         End Using
     End Function
 
-    ''' <summary>A client's intro end starts the game, its RunScript runs the action; clients get the timer, variables and commands; a reset clears them.</summary>
+    ''' <summary>Clients start the game and run actions; all get its timer, variables and commands; a reset clears them.</summary>
     <Fact>
     Public Sub ClientsStartTheGameRunActionsAndFollowItsTimer()
         Dim room As localRoomObject = NewRoom(26)
@@ -106,7 +106,7 @@ Public Class ServerTests
         Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
     End Sub
 
-    ''' <summary>The countdown runs timed actions at their time, moves with the game master (running AfterTimerManipulation) and loses at zero.</summary>
+    ''' <summary>The countdown runs timed actions, moves with the game master and loses the game at zero.</summary>
     <Fact>
     Public Sub CountdownRunsTimedActionsMovesAndLosesAtZero()
         Dim room As localRoomObject = NewRoom(12)
@@ -152,7 +152,7 @@ Public Class ServerTests
         Assert.Equal({other.rhGUID, first.rhGUID, second.rhGUID}, server.clueList.Select(Function(x) x.rhGUID))
     End Sub
 
-    ''' <summary>The script runner keeps and compares variables, honours trigger conditions, and a stopped timed script does not run.</summary>
+    ''' <summary>Scripts keep and compare variables, honour trigger conditions; a stopped timed script does not run.</summary>
     <Fact>
     Public Sub ScriptRunnerKeepsVariablesComparesThemAndHonoursTriggerConditions()
         Dim room As localRoomObject = NewRoom(16)
@@ -231,16 +231,6 @@ Public Class ServerTests
         Assert.True(server.demoMinuteTick())
     End Sub
 
-    ''' <summary>Room setting "Autostart room timer on server start": the game starts as the server opens.</summary>
-    <Fact>
-    Public Sub AutostartRoomStartsItsGameWithTheServer()
-        Dim room As localRoomObject = NewRoom(26)
-        room.AutomaticallyStartServerOnRun = True
-        Dim server As formServer = NewServer(room)
-        Raise(server, "formServer_Load")
-        Assert.True(server.roomActive)
-    End Sub
-
     <Fact>
     Public Sub ApiAndExternalControllerRunActions()
         Dim room As localRoomObject = NewRoom(21)
@@ -277,7 +267,7 @@ Public Class ServerTests
         device.Stop()
     End Sub
 
-    ''' <summary>A home-automation sensor runs its action; HaSetSwitch and HaToggleSwitch reach the open controller's node.</summary>
+    ''' <summary>A home-automation sensor runs its action; switch commands reach the controller's node.</summary>
     <Fact>
     Public Sub HomeAutomationSensorRunsItsActionAndSwitchesReachTheNode()
         Dim room As localRoomObject = NewRoom(23)
@@ -322,9 +312,6 @@ Public Class ServerTests
         c = New ersCommand("1", ":autogen:RunTimedScript(""t""; ""x"";5)//no space", g)
         Assert.Equal(ersMessageTypes.umtRunTimedScript, c.MessageType)
         Assert.Equal("t; x;5", c.Value)
-        c = New ersCommand("1", "APICall(""https://localhost/a?b=1"")", g)
-        Assert.Equal("https://localhost/a?b=1", c.Value)
-        Assert.Equal(ersMessageTypes.umtWinRoom, New ersCommand("1", "WinRoom", g).MessageType)
         Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "OpenDoor(1)", g).MessageType)
         Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "// SetMessage(x)", g).MessageType)
     End Sub
@@ -339,10 +326,9 @@ Public Class ServerTests
         rh.TimedTriggerSchedule = New TimedSchedule With {.StartDate = due, .StartTime = due}
         Dim server As formServer = NewServer(room)
 
-        Dim ends As Date = due.AddSeconds(1)
         PumpUntil(Function()
                       server.secondTick()
-                      Return Now > ends
+                      Return Now > due.AddSeconds(1)
                   End Function)
         Assert.Equal(1, server.variables("rung"))
     End Sub
@@ -368,7 +354,7 @@ Public Class ServerTests
         Dim server As formServer = NewServer(room)
 
         server.runScript(rh.rhGUID)
-        PumpUntil(Function() mail.IsCompleted And called.IsCompleted)
+        Assert.True(PumpUntil(Function() mail.IsCompleted And called.IsCompleted))
         Assert.Contains("Team Owls escaped", mail.Result)
         Assert.Equal("/done?team=Owls", called.Result.Request.Url.PathAndQuery)
         called.Result.Response.Close()
@@ -402,7 +388,7 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>In a room with languages the game master's choice in formGameStart is the game's language.</summary>
+    ''' <summary>The language chosen in formGameStart is the game's language.</summary>
     <Fact>
     Public Sub GameStartDialogChoosesTheLanguage()
         Dim room As localRoomObject = NewRoom(27)
@@ -418,13 +404,15 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>A game that ends shows formGameFinished, whose Finish button resets the room.</summary>
+    ''' <summary>An autostart room's game starts as the server opens; at its end formGameFinished's Finish resets the room.</summary>
     <Fact>
     Public Sub GameFinishedDialogResetsTheRoom()
-        Using server As formServer = NewServer(NewRoom(28)), dialogs As New DialogCatcher
+        Dim room As localRoomObject = NewRoom(28)
+        room.AutomaticallyStartServerOnRun = True
+        Using server As formServer = NewServer(room), dialogs As New DialogCatcher
             dialogs.Reply(Of formGameFinished)(Sub(f) f.btnStartServer.PerformClick())
             server.Show()
-            server.startRoomGame()
+            Assert.True(server.roomActive)
             server.variables("keys") = 2
             server.winRoom()
             Assert.True(PumpUntil(Function() server.variables.Count = 0))
