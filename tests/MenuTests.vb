@@ -1,26 +1,17 @@
 Public Class MenuTests
-    ''' <summary>On a first start, formFirstRun creates room 1 with its default name and ports.</summary>
+    ''' <summary>formFirstRun creates room 1; the main menu lists numbered rooms (DEMO unlicensed, ERROR unreadable) and moves them.</summary>
     <Fact>
-    Public Sub FirstRunCreatesRoomOne()
+    Public Sub FirstRunCreatesRoomOneThatTheMainMenuListsAndMoves()
         Dim folder As String = UseNewRoomsFolder()
         Using f As New formFirstRun
             f.Show()
         End Using
-        Dim settings As String = Path.Combine(folder, "1", "SETTINGS.XML")
-        Assert.True(File.Exists(settings))
+        Assert.True(File.Exists(Path.Combine(folder, "1", "SETTINGS.XML")))
         localRoomSingleton.Free()
         startupParametersSingleton.Current.Slot = 1
         Assert.Equal("Untitled room 1", localRoomSingleton.Current.RoomName)
         Assert.Equal(13001, localRoomSingleton.Current.ServerBroadcastPort)
-    End Sub
 
-    ''' <summary>The main menu lists numbered rooms (DEMO unlicensed, ERROR unreadable); moving one down swaps the folders.</summary>
-    <Fact>
-    Public Sub MainMenuListsRoomsAndMovesThem()
-        Dim folder As String = UseNewRoomsFolder()
-        startupParametersSingleton.Current.Slot = 1
-        localRoomSingleton.Current.RoomName = "Tomb"
-        localRoomSingleton.saveRoomConfig()
         Directory.CreateDirectory(Path.Combine(folder, "2"))
         Directory.CreateDirectory(Path.Combine(folder, "notes"))
         Using f As New formMainMenu
@@ -28,7 +19,7 @@ Public Class MenuTests
             Assert.Equal(2, f.GridEX1.RowCount)
             Dim rows = f.GridEX1.GetRows.ToDictionary(Function(r) CInt(r.Cells("slot").Value))
             Assert.Equal("DEMO", rows(1).Cells("license").Value)
-            Assert.Equal("Tomb", rows(1).Cells("name").Value)
+            Assert.Equal("Untitled room 1", rows(1).Cells("name").Value)
             Assert.Equal("ERROR", rows(2).Cells("license").Value)
 
             f.GridEX1.MoveTo(rows(1))
