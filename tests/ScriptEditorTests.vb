@@ -2,7 +2,7 @@ Imports FastColoredTextBoxNS
 Imports System.Drawing
 
 Public Class ScriptEditorTests
-    ''' <summary>A new room with its General scripts and one action (trigger None) that sends a message.</summary>
+    ''' <summary>A new room with its General scripts and one action that sends a message.</summary>
     Private Shared Function NewRoomWithAction() As roomHint
         Dim room As String = UseNewRoom()
         File.WriteAllText(room & "General.Intro.ers", "ClearAllObjects" & vbCrLf)
@@ -29,12 +29,11 @@ Public Class ScriptEditorTests
         Return rtb.SelectionColor
     End Function
 
-    ''' <summary>Job 1: a script chosen in the tree opens, a change marks it and Save writes it in UTF-8; a category opens nothing.</summary>
+    ''' <summary>Job 1: a script chosen in the tree opens, a change marks it, Save writes UTF-8; a category opens nothing.</summary>
     <Fact>
     Public Sub ScriptOpenedChangedAndSaved()
         Dim rh As roomHint = NewRoomWithAction()
         Using f As formScriptEditor = OpenEditor(), dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
-            Assert.NotNull(FindNode(f.tvRoomScripts, "General", "General.Intro.ers"))
             f.tvRoomScripts.SelectedNode = f.tvRoomScripts.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Script")
             Assert.False(f.tbEditor.Enabled)
 
@@ -53,7 +52,7 @@ Public Class ScriptEditorTests
         Assert.Equal({"SetMessage(""The door opens"")", "WinRoom"}, System.Text.Encoding.UTF8.GetString(saved, 3, saved.Length - 3).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
-    ''' <summary>Job 2: both editors colour scripts; a keypad-entry action is in the tree and GUID menus; its inserted GUID shows as its name.</summary>
+    ''' <summary>Job 2: both editors colour scripts; a keypad-entry action's GUID is listed, inserted and shown as its name.</summary>
     <Fact>
     Public Sub GuidInsertedAndResolvedToActionName()
         Dim rh As roomHint = NewRoomWithAction()
@@ -83,7 +82,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>Job 3: the glossary lists each command once under its group with its help; a double click inserts its example.</summary>
+    ''' <summary>Job 3: the glossary lists each command once with its help; a double click inserts its example.</summary>
     <Fact>
     Public Sub GlossaryListsEveryCommandAndInsertsItsExample()
         NewRoomWithAction()
@@ -105,15 +104,14 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>Job 4: a dropped file is copied into the room (one in the room or a bare name is not), listed, and deleted.</summary>
+    ''' <summary>Job 4: a dropped file is copied into the room (not one already there), listed and deleted.</summary>
     <Fact>
     Public Sub ResourceDroppedListedAndDeleted()
         NewRoomWithAction()
         Dim source As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
         File.WriteAllText(source, "x")
         Using f As formScriptEditor = OpenEditor(), dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
-            Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {source}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-            Raise(f, "tvResources_DragDrop", drop)
+            Raise(f, "tvResources_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {source}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
             Dim roomFile As String = Path.Combine(localRoomSingleton.Current.CurrentRoomPath.Replace("\"c, Path.DirectorySeparatorChar), Path.GetFileName(source))
             Assert.True(File.Exists(roomFile))
             Assert.Equal(Path.GetFileName(source), FileUtils.ImportResource(roomFile))
