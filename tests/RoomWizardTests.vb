@@ -103,7 +103,7 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
-    ''' <summary>A rebuilt script shows in the reopened editor, is kept after unticking "Automatically generate", and goes with its action.</summary>
+    ''' <summary>A rebuilt script shows in the reopened editor, stays after unticking autogenerate, goes with its action.</summary>
     <Fact>
     Public Sub RebuiltScriptIsShownAndKeptAfterUnticking()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
@@ -128,6 +128,7 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
+    ''' <summary>Closing saves the fields, their media and text locations moved in the preview.</summary>
     <Fact>
     Public Sub SavedRoomHoldsTheFieldsAndItsMedia()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
