@@ -1,5 +1,5 @@
 Public Class MigrationTests
-    ''' <summary>convertAll brings a v3.4 room up to date: named scripts become GUID-named actions, general scripts are written.</summary>
+    ''' <summary>convertAll brings a v3.4 room up to date: named scripts become actions.</summary>
     <Fact>
     Public Sub OlderRoomIsBroughtUpToDate()
         Dim room As String = UseNewRoom(1)
@@ -21,7 +21,7 @@ Public Class MigrationTests
         Assert.True(File.Exists(room & constants.afterTimerChangeScript))
     End Sub
 
-    ''' <summary>A v1.x room (ActiveRoom) is zipped into the ZIP folder, made if missing, and becomes room 1.</summary>
+    ''' <summary>A v1.x room is zipped into the ZIP folder, made if missing, and becomes room 1.</summary>
     <Fact>
     Public Sub VersionOneRoomIsBackedUpAndBecomesRoomOne()
         Dim folder As String = UseNewRoomsFolder()

@@ -1,5 +1,5 @@
 Public Class RoomTests
-    ''' <summary>Room settings open on the room's and save back what changed; "Start when Windows starts" toggles the Run value.</summary>
+    ''' <summary>Room settings load and save the room's; "Start when Windows starts" toggles the Run value.</summary>
     <Fact>
     Public Sub RoomSettingsLoadAndSave()
         UseNewRoom(3)
@@ -28,7 +28,7 @@ Public Class RoomTests
         Assert.Equal(ConnectionTypes.UDP, localRoomSingleton.Current.ConnectionType)
     End Sub
 
-    ''' <summary>A full export holds scripts, media and subfolders, a scripts-only one the scripts (GUID-named too); a bad place fails.</summary>
+    ''' <summary>Full exports hold scripts, media and subfolders, scripts-only ones the scripts; a bad place fails.</summary>
     <Fact>
     Public Sub RoomExportThenImport()
         Dim room As String = UseNewRoom(1)
@@ -56,7 +56,7 @@ Public Class RoomTests
         End Using
     End Sub
 
-    ''' <summary>A language added to the room gets translations in formLanguageEditor, which keeps them.</summary>
+    ''' <summary>formLanguageEditor keeps the translations of a room's language.</summary>
     <Fact>
     Public Sub LanguageEditorKeepsTranslations()
         UseNewRoom(1)

@@ -1,5 +1,5 @@
 Public Class SettingsTests
-    ''' <summary>"Activate license" refuses an empty key before asking; a key the licence server refuses adds no licence.</summary>
+    ''' <summary>"Activate license" refuses an empty key; a key the licence server refuses adds no licence.</summary>
     <Fact>
     Public Sub ActivationIsRefusedAndAddsNoLicence()
         Dim port As Integer = FreePort()

@@ -1,5 +1,5 @@
 Public Class StatisticsTests
-    ''' <summary>A game's save keeps another server's; formStatistics shows it (an hour counts 60 minutes), exports and clears.</summary>
+    ''' <summary>A game's save keeps another server's; formStatistics shows (75 minutes), exports and clears them.</summary>
     <Fact>
     Public Sub SessionsShowExportAndClear()
         UseNewRoom(1)
