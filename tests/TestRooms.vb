@@ -71,24 +71,26 @@ Public Class DialogCatcher
     Private ReadOnly t As Threading.Thread
 
     Public Sub New()
-        t = New Threading.Thread(Sub()
-                                          While running
-                                              Threading.Thread.Sleep(100)
-                                              For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                                  If f.Modal AndAlso Not closed.Contains(f) Then
-                                                      closed.Add(f)
-                                                      SyncLock Titles
-                                                          Titles.Add(f.Text)
-                                                      End SyncLock
-                                                      f.BeginInvoke(Sub()
-                                                                        If handOver IsNot Nothing AndAlso handOver(f) Then Return
-                                                                        If Answer = DialogResult.None Then f.Close() Else f.DialogResult = Answer
-                                                                    End Sub)
-                                                  End If
-                                              Next
-                                          End While
-                                      End Sub) With {.IsBackground = True}
+        t = New Threading.Thread(AddressOf Watch) With {.IsBackground = True}
         t.Start()
+    End Sub
+
+    Private Sub Watch()
+        While running
+            Threading.Thread.Sleep(100)
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                If f.Modal AndAlso Not closed.Contains(f) Then
+                    closed.Add(f)
+                    SyncLock Titles
+                        Titles.Add(f.Text)
+                    End SyncLock
+                    f.BeginInvoke(Sub()
+                                      If handOver IsNot Nothing AndAlso handOver(f) Then Return
+                                      If Answer = DialogResult.None Then f.Close() Else f.DialogResult = Answer
+                                  End Sub)
+                End If
+            Next
+        End While
     End Sub
 
     ''' <summary>The first modal T the program opens goes to handle instead, on the window's thread.</summary>
