@@ -32,8 +32,7 @@ Public Class ClientTests
             client = clientFormSingleton.Current
             client.Show()
             If server Is Nothing Then
-                Dim serverAway As Date = Now.AddSeconds(1)
-                PumpUntil(Function() Now > serverAway)
+                PumpUntil(Function() False, 1)
                 server = New simpletcpConnectorServer(port)
                 AddHandler server.OnReceive, Sub(s, e)
                                                  If e.Message.ToUpper.StartsWith("<?XML") Then fromClient.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
@@ -74,7 +73,7 @@ Public Class ClientTests
             Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "61")
             Send(ersMessageTypes.umtSetMessage, """Hello; you#there""; ""Red""")
             Send(ersMessageTypes.umtSetMessageLocationSize, "C; 10%; 50%; 20%; MiddleCenter")
-            ' The media player starts the timer from its own thread when the audio has ended; the server is told.
+            ' The timer starts when the audio has ended, and the server is told.
             Send(ersMessageTypes.umtPlayAudioFileAndStartTimer, "intro.mp3; 100; False")
             Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "60:59"))
             Assert.True(PumpUntil(Function() fromClient.Any(Function(c) c.MessageType = ersMessageTypes.umtStartTimer)))
@@ -133,14 +132,13 @@ Public Class ClientTests
     <Fact>
     Public Sub ClockAndVariablesFollowTheServer()
         WithClient(Sub()
-            Dim roomTime As Integer = localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60
             Send(ersMessageTypes.umtTimerFormat, "HHMMSS")
             Send(ersMessageTypes.umtLoopTimer, "")
             Send(ersMessageTypes.umtJumpToTimer, "0.05")
             Send(ersMessageTypes.umtStartTimer, "")
             ' three seconds, then round again from the room's time
-            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = formatUtils.GetTime(roomTime - 1, "HHMMSS"), 8))
-            ' the same command twice, and one of another room, are taken once and not at all
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = formatUtils.GetTime(localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60 - 1, "HHMMSS"), 8))
+            ' a command sent twice counts once, another room's not at all
             Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
             server.sendCommand(Send(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1"))
             server.sendCommand(New ersCommand("1", ersMessageTypes.umtIncreaseRemainingTimeMinutes, "5", Guid.NewGuid))
