@@ -8,7 +8,7 @@ Public Class RoomWizardTests
 
     ''' <summary>A new room with a font this computer has, and a wizard loaded on it.</summary>
     Private Shared Function NewWizard() As newRoomWizard4
-        TestRooms.UseNewRoom()
+        UseNewRoom()
         localRoomSingleton.Current.RoomTemplate.roomFont.FontFamily = "DejaVu Sans"
         Dim w As New newRoomWizard4()
         Run(w, "resetWizard")
@@ -74,12 +74,11 @@ Public Class RoomWizardTests
             Assert.Equal({"Alpha", "Zulu"}, {w.cbWinAction.Text, w.cbLoseAction.Text})
 
             localRoomSingleton.Current.ExternalControllers.AddRange({New externalController With {.ID = 2}, New externalController With {.ID = 10}})
-            Dim picture As String = NewImage("clue.png")
             dialogs.Reply(Of formActionWizard2)(Sub(f)
                                                     f.tbName.Text = "Door"
                                                     f.rbKeypad.Checked = True
                                                     f.tbKeypadCode.Text = "1234"
-                                                    f.tbSceneImage.Text = picture
+                                                    f.tbSceneImage.Text = NewImage("clue.png")
                                                     f.cbEmExternalMessageDevice.SelectedIndex = f.cbEmExternalMessageDevice.FindStringExact("10 - New microcontroller")
                                                     f.cbFollowUpAction.SelectedIndex = f.cbFollowUpAction.FindStringExact("Light switch")
                                                     f.cKeyPadFalse.SelectedIndex = f.cKeyPadFalse.FindStringExact("Mike")
@@ -142,7 +141,7 @@ Public Class RoomWizardTests
                                          End Sub)
             Raise(w.btnPreview, "OnClick")
             w.Hide()
-            Raise(w, "newRoomWizard2_Closing", New System.ComponentModel.CancelEventArgs)
+            Raise(w, "newRoomWizard2_Closing", New ComponentModel.CancelEventArgs)
 
             Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
@@ -153,7 +152,7 @@ Public Class RoomWizardTests
             Assert.Equal(42, t.headerLabel.LocationXp)
             Assert.Equal("cellar.png", t.GameBackgroundImageFile)
             Assert.Contains("SetScreenBackgroundImage(""cellar.png"")", File.ReadAllText(room & "General.Start.ers"))
-            ' The field now holds the room's copy, and its preview shows it.
+            ' the field and its preview hold the room's copy
             Assert.Equal(room & "cellar.png", w.pbPreviewImage2.Tag)
         End Using
     End Sub
@@ -173,7 +172,7 @@ Public Class RoomWizardTests
 
     <Fact>
     Public Sub ActionLocationPreviewKeepsWhatWasMoved()
-        TestRooms.UseNewRoom()
+        UseNewRoom()
         Using f As New formActionWizard2(), dialogs As New DialogCatcher
             f.rh = New roomHint()
             f.SceneFont = New localRoomLayoutLabelObject("DejaVu Sans", False, False, False, "", "")
