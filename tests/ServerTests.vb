@@ -7,7 +7,7 @@ Public Class ServerTests
 
     ''' <summary>A fresh room in a new rooms folder, loaded the way the server loads its slot.</summary>
     Private Shared Function NewRoom(slot As Integer) As localRoomObject
-        TestRooms.UseNewRoom(slot)
+        UseNewRoom(slot)
         startupParametersSingleton.Current.StartupType = StartupTypes.Server
         kpiSingleton.reloadKpiFile()
         Dim room As localRoomObject = localRoomSingleton.Current
@@ -247,9 +247,8 @@ Public Class ServerTests
         server.startRoom()
         Dim deviceLink As Task(Of TcpClient) = device.AcceptTcpClientAsync()
 
-        Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
         For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
-            Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString(url & a))
+            Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString($"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action={a}"))
             Assert.True(PumpUntil(Function() request.IsCompleted))
         Next
         PumpUntil(Function() server.variables.ContainsKey("remote"))
