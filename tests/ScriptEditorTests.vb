@@ -62,8 +62,9 @@ Public Class ScriptEditorTests
             f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "Keypad entry", "Open the door")
             Assert.Equal("SetMessage(""The door opens"")", f.tbEditor.Lines(0))
             Assert.Equal(rh.rhGUID, guidItem(w.cmEditor).Tag)
-            f.tbEditor.Text = "SetMessage(""Alert me"") // PlayAudioFile" & vbCrLf & "RunScript("""")"
-            w.tbEditor.Text = "SetMessage(""Alert me"") // PlayAudioFile" & vbCrLf & ":autogen:WinRoom"
+            Dim coloured As String = "SetMessage(""Alert me"") // PlayAudioFile" & vbCrLf
+            f.tbEditor.Text = coloured & "RunScript("""")"
+            w.tbEditor.Text = coloured & ":autogen:WinRoom"
             For Each tb As FastColoredTextBox In {f.tbEditor, w.tbEditor}
                 Assert.Equal(Color.Blue.ToArgb, ColorAt(tb, "SetMessage").ToArgb)
                 Assert.Equal(Color.Maroon.ToArgb, ColorAt(tb, "Alert").ToArgb)
@@ -86,10 +87,9 @@ Public Class ScriptEditorTests
     <Fact>
     Public Sub GlossaryListsEveryCommandAndInsertsItsExample()
         NewRoomWithAction()
-        Dim offered = ScriptFunctions.GetScriptFunctions.Where(Function(sf) sf.ShowInEditor).ToList
         Using f As formScriptEditor = OpenEditor()
             Dim listed = f.tvFunctions.Nodes.Cast(Of TreeNode).SelectMany(Function(g) g.Nodes.Cast(Of TreeNode).Select(Function(n) g.Text & "." & n.Text)).ToList
-            Assert.Equal(offered.Select(Function(sf) sf.Group.ToString & "." & sf.FunctionName).OrderBy(Function(s) s), listed.OrderBy(Function(s) s))
+            Assert.Equal(ScriptFunctions.GetScriptFunctions.Where(Function(sf) sf.ShowInEditor).Select(Function(sf) sf.Group.ToString & "." & sf.FunctionName).OrderBy(Function(s) s), listed.OrderBy(Function(s) s))
             Assert.Equal(f.tvFunctions.Nodes.Count, f.tvFunctions.Nodes.Cast(Of TreeNode).Select(Function(g) g.Text).Distinct.Count)
 
             f.tvRoomScripts.SelectedNode = FindNode(f.tvRoomScripts, "General", "General.Intro.ers")
