@@ -34,8 +34,7 @@ Public Class MigrationTests
             Assert.True(dialogs.Saw("v1.0 to v2.0 migration"))
             Assert.DoesNotContain("An error occured", dialogs.Titles)
         End Using
-        Dim backup As String = Directory.GetFiles(FileUtils.GetZIPfilePath(), "*.BACKUP.zip").Single(Function(f) File.GetLastWriteTime(f) >= started)
-        File.Delete(backup)
+        File.Delete(Directory.GetFiles(FileUtils.GetZIPfilePath(), "*.BACKUP.zip").Single(Function(f) File.GetLastWriteTime(f) >= started))
         Assert.False(Directory.Exists(Path.Combine(folder, "ActiveRoom")))
         Assert.True(File.Exists(Path.Combine(folder, "1", "SETTINGS.XML")))
     End Sub

@@ -18,7 +18,7 @@ Public Class RoomTests
             Assert.EndsWith("/CLIENT /SLOT;3", CStr(run.GetValue(rk)))
             Assert.Equal("Don't start when Windows starts", f.btnAutoStart.Text)
             Raise(f, "btnAutoStart_Click")
-            Assert.Null(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").GetValue(rk))
+            Assert.Null(run.GetValue(rk))
             f.tbRoomName.Text = "Laboratory 2"
             Raise(f, "btnSave_Click")
         End Using

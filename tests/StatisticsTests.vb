@@ -21,7 +21,7 @@ Public Class StatisticsTests
             f.Show()
             Assert.Equal(2, f.geSessions.RowCount)
             Assert.Equal(75, CInt(f.geSessions.GetRows().Single(Function(x) CStr(x.Cells("ID").Value) = r.ID).Cells("MinutesElapsed").Value))
-            Dim csv = CType(CallShared(GetType(kpiSingleton), "getKpiList"), List(Of String))
+            Dim csv As List(Of String) = CallShared(GetType(kpiSingleton), "getKpiList")
             Assert.Equal(3, csv.Count)
             Assert.Contains(csv, Function(l) l.Contains(r.ID))
 
