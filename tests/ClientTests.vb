@@ -1,23 +1,15 @@
 Imports System.Collections.Concurrent
 Imports System.Drawing
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 
-''' <summary>
-''' The players' screen (formClient, roomClientInstance): live, fed by the program's own server
-''' connection on 127.0.0.1, and as the editors' preview.
-''' </summary>
+''' <summary>The players' screen (formClient): live on the program's own server link, and as preview.</summary>
 Public Class ClientTests
     Private Shared ReadOnly fromClient As New ConcurrentQueue(Of ersCommand)
     Private Shared server As simpletcpConnectorServer
     Private Shared port As Integer
     Private Shared client As formClient
 
-    ''' <summary>
-    ''' Runs a with a client of a room on 127.0.0.1 started as the program starts it, and closes it
-    ''' after. The first client starts while the server is away and connects once it is there.
-    ''' </summary>
+    ''' <summary>Runs a with a client started as the program does (the first before the server), then closes it.</summary>
     Private Shared Sub WithClient(a As Action)
         Dim startupType As StartupTypes = startupParametersSingleton.Current.StartupType
         client = Nothing
@@ -40,8 +32,7 @@ Public Class ClientTests
             client = clientFormSingleton.Current
             client.Show()
             If server Is Nothing Then
-                Dim serverAway As Date = Now.AddSeconds(1)
-                PumpUntil(Function() Now > serverAway)
+                PumpUntil(Function() False, 1)
                 server = New simpletcpConnectorServer(port)
                 AddHandler server.OnReceive, Sub(s, e)
                                                  If e.Message.ToUpper.StartsWith("<?XML") Then fromClient.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
@@ -75,43 +66,25 @@ Public Class ClientTests
     End Function
 
     <Fact>
-    Public Sub ClientTakesEachCommandOfItsRoomOnce()
-        WithClient(Sub()
-            Send(ersMessageTypes.umtTimerFormat, "HHMMSS")
-            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
-            server.sendCommand(Send(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1"))
-            server.sendCommand(New ersCommand("1", ersMessageTypes.umtIncreaseRemainingTimeMinutes, "5", Guid.NewGuid))
-            Send(ersMessageTypes.umtSetHeaderCaption, "taken")
-            Assert.True(PumpUntil(Function() Shown("lblHeader").Text = "taken"))
-            Assert.Equal("00:11:00", Shown("lblTimer").Text)
-        End Sub)
-    End Sub
-
-    <Fact>
     Public Sub ServerCommandsChangeWhatTheClientShows()
         WithClient(Sub()
             File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "intro.mp3", "")
             Send(ersMessageTypes.umtTimerFormat, "MMSS")
-            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "1")
-            Send(ersMessageTypes.umtSetHeaderCaption, "Clues: [HintTokens]")
-            Send(ersMessageTypes.umtUpdateClientVariables, "HintTokens;3")
+            Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "61")
             Send(ersMessageTypes.umtSetMessage, """Hello; you#there""; ""Red""")
             Send(ersMessageTypes.umtSetMessageLocationSize, "C; 10%; 50%; 20%; MiddleCenter")
-            ' The media player starts the timer from its own thread when the audio has ended; the server is told.
+            ' The timer starts when the audio has ended, and the server is told.
             Send(ersMessageTypes.umtPlayAudioFileAndStartTimer, "intro.mp3; 100; False")
-            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:59"))
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "60:59"))
             Assert.True(PumpUntil(Function() fromClient.Any(Function(c) c.MessageType = ersMessageTypes.umtStartTimer)))
 
             Dim message As Control = Shown("lblMessage")
-            Assert.Equal("Clues: 3", Shown("lblHeader").Text)
             Assert.Equal("Hello; you" & vbCrLf & "there", message.Text)
             Assert.Equal(Color.Red.ToArgb, message.ForeColor.ToArgb)
             Assert.InRange(message.Left, client.ClientSize.Width \ 4 - 1, client.ClientSize.Width \ 4 + 1)
             Assert.InRange(message.Width, client.ClientSize.Width \ 2 - 1, client.ClientSize.Width \ 2 + 1)
 
-            Using pic As New Bitmap(4, 4), f As FileStream = File.Create(localRoomSingleton.Current.CurrentRoomPath & "pic.png")
-                pic.Save(f, Imaging.ImageFormat.Png)
-            End Using
+            File.Copy(NewImage("pic.png"), localRoomSingleton.Current.CurrentRoomPath & "pic.png", True)
             Dim image As Control = Shown("pbImage")
             Send(ersMessageTypes.umtSetImage, "pic.png; True")
             Assert.True(PumpUntil(Function() image.Visible AndAlso image.Width >= client.ClientSize.Width))
@@ -133,9 +106,12 @@ Public Class ClientTests
         End Sub)
     End Sub
 
+    ''' <summary>A pressed button, a typed keycode and a wrong one send their scripts to the server.</summary>
     <Fact>
-    Public Sub ButtonPressSendsItsScriptToTheServer()
+    Public Sub ButtonPressAndTypedKeycodeSendTheirScriptsToTheServer()
         WithClient(Sub()
+            Send(ersMessageTypes.umtAddKeyCode, "4711; door-script")
+            Send(ersMessageTypes.umtSetKeyCodeNotFoundScript, "wrong-script")
             Send(ersMessageTypes.umtAddButton, "clue; Ask a clue; ; 10; 10; 200; 100; press-script")
             Dim button As Control = Nothing
             Assert.True(PumpUntil(Function()
@@ -146,21 +122,27 @@ Public Class ClientTests
             Assert.True(PumpUntil(Function() Ran("press-script")))
             Send(ersMessageTypes.umtSetFontColor, "Yellow")
             Assert.True(PumpUntil(Function() button.ForeColor.ToArgb = Color.Yellow.ToArgb))
+            For Each ch As Char In "4711" & vbCr & "12" & vbCr
+                Raise(client, "OnKeyPress", New KeyPressEventArgs(ch))
+            Next
+            Assert.True(PumpUntil(Function() Ran("door-script") AndAlso Ran("wrong-script")))
         End Sub)
     End Sub
 
     <Fact>
     Public Sub ClockAndVariablesFollowTheServer()
         WithClient(Sub()
-            Dim roomTime As Integer = localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60
             Send(ersMessageTypes.umtTimerFormat, "HHMMSS")
             Send(ersMessageTypes.umtLoopTimer, "")
             Send(ersMessageTypes.umtJumpToTimer, "0.05")
             Send(ersMessageTypes.umtStartTimer, "")
             ' three seconds, then round again from the room's time
-            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = formatUtils.GetTime(roomTime - 1, "HHMMSS"), 8))
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = formatUtils.GetTime(localRoomSingleton.Current.RoomTemplate.RemainingMinutes * 60 - 1, "HHMMSS"), 8))
+            ' a command sent twice counts once, another room's not at all
             Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "10")
-            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:09:59"))
+            server.sendCommand(Send(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1"))
+            server.sendCommand(New ersCommand("1", ersMessageTypes.umtIncreaseRemainingTimeMinutes, "5", Guid.NewGuid))
+            Assert.True(PumpUntil(Function() Shown("lblTimer").Text = "00:10:59"))
 
             Send(ersMessageTypes.umtSetHeaderCaption, "[a][b]")
             Send(ersMessageTypes.umtUpdateClientVariables, "a;1")
@@ -171,40 +153,22 @@ Public Class ClientTests
     End Sub
 
     <Fact>
-    Public Sub TypedKeycodeRunsItsScriptOrTheNotFoundOne()
-        WithClient(Sub()
-            Send(ersMessageTypes.umtAddKeyCode, "4711; door-script")
-            Send(ersMessageTypes.umtSetKeyCodeNotFoundScript, "wrong-script")
-            Send(ersMessageTypes.umtSetHeaderCaption, "keys")
-            Assert.True(PumpUntil(Function() Shown("lblHeader").Text = "keys"))
-            For Each ch As Char In "4711" & vbCr & "12" & vbCr
-                Raise(client, "OnKeyPress", New KeyPressEventArgs(ch))
-            Next
-            Assert.True(PumpUntil(Function() Ran("door-script") AndAlso Ran("wrong-script")))
-        End Sub)
-    End Sub
-
-    <Fact>
     Public Sub PreviewHandsTheMovedLabelBack()
         Dim header As New localRoomLayoutLabelObject(labelTypes.lblHeader, 0, 0, 50, 10, 24, "", "MiddleCenter")
         Using preview As New formClient(radPreviewMode.ActionWizard) With {.SceneHeaderObject = header}
             preview.Show()
             Dim label As Control = preview.Controls.Find("lblHeader", True)(0)
             Dim scene As Size = label.Parent.ClientSize
+            Dim moved As New MouseEventArgs(MouseButtons.Left, 1, 20 + scene.Width \ 4, 5 + scene.Height \ 5, 0)
             Raise(label, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 5, 0))
-            Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 20 + scene.Width \ 4, 5 + scene.Height \ 5, 0))
-            Raise(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 20 + scene.Width \ 4, 5 + scene.Height \ 5, 0))
+            Raise(label, "OnMouseMove", moved)
+            Raise(label, "OnMouseUp", moved)
             DirectCast(preview.Controls.Find("btnOK", True)(0), Button).PerformClick()
 
             Assert.InRange(header.LocationXp, 24.5, 25.5)
             Assert.InRange(header.LocationYp, 19.5, 20.5)
             Assert.InRange(header.SizeWidthp, 49.5, 50.5)
         End Using
-    End Sub
-
-    <Fact>
-    Public Sub TimerWithoutHoursShowsAllMinutes()
-        Assert.Equal("60:00", formatUtils.GetTime(3600, "MMSS"))
     End Sub
 
     <Fact>

@@ -1,37 +1,18 @@
-Imports System.Drawing
 Imports System.Reflection
-Imports System.Windows.Forms
 
-''' <summary>
-''' The room wizard (newRoomWizard4) and its action editor (formActionWizard2), driven through their
-''' own controls and members.
-''' </summary>
+''' <summary>The room wizard (newRoomWizard4) and its action editor (formActionWizard2).</summary>
 Public Class RoomWizardTests
-    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-
     Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
-        Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
+        Return o.GetType().GetMethod(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
     End Function
 
-    ''' <summary>
-    ''' A new room (in a folder of its own) with a font this computer has, and a wizard loaded on it.
-    ''' </summary>
+    ''' <summary>A new room with a font this computer has, and a wizard loaded on it.</summary>
     Private Shared Function NewWizard() As newRoomWizard4
-        TestRooms.UseNewRoom()
+        UseNewRoom()
         localRoomSingleton.Current.RoomTemplate.roomFont.FontFamily = "DejaVu Sans"
         Dim w As New newRoomWizard4()
         Run(w, "resetWizard")
         Return w
-    End Function
-
-    Private Shared Function NewImage(name As String) As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "brisazo-tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Dim file As String = Path.Combine(folder, name)
-        Using b As New Bitmap(4, 4)
-            b.Save(file, Imaging.ImageFormat.Png)
-        End Using
-        Return file
     End Function
 
     <Fact>
@@ -67,7 +48,6 @@ Public Class RoomWizardTests
             Assert.Equal("Keypad entry", rows("Open door"))
             Assert.Equal("Timed event (schedule)", rows("Every morning"))
 
-            ' A double click on the current row opens the action editor on that action.
             Dim shown As String = ""
             dialogs.Reply(Of formActionWizard2)(Sub(f)
                                                     shown = f.tbName.Text
@@ -79,36 +59,7 @@ Public Class RoomWizardTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub NewActionIsCopiedBackSavedAndScripted()
-        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
-            Dim picture As String = NewImage("clue.png")
-            dialogs.Reply(Of formActionWizard2)(Sub(f)
-                                                    f.tbName.Text = "Show clue"
-                                                    f.rbKeypad.Checked = True
-                                                    f.tbKeypadCode.Text = "1234"
-                                                    f.tbSceneImage.Text = picture
-                                                    f.btnSave.PerformClick()
-                                                End Sub)
-            Raise(w.tsmAddHint, "OnClick")
-
-            Dim room As String = localRoomSingleton.Current.CurrentRoomPath
-            localRoomSingleton.Free()
-            Dim rh As roomHint = localRoomSingleton.Current.RoomTemplate.roomHints.Single(Function(h) h.Name = "Show clue")
-            Assert.Equal(RoomHintTriggerTypes.KeypadEntry, rh.TriggerType)
-            Assert.Equal("clue.png", rh.ImageFileAction)
-            Assert.True(File.Exists(room & "clue.png"))
-            Assert.Contains(":autogen:SetImage(""clue.png"")", File.ReadAllText(room & rh.rhGUID))
-            Assert.Contains($"AddKeyCode(""1234""; ""{rh.rhGUID}"")", File.ReadAllText(room & "General.Start.ers"))
-            Dim grid As Janus.Windows.GridEX.GridEX = w.GridEX1
-            Assert.Equal("Show clue", grid.GetRows().Single().Cells("Action").Value)
-        End Using
-    End Sub
-
-    ''' <summary>
-    ''' The win, lose and follow-up lists show the action whose GUID they hold: what is picked (or
-    ''' stored) is what gets saved.
-    ''' </summary>
+    ''' <summary>A new action is saved and scripted with what was picked; win and lose show what is stored.</summary>
     <Fact>
     Public Sub PickedActionsAreWhatGetsSaved()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
@@ -125,6 +76,9 @@ Public Class RoomWizardTests
             localRoomSingleton.Current.ExternalControllers.AddRange({New externalController With {.ID = 2}, New externalController With {.ID = 10}})
             dialogs.Reply(Of formActionWizard2)(Sub(f)
                                                     f.tbName.Text = "Door"
+                                                    f.rbKeypad.Checked = True
+                                                    f.tbKeypadCode.Text = "1234"
+                                                    f.tbSceneImage.Text = NewImage("clue.png")
                                                     f.cbEmExternalMessageDevice.SelectedIndex = f.cbEmExternalMessageDevice.FindStringExact("10 - New microcontroller")
                                                     f.cbFollowUpAction.SelectedIndex = f.cbFollowUpAction.FindStringExact("Light switch")
                                                     f.cKeyPadFalse.SelectedIndex = f.cKeyPadFalse.FindStringExact("Mike")
@@ -132,19 +86,23 @@ Public Class RoomWizardTests
                                                 End Sub)
             Raise(w.tsmAddHint, "OnClick")
 
+            Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
             t = localRoomSingleton.Current.RoomTemplate
             Assert.Equal({guidOf("Alpha"), guidOf("Zulu")}, {t.WinAction, t.LoseAction})
             Dim door As roomHint = t.roomHints.Single(Function(h) h.Name = "Door")
             Assert.Equal({guidOf("Light switch"), guidOf("Mike")}, {door.FollowUpScript, door.KeypadTriggerIncorrectScript})
             Assert.Equal(10, door.ExternalDeviceID)
+            Assert.Equal(RoomHintTriggerTypes.KeypadEntry, door.TriggerType)
+            Assert.Equal("clue.png", door.ImageFileAction)
+            Assert.True(File.Exists(room & "clue.png"))
+            Assert.Contains(":autogen:SetImage(""clue.png"")", File.ReadAllText(room & door.rhGUID))
+            Assert.Contains($"AddKeyCode(""1234""; ""{door.rhGUID}"")", File.ReadAllText(room & "General.Start.ers"))
+            Assert.Single(w.GridEX1.GetRows(), Function(r) CStr(r.Cells("Action").Value) = "Door")
         End Using
     End Sub
 
-    ''' <summary>
-    ''' After "Advanced" rebuilt a generated script, the reopened editor shows it, so Save after
-    ''' unticking "Automatically generate" keeps the generated lines.
-    ''' </summary>
+    ''' <summary>A rebuilt script shows in the reopened editor, stays after unticking autogenerate, goes with its action.</summary>
     <Fact>
     Public Sub RebuiltScriptIsShownAndKeptAfterUnticking()
         Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
@@ -160,32 +118,30 @@ Public Class RoomWizardTests
             Run(w, "EditHint", rh, True)
 
             Assert.Contains(":autogen:SetMessage(""Hello""", shown)
-            Assert.Contains(":autogen:SetMessage(""Hello""", File.ReadAllText(localRoomSingleton.Current.CurrentRoomPath & rh.rhGUID))
+            Dim script As String = localRoomSingleton.Current.CurrentRoomPath & rh.rhGUID
+            Assert.Contains(":autogen:SetMessage(""Hello""", File.ReadAllText(script))
+
+            Assert.True(localRoomSingleton.Current.removeHintWithGUID(rh.rhGUID.ToLower(), True))
+            Assert.False(File.Exists(script))
+            Assert.Empty(localRoomSingleton.Current.RoomTemplate.roomHints)
         End Using
     End Sub
 
-    <Fact>
-    Public Sub RemovingAnActionByGuidDeletesItsScript()
-        Dim room As String = TestRooms.UseNewRoom()
-        Dim rh As New roomHint With {.Name = "Alarm"}
-        localRoomSingleton.Current.RoomTemplate.roomHints.Add(rh)
-        localRoomSingleton.Current.RoomTemplate.rebuildScripts()
-        Assert.True(File.Exists(room & rh.rhGUID))
-
-        Assert.True(localRoomSingleton.Current.removeHintWithGUID(rh.rhGUID.ToLower(), True))
-
-        Assert.False(File.Exists(room & rh.rhGUID))
-        Assert.Empty(localRoomSingleton.Current.RoomTemplate.roomHints)
-    End Sub
-
+    ''' <summary>Closing saves the fields, their media and text locations moved in the preview.</summary>
     <Fact>
     Public Sub SavedRoomHoldsTheFieldsAndItsMedia()
-        Using w As newRoomWizard4 = NewWizard()
+        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
             w.eHeaderLabel.Text = "Hurry up"
             w.nMinutes1.Value = 75
             w.cbShadow.Checked = True
             w.eBackgroundStart.Text = NewImage("cellar.png")
-            Run(w, "saveRoomTemplate")
+            dialogs.Reply(Of formClient)(Sub(f)
+                                             f.SceneHeaderObject.LocationXp = 42
+                                             f.DialogResult = DialogResult.OK
+                                         End Sub)
+            Raise(w.btnPreview, "OnClick")
+            w.Hide()
+            Raise(w, "newRoomWizard2_Closing", New ComponentModel.CancelEventArgs)
 
             Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
@@ -193,9 +149,10 @@ Public Class RoomWizardTests
             Assert.Equal("Hurry up", t.GameHeaderLabel)
             Assert.Equal(75, t.RemainingMinutes)
             Assert.True(t.roomFont.dropShadow)
+            Assert.Equal(42, t.headerLabel.LocationXp)
             Assert.Equal("cellar.png", t.GameBackgroundImageFile)
             Assert.Contains("SetScreenBackgroundImage(""cellar.png"")", File.ReadAllText(room & "General.Start.ers"))
-            ' The field now holds the room's copy, and its preview shows it.
+            ' the field and its preview hold the room's copy
             Assert.Equal(room & "cellar.png", w.pbPreviewImage2.Tag)
         End Using
     End Sub
@@ -203,8 +160,7 @@ Public Class RoomWizardTests
     <Fact>
     Public Sub AudioSamplePlaysAndAClickStopsIt()
         Using w As newRoomWizard4 = NewWizard()
-            Dim sound As String = NewImage("alert.wav")
-            w.eAlertSound.Text = sound
+            w.eAlertSound.Text = NewImage("alert.wav")
             mediaUtils.stopSingleSoundsPlaying()
 
             Raise(w.btnPlayAlertAudio, "OnClick")
@@ -215,24 +171,8 @@ Public Class RoomWizardTests
     End Sub
 
     <Fact>
-    Public Sub TextLocationsMovedInThePreviewAreTheRoomsAfterwards()
-        Using w As newRoomWizard4 = NewWizard(), dialogs As New DialogCatcher
-            dialogs.Reply(Of formClient)(Sub(f)
-                                             f.SceneHeaderObject.LocationXp = 42
-                                             f.DialogResult = DialogResult.OK
-                                         End Sub)
-            Raise(w.btnPreview, "OnClick")
-            w.Hide()
-            Raise(w, "newRoomWizard2_Closing", New System.ComponentModel.CancelEventArgs)
-
-            localRoomSingleton.Free()
-            Assert.Equal(42, localRoomSingleton.Current.RoomTemplate.headerLabel.LocationXp)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub ActionLocationPreviewKeepsWhatWasMoved()
-        TestRooms.UseNewRoom()
+        UseNewRoom()
         Using f As New formActionWizard2(), dialogs As New DialogCatcher
             f.rh = New roomHint()
             f.SceneFont = New localRoomLayoutLabelObject("DejaVu Sans", False, False, False, "", "")

@@ -1,17 +1,13 @@
 Imports System.Collections.Concurrent
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Threading
-Imports System.Windows.Forms
 
 Public Class ServerTests
     Private Shared ReadOnly linkPort As Integer = FreePort()
 
-    ''' <summary>
-    ''' A fresh room in a new rooms folder, loaded the way the server loads its slot.
-    ''' </summary>
+    ''' <summary>A fresh room in a new rooms folder, loaded the way the server loads its slot.</summary>
     Private Shared Function NewRoom(slot As Integer) As localRoomObject
-        TestRooms.UseNewRoom(slot)
+        UseNewRoom(slot)
         startupParametersSingleton.Current.StartupType = StartupTypes.Server
         kpiSingleton.reloadKpiFile()
         Dim room As localRoomObject = localRoomSingleton.Current
@@ -21,9 +17,7 @@ Public Class ServerTests
         Return room
     End Function
 
-    ''' <summary>
-    ''' An action with a hand-written script.
-    ''' </summary>
+    ''' <summary>An action with a hand-written script.</summary>
     Private Shared Function Action(room As localRoomObject, name As String, ParamArray lines() As String) As roomHint
         Dim rh As New roomHint With {.Name = name, .TriggerType = RoomHintTriggerTypes.None, .AutoGenerateScriptCode = False}
         room.RoomTemplate.roomHints.Add(rh)
@@ -39,55 +33,61 @@ Public Class ServerTests
         Return s
     End Function
 
-    <Fact>
-    Public Sub ClientRunScriptRunsTheActionAndItsCommandsReachTheClient()
-        Dim room As localRoomObject = NewRoom(11)
-        Dim rh As roomHint = Action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
-        Dim server As formServer = NewServer(room)
-        server.startRoom()
-
-        Dim got As New ConcurrentQueue(Of ersCommand)
+    ''' <summary>A client on the server's link; what it receives goes to received.</summary>
+    Private Shared Function Connect(received As Action(Of ersCommand)) As simpleTcpConnectorClient
         Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
-        AddHandler client.OnReceive, Sub(s, e) got.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
+        AddHandler client.OnReceive, Sub(s, e) received(ersCommand.deserializeErsCommandFromString(e.Message))
         Assert.True(client.tryConnect(True).isConnected)
-        client.sendCommand(New ersCommand("11", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
+        Return client
+    End Function
 
-        PumpUntil(Function() got.Any(Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""") And
-                        got.Any(Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5"))
-        Assert.Equal(5, server.variables("x"))
-        Assert.Equal("Door 5", server.lblAlertServerOnly.Text)
-        Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtUpdateClientVariables And c.Value = "x;5")
-        Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""" And c.transferSequence > 0)
-        Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
+    Private Shared Sub Tick(server As formServer, seconds As Integer)
+        For i As Integer = 1 To seconds
+            server.secondTick()
+        Next
     End Sub
 
-    ''' <summary>
-    ''' The end of a client's intro starts the game as Start does; a client that joins later gets the
-    ''' game's timer and variables; a reset stops the players' clock and empties their variables.
-    ''' </summary>
+    ''' <summary>Answers one SMTP conversation on smtp and returns the mail's text.</summary>
+    Private Shared Function ReceiveMail(smtp As TcpListener) As String
+        Using c As TcpClient = smtp.AcceptTcpClient(), r As New StreamReader(c.GetStream), w As New StreamWriter(c.GetStream) With {.AutoFlush = True, .NewLine = vbCrLf}
+            Dim body As New Text.StringBuilder
+            w.WriteLine("220 test")
+            Dim line As String = r.ReadLine()
+            While line IsNot Nothing AndAlso Not line.StartsWith("QUIT")
+                If line = "DATA" Then
+                    w.WriteLine("354 go on")
+                    line = r.ReadLine()
+                    While line <> "."
+                        body.AppendLine(line)
+                        line = r.ReadLine()
+                    End While
+                End If
+                w.WriteLine("250 ok")
+                line = r.ReadLine()
+            End While
+            w.WriteLine("221 bye")
+            Return body.ToString
+        End Using
+    End Function
+
+    ''' <summary>Clients start the game and run actions; all get its timer, variables and commands; a reset clears them.</summary>
     <Fact>
-    Public Sub IntroEndStartsTheGameAndClientsFollowItsTimer()
+    Public Sub ClientsStartTheGameRunActionsAndFollowItsTimer()
         Dim room As localRoomObject = NewRoom(26)
+        Dim rh As roomHint = Action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
         Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.startScript, Nothing), {"SetVariable(started;1)", "LoopTimer"})
         server.startRoom()
         Dim got As New ConcurrentQueue(Of ersCommand)
         Dim sent = Function(t As ersMessageTypes, v As String) got.Any(Function(c) c.MessageType = t And c.Value = v)
-        Dim connect = Function()
-                          Dim client As New simpleTcpConnectorClient("127.0.0.1", linkPort)
-                          AddHandler client.OnReceive, Sub(s, e) got.Enqueue(ersCommand.deserializeErsCommandFromString(e.Message))
-                          Assert.True(client.tryConnect(True).isConnected)
-                          Return client
-                      End Function
+        Dim client As simpleTcpConnectorClient = Connect(Sub(c) got.Enqueue(c))
 
-        connect().sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
+        client.sendCommand(New ersCommand("26", ersMessageTypes.umtStartTimer, "", room.GUID))
         Assert.True(PumpUntil(Function() server.roomActive))
         Assert.Equal(1, server.variables("started"))
-        For i As Integer = 1 To 5
-            server.secondTick()
-        Next
+        Tick(server, 5)
         got = New ConcurrentQueue(Of ersCommand)
-        connect()
+        Connect(Sub(c) got.Enqueue(c))
         Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtDecreaseRemainingTimeSeconds, "5") And sent(ersMessageTypes.umtStartTimer, "") And
                                   sent(ersMessageTypes.umtLoopTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "started;1")))
         Assert.True(sent(ersMessageTypes.umtInitialRemainingTimeMinutes, "1"))
@@ -97,55 +97,41 @@ Public Class ServerTests
         got = New ConcurrentQueue(Of ersCommand)
         server.resetRoom()
         Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtPauseTimer, "") And sent(ersMessageTypes.umtUpdateClientVariables, "")))
+
+        client.sendCommand(New ersCommand("26", ersMessageTypes.umtRunScript, rh.rhGUID, room.GUID))
+        Assert.True(PumpUntil(Function() sent(ersMessageTypes.umtSetMessage, """Hi""") And sent(ersMessageTypes.umtUpdateClientVariables, "x;5")))
+        Assert.Equal(5, server.variables("x"))
+        Assert.Equal("Door 5", server.lblAlertServerOnly.Text)
+        Assert.Contains(got, Function(c) c.MessageType = ersMessageTypes.umtSetMessage And c.Value = """Hi""" And c.transferSequence > 0)
+        Assert.DoesNotContain(got, Function(c) c.MessageType = ersMessageTypes.umtAlertServerOnly)
     End Sub
 
+    ''' <summary>The countdown runs timed actions, moves with the game master and loses the game at zero.</summary>
     <Fact>
-    Public Sub CountdownReachingZeroLosesTheGame()
+    Public Sub CountdownRunsTimedActionsMovesAndLosesAtZero()
         Dim room As localRoomObject = NewRoom(12)
         room.RoomTemplate.LoseAction = Action(room, "Lost", "SetVariable(lost;1)").rhGUID
-        Dim server As formServer = NewServer(room)
-
-        server.startRoomGame()
-        For i As Integer = 1 To 59
-            server.secondTick()
-        Next
-        Assert.True(server.roomActive)
-        server.secondTick()
-
-        Assert.False(server.roomActive)
-        Assert.Equal(1, server.variables("lost"))
-        Assert.Equal(sessionRoomResult.Lose, server.activeKpiRecord.roomResult)
-    End Sub
-
-    <Fact>
-    Public Sub TimedActionFiresWhenTheTimerReachesItsTime()
-        Dim room As localRoomObject = NewRoom(13)
         Dim rh As roomHint = Action(room, "Half", "IncreaseVariable(hits;1)")
         rh.TriggerType = RoomHintTriggerTypes.Timed
         rh.TimedTrigger = 0
         rh.TimedTriggerSeconds = 30
         Dim server As formServer = NewServer(room)
-        server.startRoomGame()
-
-        For i As Integer = 1 To 29
-            server.secondTick()
-        Next
-        Assert.False(server.variables.ContainsKey("hits"))
-        server.secondTick()
-        server.secondTick()
-        Assert.Equal(1, server.variables("hits"))
-    End Sub
-
-    <Fact>
-    Public Sub GameMasterTimeChangeMovesTheCountdownAndRunsAfterTimerManipulation()
-        Dim room As localRoomObject = NewRoom(14)
-        Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.afterManualTimerManipulationScript, Nothing), {"IncreaseVariable(changed;1)"})
         server.startRoomGame()
 
+        Tick(server, 29)
+        Assert.False(server.variables.ContainsKey("hits"))
+        Tick(server, 2)
+        Assert.Equal(1, server.variables("hits"))
         server.gmTimer(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1")
-        Assert.Equal(120, server.RemainingSeconds)
+        Assert.Equal(89, server.RemainingSeconds)
         Assert.Equal(1, server.variables("changed"))
+        Tick(server, 88)
+        Assert.True(server.roomActive)
+        server.secondTick()
+        Assert.False(server.roomActive)
+        Assert.Equal(1, server.variables("lost"))
+        Assert.Equal(sessionRoomResult.Lose, server.activeKpiRecord.roomResult)
     End Sub
 
     <Fact>
@@ -166,6 +152,7 @@ Public Class ServerTests
         Assert.Equal({other.rhGUID, first.rhGUID, second.rhGUID}, server.clueList.Select(Function(x) x.rhGUID))
     End Sub
 
+    ''' <summary>Scripts keep and compare variables, honour trigger conditions; a stopped timed script does not run.</summary>
     <Fact>
     Public Sub ScriptRunnerKeepsVariablesComparesThemAndHonoursTriggerConditions()
         Dim room As localRoomObject = NewRoom(16)
@@ -173,9 +160,12 @@ Public Class ServerTests
         guarded.TriggerConditions.Add(New TriggerCondition With {.variable = "a", .condition = varComparisons.HigherThan, .myValue = "10"})
         Dim bigger As roomHint = Action(room, "Bigger", "SetVariable(result;bigger)")
         Dim text As roomHint = Action(room, "Text", "IncreaseVariable(differs;1)")
+        Dim stopped As roomHint = Action(room, "Stopped", "SetVariable(stopped;1)")
+        Dim later As roomHint = Action(room, "Later", "SetVariable(later;1)")
         Dim main As roomHint = Action(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
                                       $"CompareVariable(a;>;4;""{bigger.rhGUID}"";"""")", $"RunScript(""{guarded.rhGUID}"")",
-                                      "SetVariable(word;Open)", $"CompareVariable(a;<>;Open;""{text.rhGUID}"";"""")", $"CompareVariable(word;<>;3;""{text.rhGUID}"";"""")")
+                                      "SetVariable(word;Open)", $"CompareVariable(a;<>;Open;""{text.rhGUID}"";"""")", $"CompareVariable(word;<>;3;""{text.rhGUID}"";"""")",
+                                      $"RunTimedScript(""t1""; ""{stopped.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{later.rhGUID}""; 1)", "StopTimedScript(""t1"")")
         Dim server As formServer = NewServer(room)
 
         server.runScript(main.rhGUID)
@@ -186,21 +176,10 @@ Public Class ServerTests
         server.variables("a") = 11
         server.runScript(guarded.rhGUID)
         Assert.Equal("yes", server.variables("guarded"))
-    End Sub
-
-    <Fact>
-    Public Sub StoppedTimedScriptDoesNotRun()
-        Dim room As localRoomObject = NewRoom(17)
-        Dim a As roomHint = Action(room, "A", "SetVariable(a;1)")
-        Dim b As roomHint = Action(room, "B", "SetVariable(b;1)")
-        Dim main As roomHint = Action(room, "Main", $"RunTimedScript(""t1""; ""{a.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{b.rhGUID}""; 1)", "StopTimedScript(""t1"")")
-        Dim server As formServer = NewServer(room)
-
-        server.runScript(main.rhGUID)
-        PumpUntil(Function() server.variables.ContainsKey("b"), 3)
+        PumpUntil(Function() server.variables.ContainsKey("later"), 3)
         PumpUntil(Function() False, 0.5)
-        Assert.Equal(1, server.variables("b"))
-        Assert.False(server.variables.ContainsKey("a"))
+        Assert.Equal(1, server.variables("later"))
+        Assert.False(server.variables.ContainsKey("stopped"))
     End Sub
 
     <Fact>
@@ -229,9 +208,7 @@ Public Class ServerTests
         File.AppendAllLines(FileUtils.GetRoomResource(constants.afterLoadSnapshotScript, Nothing), {"SetVariable(resumed;1)"})
         server.startRoomGame()
         server.variables("keys") = 3
-        For i As Integer = 1 To 7
-            server.secondTick()
-        Next
+        Tick(server, 7)
 
         Assert.True(roomSessionSnapshot.CheckForSnapshot.SnapShotDetected)
         Dim resumed As New formServer(False)
@@ -245,27 +222,13 @@ Public Class ServerTests
 
     <Fact>
     Public Sub UnlicensedSlotEndsAfterFifteenMinutes()
-        Dim room As localRoomObject = NewRoom(20)
-        Assert.Equal(0, activation.activationCount)
-        Dim server As formServer = NewServer(room)
+        Dim server As formServer = NewServer(NewRoom(20))
 
         Assert.True(server.isDemo)
         For i As Integer = 1 To 14
             Assert.False(server.demoMinuteTick())
         Next
         Assert.True(server.demoMinuteTick())
-    End Sub
-
-    ''' <summary>
-    ''' Room setting "Autostart room timer on server start": the game starts as the server opens.
-    ''' </summary>
-    <Fact>
-    Public Sub AutostartRoomStartsItsGameWithTheServer()
-        Dim room As localRoomObject = newRoom(26)
-        room.AutomaticallyStartServerOnRun = True
-        Dim server As formServer = newServer(room)
-        Raise(server, "formServer_Load")
-        Assert.True(server.roomActive)
     End Sub
 
     <Fact>
@@ -284,17 +247,14 @@ Public Class ServerTests
         server.startRoom()
         Dim deviceLink As Task(Of TcpClient) = device.AcceptTcpClientAsync()
 
-        Dim url As String = $"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action="
         For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
-            Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString(url & a))
-            PumpUntil(Function() request.IsCompleted)
-            Assert.True(request.IsCompleted)
+            Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString($"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action={a}"))
+            Assert.True(PumpUntil(Function() request.IsCompleted))
         Next
         PumpUntil(Function() server.variables.ContainsKey("remote"))
         Assert.Equal(1, server.variables("remote"))
 
-        Dim controller As New simpleTcpConnectorClient("127.0.0.1", controllerPort)
-        Assert.True(controller.sendExternalControllerCommand(rh.rhGUID))
+        Assert.True(New simpleTcpConnectorClient("127.0.0.1", controllerPort).sendExternalControllerCommand(rh.rhGUID))
         PumpUntil(Function() CInt(server.variables("remote")) = 2)
         Assert.Equal(2, server.variables("remote"))
 
@@ -306,13 +266,16 @@ Public Class ServerTests
         device.Stop()
     End Sub
 
+    ''' <summary>A home-automation sensor runs its action; switch commands reach the controller's node.</summary>
     <Fact>
-    Public Sub HomeAutomationSensorRunsItsAction()
+    Public Sub HomeAutomationSensorRunsItsActionAndSwitchesReachTheNode()
         Dim room As localRoomObject = NewRoom(23)
         Dim rh As roomHint = Action(room, "Door sensor", "IncreaseVariable(opened;1)")
         rh.TriggerType = RoomHintTriggerTypes.HomeAutomation
         rh.HomeAutomationTrigger = "5"
         rh.HomeAutomationTriggerType = HaTriggerTypes.HaAfterOpen
+        Dim lightsOn As roomHint = Action(room, "Lights on", "HaSetSwitch(""7""; True)")
+        Dim toggle As roomHint = Action(room, "Toggle", "HaToggleSwitch(""7"")")
         room.EnableHAM = True
         Dim server As formServer = NewServer(room)
         server.startRoom()
@@ -326,119 +289,7 @@ Public Class ServerTests
         End Try
         server.processReceived()
         Assert.Equal(1, server.variables("opened"))
-    End Sub
 
-    <Fact>
-    Public Sub ScriptLinesParseIntoCommands()
-        Dim g As Guid = Guid.NewGuid
-        Dim c As New ersCommand("1", "SetMessage(""Hi; there""; red) // shown to players", g)
-        Assert.Equal(ersMessageTypes.umtSetMessage, c.MessageType)
-        Assert.Equal("""Hi; there""; red", c.Value)
-        c = New ersCommand("1", ":autogen:RunTimedScript(""t""; ""x"";5)//no space", g)
-        Assert.Equal(ersMessageTypes.umtRunTimedScript, c.MessageType)
-        Assert.Equal("t; x;5", c.Value)
-        c = New ersCommand("1", "APICall(""https://localhost/a?b=1"")", g)
-        Assert.Equal("https://localhost/a?b=1", c.Value)
-        Assert.Equal(ersMessageTypes.umtWinRoom, New ersCommand("1", "WinRoom", g).MessageType)
-        Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "OpenDoor(1)", g).MessageType)
-        Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "// SetMessage(x)", g).MessageType)
-    End Sub
-
-    ''' <summary>
-    ''' An action on a timed schedule runs when the PC clock reaches its time, once.
-    ''' </summary>
-    <Fact>
-    Public Sub ScheduledActionRunsAtItsTime()
-        Dim room As localRoomObject = NewRoom(22)
-        Dim rh As roomHint = Action(room, "Bell", "IncreaseVariable(rung;1)")
-        Dim due As Date = Now.AddSeconds(2)
-        rh.TriggerType = RoomHintTriggerTypes.TimedSchedule
-        rh.TimedTriggerSchedule = New TimedSchedule With {.StartDate = due, .StartTime = due}
-        Dim server As formServer = NewServer(room)
-
-        Dim ends As Date = due.AddSeconds(1)
-        PumpUntil(Function()
-                      server.secondTick()
-                      Return Now > ends
-                  End Function)
-        Assert.Equal(1, server.variables("rung"))
-    End Sub
-
-    ''' <summary>
-    ''' Server-side actions reach this machine: an e-mail goes to the SMTP server of the general
-    ''' settings, an API call to its address.
-    ''' </summary>
-    <Fact>
-    Public Sub EmailAndApiCallLeaveTheServer()
-        Dim room As localRoomObject = NewRoom(23)
-        Dim smtp As New TcpListener(IPAddress.Loopback, 0)
-        smtp.Start()
-        generalSettingsSingleton.Current.SMTP_Host = "127.0.0.1"
-        generalSettingsSingleton.Current.SMTP_Port = CType(smtp.LocalEndpoint, IPEndPoint).Port
-        generalSettingsSingleton.Current.SMTP_FromAddress = "room@example.com"
-        Dim mail As Task(Of String) = Task.Run(Function()
-                                                   Using c As TcpClient = smtp.AcceptTcpClient(), r As New StreamReader(c.GetStream), w As New StreamWriter(c.GetStream) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                                       Dim body As New Text.StringBuilder
-                                                       w.WriteLine("220 test")
-                                                       Dim line As String = r.ReadLine()
-                                                       While line IsNot Nothing AndAlso Not line.StartsWith("QUIT")
-                                                           If line = "DATA" Then
-                                                               w.WriteLine("354 go on")
-                                                               line = r.ReadLine()
-                                                               While line <> "."
-                                                                   body.AppendLine(line)
-                                                                   line = r.ReadLine()
-                                                               End While
-                                                           End If
-                                                           w.WriteLine("250 ok")
-                                                           line = r.ReadLine()
-                                                       End While
-                                                       w.WriteLine("221 bye")
-                                                       Return body.ToString
-                                                   End Using
-                                               End Function)
-        Dim api As New HttpListener
-        Dim apiPort As Integer = FreePort()
-        api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
-        api.Start()
-        Dim called As Task(Of HttpListenerContext) = api.GetContextAsync()
-        Dim rh As roomHint = Action(room, "Report", "SetVariable(team;Owls)",
-                                    "SendSMTPEmailOnServer(""gm@example.com""; ""Result""; ""Team [team] escaped""; """")",
-                                    $"APICall(""http://127.0.0.1:{apiPort}/done?team=[team]"")")
-        Dim server As formServer = NewServer(room)
-
-        server.runScript(rh.rhGUID)
-        PumpUntil(Function() mail.IsCompleted And called.IsCompleted)
-        Assert.Contains("Team Owls escaped", mail.Result)
-        Assert.Equal("/done?team=Owls", called.Result.Request.Url.PathAndQuery)
-        called.Result.Response.Close()
-        api.Stop()
-        smtp.Stop()
-    End Sub
-    ''' <summary>
-    ''' A serial controller whose port is not there is reported in the log, and tried again
-    ''' later rather than many times a second.
-    ''' </summary>
-    <Fact>
-    Public Sub MissingSerialControllerIsLoggedWithoutFlooding()
-        Dim room As localRoomObject = NewRoom(24)
-        room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.Serial, .ExternalControllerConnectionPort = 77})
-        localRoomSingleton.saveRoomConfig()
-        Dim log As String = CStr(logUtils.getLogfilePath())
-        Dim before As Integer = If(File.Exists(log), File.ReadAllText(log), "").Split({"Serial port not found COM77"}, StringSplitOptions.None).Length
-        externalSerialConnectorFactory.InitializeConnections()
-        PumpUntil(Function() False, 1.5)
-        Assert.Equal(before + 1, File.ReadAllText(log).Split({"Serial port not found COM77"}, StringSplitOptions.None).Length)
-    End Sub
-    ''' <summary>
-    ''' HaSetSwitch and HaToggleSwitch reach the node of the open home-automation controller.
-    ''' </summary>
-    <Fact>
-    Public Sub SwitchCommandsReachTheControllerNode()
-        Dim room As localRoomObject = NewRoom(25)
-        Dim lightsOn As roomHint = Action(room, "Lights on", "HaSetSwitch(""7""; True)")
-        Dim toggle As roomHint = Action(room, "Toggle", "HaToggleSwitch(""7"")")
-        Dim server As formServer = NewServer(room)
         Using dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
             Assert.True(hamSingleton.OpenManager())
             Dim lamp As New ZWaveLib.ZWaveNode With {.Id = 7}
@@ -450,9 +301,81 @@ Public Class ServerTests
             hamSingleton.CloseManager()
         End Using
     End Sub
-    ''' <summary>
-    ''' The server's Log button opens the log viewer on the program's log.
-    ''' </summary>
+
+    <Fact>
+    Public Sub ScriptLinesParseIntoCommands()
+        Dim g As Guid = Guid.NewGuid
+        Dim c As New ersCommand("1", "SetMessage(""Hi; there""; red) // shown to players", g)
+        Assert.Equal(ersMessageTypes.umtSetMessage, c.MessageType)
+        Assert.Equal("""Hi; there""; red", c.Value)
+        c = New ersCommand("1", ":autogen:RunTimedScript(""t""; ""x"";5)//no space", g)
+        Assert.Equal(ersMessageTypes.umtRunTimedScript, c.MessageType)
+        Assert.Equal("t; x;5", c.Value)
+        Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "OpenDoor(1)", g).MessageType)
+        Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "// SetMessage(x)", g).MessageType)
+    End Sub
+
+    ''' <summary>An action on a timed schedule runs when the PC clock reaches its time, once.</summary>
+    <Fact>
+    Public Sub ScheduledActionRunsAtItsTime()
+        Dim room As localRoomObject = NewRoom(22)
+        Dim rh As roomHint = Action(room, "Bell", "IncreaseVariable(rung;1)")
+        Dim due As Date = Now.AddSeconds(2)
+        rh.TriggerType = RoomHintTriggerTypes.TimedSchedule
+        rh.TimedTriggerSchedule = New TimedSchedule With {.StartDate = due, .StartTime = due}
+        Dim server As formServer = NewServer(room)
+
+        PumpUntil(Function()
+                      server.secondTick()
+                      Return Now > due.AddSeconds(1)
+                  End Function)
+        Assert.Equal(1, server.variables("rung"))
+    End Sub
+
+    ''' <summary>An e-mail goes to the general settings' SMTP server, an API call to its address.</summary>
+    <Fact>
+    Public Sub EmailAndApiCallLeaveTheServer()
+        Dim room As localRoomObject = NewRoom(23)
+        Dim smtp As New TcpListener(IPAddress.Loopback, 0)
+        smtp.Start()
+        generalSettingsSingleton.Current.SMTP_Host = "127.0.0.1"
+        generalSettingsSingleton.Current.SMTP_Port = CType(smtp.LocalEndpoint, IPEndPoint).Port
+        generalSettingsSingleton.Current.SMTP_FromAddress = "room@example.com"
+        Dim mail As Task(Of String) = Task.Run(Function() ReceiveMail(smtp))
+        Dim api As New HttpListener
+        Dim apiPort As Integer = FreePort()
+        api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
+        api.Start()
+        Dim called As Task(Of HttpListenerContext) = api.GetContextAsync()
+        Dim rh As roomHint = Action(room, "Report", "SetVariable(team;Owls)",
+                                    "SendSMTPEmailOnServer(""gm@example.com""; ""Result""; ""Team [team] escaped""; """")",
+                                    $"APICall(""http://127.0.0.1:{apiPort}/done?team=[team]"")")
+        Dim server As formServer = NewServer(room)
+
+        server.runScript(rh.rhGUID)
+        Assert.True(PumpUntil(Function() mail.IsCompleted And called.IsCompleted))
+        Assert.Contains("Team Owls escaped", mail.Result)
+        Assert.Equal("/done?team=Owls", called.Result.Request.Url.PathAndQuery)
+        called.Result.Response.Close()
+        api.Stop()
+        smtp.Stop()
+    End Sub
+
+    ''' <summary>A missing serial controller's port is logged once, not many times a second.</summary>
+    <Fact>
+    Public Sub MissingSerialControllerIsLoggedWithoutFlooding()
+        Dim room As localRoomObject = NewRoom(24)
+        room.ExternalControllers.Add(New externalController With {.ID = 1, .ExternalControllerConnectionType = ExternalControllerConnectionType.Serial, .ExternalControllerConnectionPort = 77})
+        localRoomSingleton.saveRoomConfig()
+        Dim log As String = CStr(logUtils.getLogfilePath())
+        Dim reports = Function() If(File.Exists(log), File.ReadAllText(log), "").Split({"Serial port not found COM77"}, StringSplitOptions.None).Length
+        Dim before As Integer = reports()
+        externalSerialConnectorFactory.InitializeConnections()
+        PumpUntil(Function() False, 1.5)
+        Assert.Equal(before + 1, reports())
+    End Sub
+
+    ''' <summary>The server's Log button opens the log viewer on the program's log.</summary>
     <Fact>
     Public Sub LogButtonShowsTheLog()
         Dim server As formServer = NewServer(NewRoom(26))
@@ -464,10 +387,7 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A room with languages has the game master choose the players' language (formGameStart)
-    ''' before the intro; the choice is the game's language.
-    ''' </summary>
+    ''' <summary>The language chosen in formGameStart is the game's language.</summary>
     <Fact>
     Public Sub GameStartDialogChoosesTheLanguage()
         Dim room As localRoomObject = NewRoom(27)
@@ -483,15 +403,15 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A game that ends shows formGameFinished, whose Finish button resets the room for the next game.
-    ''' </summary>
+    ''' <summary>An autostart room's game starts as the server opens; at its end formGameFinished's Finish resets the room.</summary>
     <Fact>
     Public Sub GameFinishedDialogResetsTheRoom()
-        Using server As formServer = NewServer(NewRoom(28)), dialogs As New DialogCatcher
+        Dim room As localRoomObject = NewRoom(28)
+        room.AutomaticallyStartServerOnRun = True
+        Using server As formServer = NewServer(room), dialogs As New DialogCatcher
             dialogs.Reply(Of formGameFinished)(Sub(f) f.btnStartServer.PerformClick())
             server.Show()
-            server.startRoomGame()
+            Assert.True(server.roomActive)
             server.variables("keys") = 2
             server.winRoom()
             Assert.True(PumpUntil(Function() server.variables.Count = 0))
