@@ -469,7 +469,7 @@ Public Class FileUtils
         StartRoom("/CLIENT", slot, True)
     End Sub
 
-    Public Shared Sub StartRoom(arguments As String, slot As String, Optional doClose As Boolean = False)
+    Public Shared Sub StartRoom(arguments As String, slot As String, doClose As Boolean)
         Dim p As String = Application.ExecutablePath
         ' Example: arguments "/SERVER /MUTE" and slot "3" give "/SERVER /MUTE /SLOT;3". Only when
         ' both are empty is the new process started without arguments.

@@ -453,7 +453,7 @@ Public Class newRoomWizard2
     ''' </summary>
     Private Sub btnScriptEditor_Click(sender As Object, e As EventArgs) Handles btnScriptEditor.Click
         saveRoomTemplate()
-        fileUtils.startRoom("/SCRIPTEDITOR", startupParametersSingleton.Current.Slot)
+        fileUtils.startRoom("/SCRIPTEDITOR", startupParametersSingleton.Current.Slot, False)
         Application.Exit()
     End Sub
 
@@ -466,7 +466,7 @@ Public Class newRoomWizard2
         lHAMStatus.Text = "Z-Wave closed."
         lHAMStatus.BackColor = Color.Maroon
 
-        fileUtils.startRoom("/DEBUG", startupParametersSingleton.Current.Slot)
+        fileUtils.startRoom("/DEBUG", startupParametersSingleton.Current.Slot, False)
     End Sub
 
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
