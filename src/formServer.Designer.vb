@@ -27,6 +27,15 @@ Partial Class formServer
         Me.receiveTimer = New System.Windows.Forms.Timer(Me.components)
         Me.demoTimer = New System.Windows.Forms.Timer(Me.components)
         Me.pnlButtons = New System.Windows.Forms.FlowLayoutPanel()
+        Me.btnReset = New System.Windows.Forms.Button()
+        Me.btnIntro = New System.Windows.Forms.Button()
+        Me.btnStart = New System.Windows.Forms.Button()
+        Me.btnPause = New System.Windows.Forms.Button()
+        Me.btnPlusMinute = New System.Windows.Forms.Button()
+        Me.btnMinusMinute = New System.Windows.Forms.Button()
+        Me.btnWin = New System.Windows.Forms.Button()
+        Me.btnLose = New System.Windows.Forms.Button()
+        Me.btnLog = New System.Windows.Forms.Button()
         Me.pnlClues = New System.Windows.Forms.FlowLayoutPanel()
         Me.pnlMessage = New System.Windows.Forms.Panel()
         Me.txtMessage = New System.Windows.Forms.TextBox()
@@ -34,6 +43,7 @@ Partial Class formServer
         Me.lblTimer = New System.Windows.Forms.Label()
         Me.lblClients = New System.Windows.Forms.Label()
         Me.lblAlertServerOnly = New System.Windows.Forms.Label()
+        Me.pnlButtons.SuspendLayout()
         Me.pnlMessage.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -51,9 +61,73 @@ Partial Class formServer
         '
         'pnlButtons
         '
+        Me.pnlButtons.Controls.Add(Me.btnReset)
+        Me.pnlButtons.Controls.Add(Me.btnIntro)
+        Me.pnlButtons.Controls.Add(Me.btnStart)
+        Me.pnlButtons.Controls.Add(Me.btnPause)
+        Me.pnlButtons.Controls.Add(Me.btnPlusMinute)
+        Me.pnlButtons.Controls.Add(Me.btnMinusMinute)
+        Me.pnlButtons.Controls.Add(Me.btnWin)
+        Me.pnlButtons.Controls.Add(Me.btnLose)
+        Me.pnlButtons.Controls.Add(Me.btnLog)
+        Me.pnlButtons.Controls.Add(Me.lblClients)
         Me.pnlButtons.AutoSize = True
         Me.pnlButtons.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlButtons.Name = "pnlButtons"
+        '
+        'btnReset
+        '
+        Me.btnReset.AutoSize = True
+        Me.btnReset.Name = "btnReset"
+        Me.btnReset.Text = "Reset"
+        '
+        'btnIntro
+        '
+        Me.btnIntro.AutoSize = True
+        Me.btnIntro.Name = "btnIntro"
+        Me.btnIntro.Text = "Intro"
+        '
+        'btnStart
+        '
+        Me.btnStart.AutoSize = True
+        Me.btnStart.Name = "btnStart"
+        Me.btnStart.Text = "Start"
+        '
+        'btnPause
+        '
+        Me.btnPause.AutoSize = True
+        Me.btnPause.Name = "btnPause"
+        Me.btnPause.Text = "Pause"
+        '
+        'btnPlusMinute
+        '
+        Me.btnPlusMinute.AutoSize = True
+        Me.btnPlusMinute.Name = "btnPlusMinute"
+        Me.btnPlusMinute.Text = "+1 min"
+        '
+        'btnMinusMinute
+        '
+        Me.btnMinusMinute.AutoSize = True
+        Me.btnMinusMinute.Name = "btnMinusMinute"
+        Me.btnMinusMinute.Text = "-1 min"
+        '
+        'btnWin
+        '
+        Me.btnWin.AutoSize = True
+        Me.btnWin.Name = "btnWin"
+        Me.btnWin.Text = "Win"
+        '
+        'btnLose
+        '
+        Me.btnLose.AutoSize = True
+        Me.btnLose.Name = "btnLose"
+        Me.btnLose.Text = "Lose"
+        '
+        'btnLog
+        '
+        Me.btnLog.AutoSize = True
+        Me.btnLog.Name = "btnLog"
+        Me.btnLog.Text = "Log"
         '
         'pnlClues
         '
@@ -117,6 +191,8 @@ Partial Class formServer
         Me.Controls.Add(Me.pnlButtons)
         Me.Name = "formServer"
         Me.Text = "Brisazo server"
+        Me.pnlButtons.ResumeLayout(False)
+        Me.pnlButtons.PerformLayout()
         Me.pnlMessage.ResumeLayout(False)
         Me.pnlMessage.PerformLayout()
         Me.ResumeLayout(False)
@@ -127,6 +203,15 @@ Partial Class formServer
     Friend WithEvents receiveTimer As System.Windows.Forms.Timer
     Friend WithEvents demoTimer As System.Windows.Forms.Timer
     Friend WithEvents pnlButtons As FlowLayoutPanel
+    Friend WithEvents btnReset As Button
+    Friend WithEvents btnIntro As Button
+    Friend WithEvents btnStart As Button
+    Friend WithEvents btnPause As Button
+    Friend WithEvents btnPlusMinute As Button
+    Friend WithEvents btnMinusMinute As Button
+    Friend WithEvents btnWin As Button
+    Friend WithEvents btnLose As Button
+    Friend WithEvents btnLog As Button
     Friend WithEvents pnlClues As FlowLayoutPanel
     Friend WithEvents pnlMessage As Panel
     Friend WithEvents txtMessage As TextBox

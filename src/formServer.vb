@@ -38,17 +38,45 @@ Public Class formServer
         isDebug = debug
         Dim slot As Integer = startupParametersSingleton.Current.Slot
         isDemo = Not (slot > 0 And slot <= activation.activationCount)
-        For Each b As KeyValuePair(Of String, EventHandler) In New Dictionary(Of String, EventHandler) From {
-                {"Reset", Sub() resetRoom()}, {"Intro", Sub() introRoom()}, {"Start", Sub() startRoomGame()},
-                {"Pause", Sub() gmTimer(ersMessageTypes.umtToggleTimer, "")}, {"+1 min", Sub() gmTimer(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1")},
-                {"-1 min", Sub() gmTimer(ersMessageTypes.umtDecreaseRemainingTimeMinutes, "1")}, {"Win", Sub() winRoom()}, {"Lose", Sub() loseRoom(False)},
-                {"Log", Sub() logFormSingleton.Current.Show()}}
-            Dim btn As New Button With {.Text = b.Key, .AutoSize = True}
-            AddHandler btn.Click, b.Value
-            pnlButtons.Controls.Add(btn)
-        Next
-        pnlButtons.Controls.Add(lblClients)
     End Sub
+
+#Region "The game master's buttons"
+    Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
+        resetRoom()
+    End Sub
+
+    Private Sub btnIntro_Click(sender As Object, e As EventArgs) Handles btnIntro.Click
+        introRoom()
+    End Sub
+
+    Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
+        startRoomGame()
+    End Sub
+
+    Private Sub btnPause_Click(sender As Object, e As EventArgs) Handles btnPause.Click
+        gmTimer(ersMessageTypes.umtToggleTimer, "")
+    End Sub
+
+    Private Sub btnPlusMinute_Click(sender As Object, e As EventArgs) Handles btnPlusMinute.Click
+        gmTimer(ersMessageTypes.umtIncreaseRemainingTimeMinutes, "1")
+    End Sub
+
+    Private Sub btnMinusMinute_Click(sender As Object, e As EventArgs) Handles btnMinusMinute.Click
+        gmTimer(ersMessageTypes.umtDecreaseRemainingTimeMinutes, "1")
+    End Sub
+
+    Private Sub btnWin_Click(sender As Object, e As EventArgs) Handles btnWin.Click
+        winRoom()
+    End Sub
+
+    Private Sub btnLose_Click(sender As Object, e As EventArgs) Handles btnLose.Click
+        loseRoom(False)
+    End Sub
+
+    Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
+        logFormSingleton.Current.Show()
+    End Sub
+#End Region
 
 #Region "Start"
     ''' <summary>

@@ -380,7 +380,7 @@ Public Class ServerTests
     Public Sub LogButtonShowsTheLog()
         Dim server As formServer = NewServer(NewRoom(26))
         server.runScript("no-such-script")
-        Raise(server.pnlButtons.Controls.OfType(Of Button).Single(Function(b) b.Text = "Log"), "OnClick")
+        Raise(server.btnLog, "OnClick")
         Using viewer As formLogfile = logFormSingleton.Current
             Assert.True(viewer.Visible)
             Assert.Contains("Script not found: no-such-script", viewer.tbEditor2.Text)
