@@ -89,7 +89,8 @@ Public Class kpiSingleton
 
     ''' <summary>
     ''' Writes the whole collection over the file, with the records that other processes (the
-    ''' servers of other rooms) saved there since. One save at a time holds the lock on
+    ''' servers of other rooms) saved there since; another room's records are taken as the file
+    ''' has them, as only its own server changes them. One save at a time holds the lock on
     ''' SESSIONS.XML.LOCK, and the file is written beside and then put in place, so a reader never
     ''' meets half a file. On failure it waits one second and tries once more. A second failure is
     ''' dropped without a message.
@@ -106,6 +107,7 @@ Public Class kpiSingleton
         Try
             lock.Lock(0, 1)
             reloadKpiFile()
+            l.sessionRecordItems.RemoveAll(Function(x) _Current.sessionRecordItems.Exists(Function(y) y.ID = x.ID) AndAlso x.roomGUID <> localRoomSingleton.Current.GUID)
             l.sessionRecordItems.AddRange(_Current.sessionRecordItems.Where(Function(x) Not l.sessionRecordItems.Exists(Function(y) y.ID = x.ID)).ToList)
             _Current = l
             writer = New StreamWriter(filePath & ".NEW")

@@ -7,14 +7,12 @@ Public Class StatisticsTests
         Dim r As sessionRecord = kpiSingleton.startRoomSession(Nothing)
         r.roomStartTime = Now.AddMinutes(-75)
         kpiSingleton.IncreaseScriptCountStats(r, "script-1")
-        Dim other As New sessionRecords
-        other.sessionRecordItems.Add(New sessionRecord(Guid.NewGuid, "Other room"))
-        Using w As New StreamWriter(kpiSingleton.getFileName())
-            Call New Xml.Serialization.XmlSerializer(GetType(sessionRecords)).Serialize(w, other)
-        End Using
+        kpiSingleton.Current.sessionRecordItems.Add(New sessionRecord(Guid.NewGuid, "Other room"))
         kpiSingleton.finishRoomSession(r, sessionRoomResult.Win)
+        File.WriteAllText(kpiSingleton.getFileName(), File.ReadAllText(kpiSingleton.getFileName()).Replace("Unfinished", "Lose"))
+        kpiSingleton.saveKpiFile()
         kpiSingleton.reloadKpiFile()
-        Assert.Contains(kpiSingleton.Current.sessionRecordItems, Function(x) x.roomName = "Other room")
+        Assert.Contains(kpiSingleton.Current.sessionRecordItems, Function(x) x.roomName = "Other room" And x.roomResult = sessionRoomResult.Lose)
         Assert.Contains(kpiSingleton.Current.sessionRecordItems, Function(x) x.ID = r.ID And x.roomResult = sessionRoomResult.Win)
 
         Using f As New formStatistics, dialogs As New DialogCatcher With {.Answer = DialogResult.Yes}
