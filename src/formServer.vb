@@ -23,8 +23,10 @@ Public Class formServer
     Public isDemo As Boolean = True
     Public selectedLanguage As roomLanguage = Nothing
     Private languageChosen As Boolean = False
+    Private autoStartOnJoin As Boolean = False
+    Private clientJoined As Boolean = False
     Private demoMinutesRemaining As Integer = 15
-    Private alertFile As String = ""
+    Private alertFile As String = constants.alertFileName
     Private serverAlertFile As String = constants.alertServerFileName
     Private scriptDepth As Integer = 0
     Private inTimerChange As Boolean = False
@@ -155,7 +157,10 @@ Public Class formServer
             roomSessionSnapshot.deleteSnapshotFile()
             resetRoom()
         End If
-        If room.AutomaticallyStartServerOnRun Then startRoomGame()
+        ' An autostart room's game starts when the first players' screen has joined (processReceived),
+        ' so General.Start reaches it; at once where one has joined already or the link is UDP.
+        autoStartOnJoin = room.AutomaticallyStartServerOnRun
+        If autoStartOnJoin AndAlso (room.ConnectionType = ConnectionTypes.UDP OrElse clientJoined) Then startRoomGame()
     End Sub
 
     Private Sub formServer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -263,6 +268,8 @@ Public Class formServer
                     If LoopTimer Then send(ersMessageTypes.umtLoopTimer)
                     send(If(roomActive And Not roomPaused, ersMessageTypes.umtStartTimer, ersMessageTypes.umtPauseTimer))
                     sendVariables()
+                    clientJoined = True
+                    If autoStartOnJoin Then startRoomGame()
                 Case ersMessageTypes.umtAskServerIP
                     send(ersMessageTypes.umtReturnServerIP, utils.getStringFromObject(networkUtils.getLocalIP))
                 Case ersMessageTypes.umtAskServerApplicationVersion
@@ -318,6 +325,7 @@ Public Class formServer
     End Sub
 
     Public Sub startRoomGame()
+        autoStartOnJoin = False
         If roomActive OrElse Not chooseLanguage() Then Exit Sub
         runScript(constants.startScript)
         applyTimer(ersMessageTypes.umtStartTimer, "")
@@ -634,7 +642,7 @@ Public Class formServer
             Case ersMessageTypes.umtSetMessage, ersMessageTypes.umtSetHeaderCaption
                 Dim rt As roomTranslation = localRoomSingleton.Current.RoomTranslations.FirstOrDefault(Function(x) x.originalString = first AndAlso x.roomLang.lang.ISO = selectedLanguage.lang.ISO)
                 If rt IsNot Nothing Then p(0) = If(c.MessageType = ersMessageTypes.umtSetMessage, """" & rt.translatedString & """", rt.translatedString)
-            Case ersMessageTypes.umtPlayAudioFile, ersMessageTypes.umtPlayVideoFile, ersMessageTypes.umtSetImage, ersMessageTypes.umtSetScreenBackgroundImage
+            Case ersMessageTypes.umtPlayAudioFile, ersMessageTypes.umtPlayVideoFile, ersMessageTypes.umtPlayAudioFileAndStartTimer, ersMessageTypes.umtPlayVideoFileAndStartTimer, ersMessageTypes.umtSetImage, ersMessageTypes.umtSetScreenBackgroundImage
                 p(0) = FileUtils.GetRoomResource(first, selectedLanguage).Substring(localRoomSingleton.Current.CurrentRoomPath.Length)
         End Select
         Return String.Join(constants.varSeparator, p)

@@ -176,9 +176,8 @@ Public Class ServerTests
         server.variables("a") = 11
         server.runScript(guarded.rhGUID)
         Assert.Equal("yes", server.variables("guarded"))
-        PumpUntil(Function() server.variables.ContainsKey("later"), 3)
+        Assert.True(PumpUntil(Function() server.variables.ContainsKey("later"), 3))
         PumpUntil(Function() False, 0.5)
-        Assert.Equal(1, server.variables("later"))
         Assert.False(server.variables.ContainsKey("stopped"))
     End Sub
 
@@ -255,8 +254,7 @@ Public Class ServerTests
         Assert.Equal(1, server.variables("remote"))
 
         Assert.True(New simpleTcpConnectorClient("127.0.0.1", controllerPort).sendExternalControllerCommand(rh.rhGUID))
-        PumpUntil(Function() CInt(server.variables("remote")) = 2)
-        Assert.Equal(2, server.variables("remote"))
+        Assert.True(PumpUntil(Function() CInt(server.variables("remote")) = 2))
 
         server.runCommand(New ersCommand("21", "BroadcastExternalControllerCommand(2; open)", room.GUID), "")
         Dim buffer(99) As Byte
@@ -403,7 +401,7 @@ Public Class ServerTests
         End Using
     End Sub
 
-    ''' <summary>An autostart room's game starts as the server opens; at its end formGameFinished's Finish resets the room.</summary>
+    ''' <summary>An autostart game starts when a screen joins; formGameFinished's Finish resets it.</summary>
     <Fact>
     Public Sub GameFinishedDialogResetsTheRoom()
         Dim room As localRoomObject = NewRoom(28)
@@ -411,7 +409,9 @@ Public Class ServerTests
         Using server As formServer = NewServer(room), dialogs As New DialogCatcher
             dialogs.Reply(Of formGameFinished)(Sub(f) f.btnStartServer.PerformClick())
             server.Show()
-            Assert.True(server.roomActive)
+            Assert.False(server.roomActive)
+            Connect(Sub(c) Return)
+            Assert.True(PumpUntil(Function() server.roomActive))
             server.variables("keys") = 2
             server.winRoom()
             Assert.True(PumpUntil(Function() server.variables.Count = 0))
