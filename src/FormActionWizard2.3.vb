@@ -176,6 +176,7 @@ Partial Public Class formActionWizard2
             cbChangeLocations.Checked = True
         End If
 
+        fClient.Dispose()
         MyBase.Show()
 
     End Sub
