@@ -27,6 +27,9 @@ Public Class Resizer
     ' Collection to store all of the child control sizing and positioning info.
     Private ctrlDict As New Dictionary(Of String, ControlInfo)
 
+    ' Fonts created by ResizeAllControls, per control, so the previous one can be released.
+    Private createdFonts As New Dictionary(Of Control, Font)
+
     ''' <summary>
     ''' Re-records a control at the given location and size. It keeps the font size recorded first,
     ''' so repeated updates do not compound the scaling.
@@ -124,11 +127,15 @@ Public Class Resizer
                     ' the parent this control takes up.
                     Dim parentHeight As Integer = originalParentSize.Height
                     Dim parentWidth As Integer = originalParentSize.Width
+                    If Not TypeOf ctrl.Parent Is Form Then
+                        parentHeight = ctrl.Parent.Height
+                        parentWidth = ctrl.Parent.Width
+                    End If
                     Dim info As New ControlInfo
                     info.name = ctrl.Name
                     info.parentName = ctrl.Parent.Name
-                    ' Fractions are taken against originalParentSize at every nesting depth, not
-                    ' against the direct parent.
+                    ' Fractions are taken against originalParentSize for controls directly on the
+                    ' form, and against the direct parent's size for nested controls.
                     info.topOffsetPercent = Convert.ToDouble(ctrl.Top) / Convert.ToDouble(parentHeight)
                     info.leftOffsetPercent = Convert.ToDouble(ctrl.Left) / Convert.ToDouble(parentWidth)
                     info.heightPercent = Convert.ToDouble(ctrl.Height) / Convert.ToDouble(parentHeight)
@@ -220,7 +227,11 @@ Public Class Resizer
                                 ratio = (widthRatio + heightRatio) / 2
                                 ' Each resize starts from the recorded original font size, so
                                 ' repeated resizes do not build up rounding errors.
-                                ctl.Font = New Font(currentF.FontFamily, info.originalFontSize * ratio, currentF.Style)
+                                Dim newF As New Font(currentF.FontFamily, info.originalFontSize * ratio, currentF.Style)
+                                ctl.Font = newF
+                                Dim oldF As Font = Nothing
+                                If createdFonts.TryGetValue(ctl, oldF) AndAlso oldF IsNot newF Then oldF.Dispose()
+                                createdFonts(ctl) = newF
 
                             End If
                         Catch ex As Exception
