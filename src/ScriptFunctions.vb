@@ -421,8 +421,8 @@ Public Class ScriptFunctions
                                      String.Format("Runs an external command on the CLIENT computer." & vbCrLf & vbCrLf & "Optionally write commandline parameters after the {0} character.", ";")))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.Connectivity, ersMessageTypes.umtBroadcastExternalControllerCommand,
-                                    "BroadcastExternalControllerCommand(0, """")",
-                                    "BroadcastExternalControllerCommand(int ID {0} string)",
+                                    "BroadcastExternalControllerCommand(0; """")",
+                                    "BroadcastExternalControllerCommand(int ID ; string)",
                                     "Broadcast a simple command over the CONFIGURED PORT for all or a specific EXTERNAL DEVICE (low traffic, recommended when using external controllers). This can be used to notify external controller devices listening on the assigned External Controller TCP or serial port."))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.Connectivity, ersMessageTypes.umtBroadcastSimpleCommand,
@@ -586,7 +586,7 @@ Public Class ScriptFunctions
         ' {1} fills in the script file extension, giving "RunScriptAfterSeconds("TimerName";
         ' "scriptfile.ers";0)".
         l.Add(New ScriptFunction(False, ersMessageTypeGroups.Scripting, ersMessageTypes.umtRunScriptAfterSeconds,
-                      String.Format("RunScriptAfterSeconds(""TimerName""{0} ""scriptfile.{1}""{0}0)", ";", "ers"), String.Format("RunScript(String TimerName{0} String ScriptFileName{0} int Seconds)", ";"),
+                      String.Format("RunScriptAfterSeconds(""TimerName""{0} ""scriptfile.{1}""{0}0)", ";", "ers"), String.Format("RunScriptAfterSeconds(String TimerName{0} String ScriptFileName{0} int Seconds)", ";"),
                       "Runs another script after a number Of seconds. The running script continues In the mean time. You can run multiple timed scripts simultaneously."))
 
         l.Add(New ScriptFunction(False, ersMessageTypeGroups.Scripting, ersMessageTypes.umtStopRunScriptAfterSeconds,
@@ -596,7 +596,7 @@ Public Class ScriptFunctions
 
         l.Add(New ScriptFunction(False, ersMessageTypeGroups.Scripting, ersMessageTypes.umtStopAllRunScriptsAfterSeconds,
                       "StopAllRunScriptsAfterSeconds",
-                      "StopRunScriptAfterSeconds",
+                      "StopAllRunScriptsAfterSeconds",
                       "Stops the running all active RunScriptAfterSeconds actions."))
 
         l.Add(New ScriptFunction(False, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetTimeRemainingCaption,
