@@ -27,21 +27,26 @@ Public Class SimpleWebService
                 Dim context As HttpListenerContext = Await listener.GetContextAsync()
                 Dim request As HttpListenerRequest = context.Request
                 Dim response As HttpListenerResponse = context.Response
+                Try
 
-                response.AddHeader("Access-Control-Allow-Origin", "*")
-                response.AddHeader("Access-Control-Allow-Methods", "GET")
-                response.AddHeader("Access-Control-Allow-Headers", "Content-Type, Accept")
+                    response.AddHeader("Access-Control-Allow-Origin", "*")
+                    response.AddHeader("Access-Control-Allow-Methods", "GET")
+                    response.AddHeader("Access-Control-Allow-Headers", "Content-Type, Accept")
 
-                If request.HttpMethod = "GET" AndAlso request.Url.LocalPath.ToLower = "/ersapi/runaction" Then
-                    Dim roomID As String = request.QueryString("roomID")
-                    Dim actionGUID As String = request.QueryString("action")
-                    RaiseEvent OnRunAction(roomID, actionGUID)
-                    Dim message As String = String.Format("Received GET request with roomID={0} and actionGUID={1}", roomID, actionGUID)
-                    logUtils.Current().log("API - " & message, False)
-                    Dim responseBytes As Byte() = Text.Encoding.UTF8.GetBytes(message)
-                    Await response.OutputStream.WriteAsync(responseBytes, 0, responseBytes.Length)
+                    If request.HttpMethod = "GET" AndAlso request.Url.LocalPath.ToLower = "/ersapi/runaction" Then
+                        Dim roomID As String = request.QueryString("roomID")
+                        Dim actionGUID As String = request.QueryString("action")
+                        RaiseEvent OnRunAction(roomID, actionGUID)
+                        Dim message As String = String.Format("Received GET request with roomID={0} and actionGUID={1}", roomID, actionGUID)
+                        logUtils.Current().log("API - " & message, False)
+                        Dim responseBytes As Byte() = Text.Encoding.UTF8.GetBytes(message)
+                        Await response.OutputStream.WriteAsync(responseBytes, 0, responseBytes.Length)
+                    End If
                     response.Close()
-                End If
+                Catch reqEx As Exception
+                    logUtils.Current().log("API - Request error: " & reqEx.Message, False)
+                    response.Abort()
+                End Try
             End While
 
         Catch ex As Exception

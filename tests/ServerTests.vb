@@ -246,8 +246,8 @@ Public Class ServerTests
         server.startRoom()
         Dim deviceLink As Task(Of TcpClient) = device.AcceptTcpClientAsync()
 
-        For Each a As String In {Guid.NewGuid.ToString("B"), rh.rhGUID}
-            Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString($"http://localhost:{room.APIPort}/ersapi/runaction?roomID=21&action={a}"))
+        For Each a As String In {"favicon.ico", "ersapi/runaction?roomID=21&action=" & Guid.NewGuid.ToString("B"), "ersapi/runaction?roomID=21&action=" & rh.rhGUID}
+            Dim request As Task(Of String) = Task.Run(Function() New WebClient().DownloadString($"http://localhost:{room.APIPort}/{a}"))
             Assert.True(PumpUntil(Function() request.IsCompleted))
         Next
         PumpUntil(Function() server.variables.ContainsKey("remote"))
