@@ -76,6 +76,7 @@ Public Class UdpExternalConnector
             strAsciiResult = Encoding.ASCII.GetString(myBytes)
             RaiseEvent OnReceive(Me, New BaseMessageEventArgs(strResult, strAsciiResult))
         Catch ex As Exception
+            logUtils.Current.log(String.Format("Error receiving UDP message from EXTERNAL CONTROLLER on port {0}", port) & vbCrLf & "Error: " & ex.Message, True)
         End Try
     End Sub
 #Region "IDisposable Support"
