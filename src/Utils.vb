@@ -1,10 +1,12 @@
 Public Class utils
+    Private Shared ReadOnly vRandom As New Random()
+
     ''' <summary>
     ''' Get a random value of 0 or 1
     ''' </summary>
     Public Shared Function getRandomValue() As Integer
         ' Next(2) excludes its upper bound, so the result is only ever 0 or 1.
-        Dim vValue = New Random()
+        Dim vValue = vRandom
         Dim result = vValue.Next(2)
         Return result
     End Function
@@ -94,9 +96,9 @@ Public Class utils
 
         ' Any failure, from a bad address or a missing attachment file to an unreachable server,
         ' is only logged. The caller gets no sign of whether the mail was sent.
+        Dim vSMTPClient As New System.Net.Mail.SmtpClient
+        Dim vMailMessage As New System.Net.Mail.MailMessage
         Try
-            Dim vSMTPClient As New System.Net.Mail.SmtpClient
-            Dim vMailMessage As New System.Net.Mail.MailMessage
 
             vSMTPClient.Credentials = New System.Net.NetworkCredential(vusername, vpassword)
             vSMTPClient.Port = vport
@@ -117,6 +119,9 @@ Public Class utils
 
         Catch ex As Exception
             logUtils.Current.log(ex.Message, False)
+        Finally
+            vMailMessage.Dispose()
+            vSMTPClient.Dispose()
         End Try
 
     End Sub
