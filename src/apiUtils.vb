@@ -9,16 +9,18 @@ Public Class APICallUtils
     Public Shared Async Sub APICall(ByVal value As String)
         Try
             logUtils.Current.log("APICall: " & value, False)
-            Dim httpClient As New HttpClient()
-            Dim uri = value
-            Dim response As HttpResponseMessage = Await httpClient.GetAsync(uri)
-            If response.IsSuccessStatusCode Then
-                Dim responseContent As String = Await response.Content.ReadAsStringAsync()
-                logUtils.Current.log("APICall SUCCESS: " & responseContent, False)
-            Else
-                ' On a failure status, only the numeric code is logged and the body is not read.
-                logUtils.Current.log("APICall ERROR: " & CInt(response.StatusCode), False)
-            End If
+            Using httpClient As New HttpClient()
+                Dim uri = value
+                Using response As HttpResponseMessage = Await httpClient.GetAsync(uri)
+                    If response.IsSuccessStatusCode Then
+                        Dim responseContent As String = Await response.Content.ReadAsStringAsync()
+                        logUtils.Current.log("APICall SUCCESS: " & responseContent, False)
+                    Else
+                        ' On a failure status, only the numeric code is logged and the body is not read.
+                        logUtils.Current.log("APICall ERROR: " & CInt(response.StatusCode), False)
+                    End If
+                End Using
+            End Using
 
         Catch ex As Exception
             logUtils.Current.log(String.Format("ERROR in APICall: {0}, {1}", ex.Message, value), False)
