@@ -151,6 +151,9 @@ Public Class clientButton
                 pb.FindForm.Controls.Remove(pb)
             Catch
             End Try
+            Dim img As Image = pb.BackgroundImage
+            pb.Dispose()
+            If Not img Is Nothing Then img.Dispose()
         End If
 
         If Not lb Is Nothing Then
