@@ -2,6 +2,8 @@ Imports System.IO
 
 Public Class convert1to2
 
+    Private Shared conversionFailed As Boolean = False
+
     ''' <summary>
     ''' Runs only when an "ActiveRoom" folder exists under the rooms path. Otherwise nothing is
     ''' migrated and no message is shown.
@@ -9,11 +11,12 @@ Public Class convert1to2
     Public Shared Sub Convert()
         Dim oldProgramdataFolder As String = Slash(GetBaseRoomsPath() & "ActiveRoom")
         If (Directory.Exists(oldProgramdataFolder)) Then
+            conversionFailed = False
             Go(oldProgramdataFolder)
-            ' Go catches its own exceptions, so the demo cleanup and the message run even when the
-            ' conversion failed.
+            ' Go catches its own exceptions, so the demo cleanup runs even when the conversion
+            ' failed. The message is shown only when the conversion succeeded.
             removeEarlierDemoRoomVersions()
-            MessageBox.Show("A room created in v1.x was migrated to v2.0. Your original room was backed up into your ZIP folder." & vbCrLf & vbCrLf & "Various functions and names have been updated in your script files.", "v1.0 to v2.0 migration", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If Not conversionFailed Then MessageBox.Show("A room created in v1.x was migrated to v2.0. Your original room was backed up into your ZIP folder." & vbCrLf & vbCrLf & "Various functions and names have been updated in your script files.", "v1.0 to v2.0 migration", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
@@ -85,9 +88,8 @@ Public Class convert1to2
 
                             'Take the file, add "True" as last parameter
                             If lineOut.ToUpper.Contains("SETIMAGEFULLSCREEN") Then
-                                ' String.Replace is case-sensitive, so only this exact spelling is
-                                ' renamed, while the check above matches any case.
-                                lineOut = lineOut.Replace("SetImageFullScreen", "SetImage")
+                                ' The rename ignores case, like the check above.
+                                lineOut = sReplace(lineOut, "SetImageFullScreen", "SetImage")
                                 ' Every ")" on the line gets "; True" inserted before it.
                                 lineOut = lineOut.Replace(")", "; True" & ")")
                             End If
@@ -151,7 +153,10 @@ Public Class convert1to2
         Catch ex As Exception
             ' Once "ActiveRoom" is renamed, the Directory.Exists check in Convert no longer finds
             ' it.
-            My.Computer.FileSystem.RenameDirectory(oldProgramdataFolder, "ActiveRoom.CONVERSIONERROR")
+            conversionFailed = True
+            Dim failedFolder As String = oldProgramdataFolder
+            If Not Directory.Exists(failedFolder) Then failedFolder = Slash(GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
+            My.Computer.FileSystem.RenameDirectory(failedFolder, "ActiveRoom.CONVERSIONERROR")
             logUtils.Current.log("ROOM CONVERSION FAILED (v1.x to v2.0): " & ex.Message, False)
         End Try
     End Sub
