@@ -157,7 +157,7 @@ Public Class convert34to40
                 existingName = newScriptHint.rhGUID
 
 
-                newScriptHint.Name = IO.Path.GetFileName(file2)
+                newScriptHint.Name = file2fileName
                 newScriptHint.AutoGenerateScriptCode = False
                 newScriptHint.TriggerType = scriptType
                 If scriptType = RoomHintTriggerTypes.Timed Then

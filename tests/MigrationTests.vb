@@ -14,7 +14,7 @@ Public Class MigrationTests
         End Using
 
         Assert.Equal(ERSVersions.v47, localRoomSingleton.Current.SavedVersion)
-        Dim door As roomHint = localRoomSingleton.Current.RoomTemplate.roomHints.Single(Function(h) h.Name = "Manual.Door.ers")
+        Dim door As roomHint = localRoomSingleton.Current.RoomTemplate.roomHints.Single(Function(h) h.Name = "Door")
         Assert.Equal(RoomHintTriggerTypes.Manual, door.TriggerType)
         Assert.Contains("Open the door", File.ReadAllText(room & door.rhGUID))
         Assert.False(File.Exists(room & "Manual.Door.ers"))
