@@ -107,16 +107,19 @@ Public Class externalSerialConnector
                         RaiseEvent OnReceive(Me, New BaseMessageEventArgs(myCommand, myCommand))
                     End If
                 Next
-                If count = total Then
+                If count = total AndAlso Incoming.Split(vbCrLf).Last.Contains("_NEXT_ERSCOMMAND_") Then
                     Incoming = ""
                 Else
-                    Incoming = "_NEXT_ERSCOMMAND_".Last
+                    Incoming = Incoming.Split(vbCrLf).Last
                 End If
             End If
 
         Catch t As TimeoutException
 
             logUtils.Current.log(String.Format("EXT.Error: serial port read timed out {0}", port) & vbCrLf & "Error: " & t.Message, False)
+            reconnectTimer.Enabled = True
+        Catch ex As Exception
+            logUtils.Current.log(String.Format("EXT.Error reading serial port {0}", port) & vbCrLf & "Error: " & ex.Message, False)
             reconnectTimer.Enabled = True
         End Try
     End Sub
