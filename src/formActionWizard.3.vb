@@ -200,11 +200,12 @@ Partial Public Class formActionWizard
     End Sub
 
     Private Sub uFontColor_MoreColorsButtonClick(sender As System.Object, e As System.EventArgs) Handles uFontColor.MoreColorsButtonClick
-        Dim cd As New Windows.Forms.ColorDialog
-        cd.Color = uFontColor.SelectedColor
-        If cd.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            uFontColor.SelectedColor = cd.Color
-        End If
+        Using cd As New Windows.Forms.ColorDialog
+            cd.Color = uFontColor.SelectedColor
+            If cd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                uFontColor.SelectedColor = cd.Color
+            End If
+        End Using
     End Sub
 
     Private Sub uFontColor_AutomaticButtonClick(sender As System.Object, e As System.EventArgs) Handles uFontColor.AutomaticButtonClick
