@@ -141,7 +141,9 @@ Public Class formChooseHintType
         ' Nothing is previewed for a missing file, and no error is shown.
         If Not IO.File.Exists(imgFile) Then Return
 
+        Dim oldImage As Image = pbPreviewImage.BackgroundImage
         pbPreviewImage.BackgroundImage = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         pbPreviewImage.BackgroundImageLayout = ImageLayout.Zoom
         pbPreviewImage.BackgroundImage = fileUtils.OpenImageWithoutLocks(imgFile)
         pbPreviewImage.Visible = True
