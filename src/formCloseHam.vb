@@ -26,10 +26,14 @@ Public Class formCloseHam
 
     ''' <summary>
     ''' This runs on the UI thread, and setting DialogResult ends a modal dialog, so the caller gets
-    ''' Yes.
+    ''' Yes when the close succeeded and No when it failed.
     ''' </summary>
     Private Sub bw_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
-        Me.DialogResult = DialogResult.Yes
+        If e.Error IsNot Nothing Then
+            Me.DialogResult = DialogResult.No
+        Else
+            Me.DialogResult = DialogResult.Yes
+        End If
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
