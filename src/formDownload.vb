@@ -23,12 +23,17 @@ Public Class formDownload
         Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
         Dim pct As String = String.Format("{0} MB of {1} MB", Math.Round(bytesIn / 1000000, 1).ToString("N1"), Math.Round(totalBytes / 1000000, 1).ToString("N1"))
         Me.lblProgress.Text = pct
-        Dim percentage As Double = bytesIn / totalBytes * 100
-        Me.ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then
+            Dim percentage As Double = bytesIn / totalBytes * 100
+            Me.ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        End If
     End Sub
 
     Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
-        If Not isCancelled Then
+        If Not isCancelled AndAlso e.Error IsNot Nothing Then
+            logUtils.Current.log($"An error occured while downloading ({targetDownloadPath})" & vbCrLf &
+                                 e.Error.Message, True)
+        ElseIf Not isCancelled Then
             Try
                 System.Diagnostics.Process.Start(targetDownloadPath)
             Catch ex As Exception
