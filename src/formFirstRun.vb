@@ -171,10 +171,13 @@ Public Class formFirstRun
 
             Dim formConfiguration As New formConfiguration
             ' Licence state and room settings are read again only when the dialog returns OK.
-            If formConfiguration.ShowDialog = DialogResult.OK Then
+            Dim res As DialogResult = formConfiguration.ShowDialog
+            formConfiguration.Dispose()
+            If res = DialogResult.OK Then
                 restart()
             End If
         Catch ex As Exception
+            logUtils.Current.log("An error occured while opening the configuration." & vbCrLf & ex.Message, True)
         End Try
     End Sub
 
