@@ -24,7 +24,11 @@ Public Class formInitializeHam
     End Sub
 
     Private Sub bw_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
-        Me.DialogResult = DialogResult.Yes
+        If e.Error IsNot Nothing Then
+            Me.DialogResult = DialogResult.No
+        Else
+            Me.DialogResult = DialogResult.Yes
+        End If
     End Sub
 
     ''' <summary>
