@@ -59,6 +59,7 @@ Public Class formLogfile
         Dim r As Range = e.ChangedRange
         r.ClearStyle(RedStyle)
         r.ClearStyle(BlueStyle)
+        r.ClearStyle(PurpleStyle)
         ' Patterns are not anchored at line start, so a tag anywhere in a line colours from the
         ' tag to that line's end; Multiline makes $ stop at each line break.
         r.SetStyle(RedStyle, "ERROR.*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
