@@ -14,6 +14,8 @@ Public Class formScriptEditor
     Dim demoMinutesRemaining As Integer = 15
     Dim previousNode As TreeNode = Nothing
     Dim savedToZIPfile As Boolean = True
+    ' Set when another instance is being started, so closing starts no main menu.
+    Dim closingForExit As Boolean = False
 
     ' Syntax highlighting colors
     Private PurpleStyle As New TextStyle(Brushes.Purple, Nothing, FontStyle.Regular)
@@ -396,7 +398,7 @@ Public Class formScriptEditor
         If Not IO.File.Exists(vFilename) Then
             Me.tbEditor.Enabled = False
             Me.btnSaveScript.Enabled = False
-            currentNode = Nothing
+            previousNode = Nothing
         Else
             Me.tbEditor.Enabled = True
             Me.btnSaveScript.Enabled = True
@@ -513,6 +515,7 @@ Public Class formScriptEditor
         ' General script, the room editor is launched to create the room.
         If tvRoomScripts.Nodes("General").Nodes.Count < 1 Then
             CreateNewRoom(False)
+            Return False
         End If
         Return True
     End Function
@@ -521,6 +524,7 @@ Public Class formScriptEditor
 
         Dim vStartupParameters As String = "/ROOMEDITOR"
         If AddNewScript Then vStartupParameters = "/ROOMEDITORNEWSCRIPT"
+        closingForExit = True
         FileUtils.StartRoom(vStartupParameters, startupParametersSingleton.Current.Slot, True)
     End Sub
     Private Function CreateNewRoomFileTimedScript() As String
@@ -626,6 +630,10 @@ Public Class formScriptEditor
             End If
         Next
         vRange = Nothing
+        ' Only edits made in the editor itself count as changes; loading a script does not.
+        If tbEditor.Focused AndAlso previousNode IsNot Nothing AndAlso Not scriptEditorHelpers.categorySelected(Me.tvRoomScripts) Then
+            somethingChanged()
+        End If
     End Sub
     Private Sub tbEditor_KeyDown(sender As Object, e As KeyEventArgs) Handles tbEditor.KeyDown
         ' Typing while a category is selected is not counted as a change.
@@ -633,7 +641,6 @@ Public Class formScriptEditor
             previousNode = Nothing
             Exit Sub
         End If
-        somethingChanged()
     End Sub
     Private Sub somethingChanged()
         If Not hasChanges Then
@@ -739,6 +746,7 @@ Public Class formScriptEditor
 
         Dim vLanguagesEditor As New formConfigurationRoom()
         vLanguagesEditor.ShowDialog()
+        vLanguagesEditor.Dispose()
         resetScreen()
     End Sub
     Private Sub btnMainMenu_Click(sender As Object, e As EventArgs) Handles btnMainMenu.Click
@@ -748,11 +756,12 @@ Public Class formScriptEditor
         End If
 
         saveSwitchFile(tvRoomScripts.SelectedNode)
+        closingForExit = True
         FileUtils.StartRoom("", "", True)
         Application.Exit()
     End Sub
     Private Sub formScriptEditor_Closed(sender As Object, e As EventArgs) Handles Me.Closed
-        FileUtils.StartRoom("", "", True)
+        If Not closingForExit Then FileUtils.StartRoom("", "", True)
         Application.Exit()
     End Sub
     Private Sub btnCopyGUID_Click(sender As Object, e As EventArgs) Handles btnCopyGUID.Click

@@ -41,8 +41,10 @@ Public Class ScriptEditorTests
             Assert.Equal("SetMessage(""The door opens"")", f.tbEditor.Lines(0))
             Assert.Equal($"GUID: {rh.rhGUID}", f.lblGUID.Text)
 
+            Raise(f, "tbEditor_KeyDown", New KeyEventArgs(Keys.Down))
+            Assert.Equal("Open the door", f.tvRoomScripts.SelectedNode.Text)
+            f.tbEditor.Focus()
             f.tbEditor.AppendText("WinRoom")
-            Raise(f, "tbEditor_KeyDown", New KeyEventArgs(Keys.W))
             Assert.Equal("Open the door*", f.tvRoomScripts.SelectedNode.Text)
             Raise(f, "btnSaveScript_Click")
             Assert.True(dialogs.Saw("Save changes"))
