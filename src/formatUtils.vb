@@ -13,7 +13,7 @@ Public Class formatUtils
 
         s = Time Mod 60
         m = CInt(((Time - s) / 60) Mod 60)
-        h = CInt(((Time - (s + m * 60)) / 3600) Mod 60)
+        h = CInt((Time - (s + m * 60)) / 3600)
 
         Dim T As String = Format(h, "00") & ":" & Format(m, "00") & ":" & Format(s, "00")
         ' The format is matched case-insensitively with colons ignored. An unknown format
@@ -58,7 +58,7 @@ Public Class formatUtils
         Dim _Start As String = ""
         Dim _Text As String = ""
         Dim _End As String = ""
-        If value.Contains(startBracket) And value.Contains(stopBracket) Then
+        If value.Contains(startBracket) And value.Contains(stopBracket) AndAlso value.LastIndexOf(stopBracket) > value.IndexOf(startBracket) Then
             Dim i As Integer = value.IndexOf(startBracket)
             Dim j As Integer = value.LastIndexOf(stopBracket)
 

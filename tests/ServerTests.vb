@@ -311,6 +311,7 @@ Public Class ServerTests
         Assert.Equal("t; x;5", c.Value)
         Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "OpenDoor(1)", g).MessageType)
         Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "// SetMessage(x)", g).MessageType)
+        Assert.Equal(ersMessageTypes.umtUnknown, New ersCommand("1", "WinRoom) (", g).MessageType)
     End Sub
 
     ''' <summary>An action on a timed schedule runs when the PC clock reaches its time, once.</summary>
