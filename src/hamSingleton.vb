@@ -36,6 +36,9 @@ Public Class hamSingleton
             Active = True
         Else
             Active = False
+            RemoveHandler _Current.OnNodeUpdated, AddressOf doHamNotify
+            RemoveHandler _Current.OnAddLog, AddressOf doAddLog
+            _Current.Dispose()
             _Current = Nothing
         End If
 
