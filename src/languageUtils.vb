@@ -353,7 +353,7 @@ Public Class languageUtils
         lList.Add(getLanguage("moh", "Mohawk"))
         lList.Add(getLanguage("mdf", "Moksha"))
         lList.Add(getLanguage("rum", "Moldavian"))
-        lList.Add(getLanguage("ron", "Moldovan"))
+        lList.Add(getLanguage("rum", "Moldovan"))
         lList.Add(getLanguage("mkh", "Mon-Khmer languages"))
         lList.Add(getLanguage("hmn", "Mong"))
         lList.Add(getLanguage("lol", "Mongo"))
