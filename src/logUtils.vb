@@ -90,12 +90,15 @@ Public Class logUtils
 
             ' Each entry is removed only after it is written, so a failure leaves the rest
             ' queued for the next call.
-            While logdump.Count > 0
-                ' The timestamp is taken at write time, not when log was called.
-                objWriter.WriteLine(Date.Now & " " & logdump(0))
-                logdump.RemoveAt(0)
-            End While
-            objWriter.Close()
+            Try
+                While logdump.Count > 0
+                    ' The timestamp is taken at write time, not when log was called.
+                    objWriter.WriteLine(Date.Now & " " & logdump(0))
+                    logdump.RemoveAt(0)
+                End While
+            Finally
+                objWriter.Close()
+            End Try
             logdump.Clear()
         Catch ex As Exception
         Finally
