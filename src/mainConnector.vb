@@ -37,6 +37,7 @@ Public Class mainConnector
             If ersCommands.Count > 0 Then
 
                 Dim myCommand As ersCommand = ersCommands(0)
+                ersCommands.RemoveAt(0)
 
                 If Not myCommand Is Nothing Then
                     Select Case localRoomSingleton.Current.ConnectionType
@@ -57,7 +58,6 @@ Public Class mainConnector
                     End Select
 
                 End If
-                ersCommands.RemoveAt(0)
             End If
         Catch ex As Exception
             logUtils.Current.log(ex.Message, False)
