@@ -16,6 +16,11 @@ Public Class mediaPlayer
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                If mp IsNot Nothing Then
+                    RemoveHandler mp.EndReached, AddressOf MediaPlayerEndReached
+                    RemoveHandler mp.TimeChanged, AddressOf MediaPlayerTimeChanged
+                    mp.Dispose()
+                End If
             End If
         End If
 
@@ -64,6 +69,7 @@ Public Class mediaPlayer
         _doAutoStartTimer = doAutoStartTimer
         lastKnownVolume = volume
         If mp.IsPlaying Then mp.Stop()
+        mediaIsPlaying = False
         If filename <> "" And File.Exists(filename) = True Then
             If looped Then
                 Dim arguments = New String() {"input-repeat=-1"}

@@ -64,6 +64,11 @@ Namespace Global.Vlc.DotNet.Core
             End SyncLock
         End Sub
 
+        ' Ends any play; nothing else is held.
+        Public Sub Dispose()
+            [Stop]()
+        End Sub
+
         Private Sub RunPlay(myCount As Integer)
             Dim elapsed As Integer = 0
             Do
