@@ -13,7 +13,8 @@ Public Class networkUtils
             End If
         Next
 
-        Return Nothing
+        ' A host without an IPv4 address (IPv6 only, or offline) is reached on this machine only.
+        Return IPAddress.Loopback
     End Function
 
     Public Shared Function getServerUrl(ByVal iPort As Integer) As String
