@@ -477,6 +477,7 @@ Public Class newRoomWizard2
         ' The editor is hidden while the modal client runs and shown again when it returns.
         Me.Hide()
         ER.ShowDialog()
+        ER.Dispose()
         Me.Show()
     End Sub
 
@@ -499,6 +500,7 @@ Public Class newRoomWizard2
         If Not IO.File.Exists(imageFile) Then Return
 
         ' The old image is cleared before the new one is loaded.
+        If pbPreviewImage.BackgroundImage IsNot Nothing Then pbPreviewImage.BackgroundImage.Dispose()
         pbPreviewImage.BackgroundImage = Nothing
         pbPreviewImage.BackgroundImageLayout = ImageLayout.Zoom
         pbPreviewImage.BackgroundImage = fileUtils.OpenImageWithoutLocks(imageFile)
@@ -519,9 +521,13 @@ Public Class newRoomWizard2
 
     Private Sub AddHint()
         Dim rh As New roomHint
-        ' The number is the current action count plus one. For example, two existing actions give
-        ' "Action 3". It is not checked against existing names.
-        rh.Name = String.Format("Action {0}", localRoomSingleton.Current.RoomTemplate.roomHints.Count + 1)
+        ' The number starts at the current action count plus one and counts up past any name that
+        ' another action already uses, as the script file name is built from it.
+        Dim nameNumber As Integer = localRoomSingleton.Current.RoomTemplate.roomHints.Count + 1
+        Do While localRoomSingleton.Current.RoomTemplate.roomHints.Exists(Function(x) String.Equals(x.Name, String.Format("Action {0}", nameNumber), StringComparison.OrdinalIgnoreCase))
+            nameNumber += 1
+        Loop
+        rh.Name = String.Format("Action {0}", nameNumber)
         EditHint(rh)
     End Sub
 
@@ -622,6 +628,10 @@ Public Class newRoomWizard2
 
         If fH.ShowDialog() = DialogResult.OK Then
 
+            ' Any entry with the same GUID is removed, with its script file, while rh still holds
+            ' the stored values. A new action is not found by the removal.
+            removeHintWithGUID(rh.rhGUID)
+
             ' The name becomes part of the .ers file names built in removeHintWithGUID, so
             ' characters that are invalid in file names are stripped.
             rh.Name = formatUtils.stripInvalidFilenameChars(fH.tbName.Text)
@@ -666,9 +676,7 @@ Public Class newRoomWizard2
                 Case Else : rh.HomeAutomationTriggerType = HaTriggerTypes.None
             End Select
 
-            ' Saving removes any entry with the same GUID, then adds rh. A new action is not found
-            ' by the removal and is simply added.
-            removeHintWithGUID(rh.rhGUID)
+            ' Saving adds rh back after the removal above. A new action is simply added.
             localRoomSingleton.Current.RoomTemplate.roomHints.Add(rh)
             reloadHints()
 
