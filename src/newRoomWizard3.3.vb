@@ -360,6 +360,7 @@ Partial Public Class newRoomWizard3
         Dim newF As New formClient(True)
         Me.Hide()
         newF.ShowDialog()
+        newF.Dispose()
         MyBase.Show()
     End Sub
     ''' <summary>
@@ -380,12 +381,23 @@ Partial Public Class newRoomWizard3
     Private Sub AddHint()
         Dim newhint As New roomHint
 
-        ' The default name is the hint count plus one, so it can repeat. With three hints,
-        ' removing one and adding another gives "Action 3" again.
-        newhint.Name = String.Format("Action {0}", (localRoomSingleton.Current().RoomTemplate.roomHints.Count + 1))
+        ' The default name starts at the hint count plus one and counts up past any name that
+        ' another hint already uses.
+        Dim nameNumber As Integer = localRoomSingleton.Current().RoomTemplate.roomHints.Count + 1
+        newhint.Name = String.Format("Action {0}", nameNumber)
+        Do While hintNameExists(newhint.Name)
+            nameNumber = nameNumber + 1
+            newhint.Name = String.Format("Action {0}", nameNumber)
+        Loop
         EditHint(newhint, False)
 
     End Sub
+    Private Function hintNameExists(ByVal aName As String) As Boolean
+        For Each r As roomHint In localRoomSingleton.Current().RoomTemplate.roomHints
+            If String.Equals(r.Name, aName, StringComparison.OrdinalIgnoreCase) Then Return True
+        Next
+        Return False
+    End Function
     ''' <summary>
     ''' Loads the hint into formActionWizard and copies every field back only on OK. Cancel leaves
     ''' rh and the room unchanged. The combo indices used on load must stay in the same order as the
@@ -544,6 +556,10 @@ Partial Public Class newRoomWizard3
 
         If nw.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
+            ' The stored hint and its generated script are removed by GUID before any field
+            ' changes, so the old script file name is still known. A new hint is not in the list.
+            removeHintWithGUID(rh.rhGUID)
+
             'name stuff
             rh.AutoGenerateScriptCode = nw.cbAutogenerateActionScript.Checked
             rh.TrackStatistics = nw.cbTrackStatistics.Checked
@@ -651,9 +667,8 @@ Partial Public Class newRoomWizard3
                     rh.HomeAutomationTriggerType = HaTriggerTypes.None
             End Select
 
-            ' Replaces the stored hint by GUID and re-adds it. A new hint's GUID is not in the
-            ' list yet, so it is simply added. An edited hint moves to the end of roomHints.
-            removeHintWithGUID(rh.rhGUID)
+            ' The hint was removed by GUID above, so it is re-added here. An edited hint moves to
+            ' the end of roomHints.
             localRoomSingleton.Current().RoomTemplate.roomHints.Add(rh)
 
             reloadHints()
