@@ -258,6 +258,7 @@ Partial Public Class newRoomWizard3
         closeHam()
         Dim newForm As New formConfigurationRoom
         newForm.ShowDialog()
+        newForm.Dispose()
         resetWizard()
     End Sub
 
@@ -337,6 +338,7 @@ Partial Public Class newRoomWizard3
     Private Sub btnMainMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMainMenu.Click
         saveRoomTemplate()
         closeHam()
+        RemoveHandler Me.Closed, AddressOf newRoomWizard3_Closed
         fileUtils.startRoom("", "", True)
         Application.Exit()
     End Sub
