@@ -601,6 +601,7 @@ Partial Public Class newRoomWizard4
 
         Me.Hide()
         preview.ShowDialog()
+        preview.Dispose()
         Me.Show()
     End Sub
 
