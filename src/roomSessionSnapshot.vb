@@ -51,11 +51,13 @@ Public Class roomSessionSnapshot
     ''' rethrown.
     ''' </summary>
     Public Shared Sub SaveRoomSnapshot(ByVal rs As roomSessionSnapshot)
-        Dim filename As String = getFileName(True) 'First delete any saved position
-
-        'now save position
-        Dim writer As New System.IO.StreamWriter(filename)
+        Dim filename As String = generateFileName()
+        Dim writer As System.IO.StreamWriter = Nothing
         Try
+            filename = getFileName(True) 'First delete any saved position
+
+            'now save position
+            writer = New System.IO.StreamWriter(filename)
 
             Dim x As New XmlSerializer(rs.GetType)
             x.Serialize(writer, rs)
@@ -68,7 +70,7 @@ Public Class roomSessionSnapshot
         Finally
             ' Finally releases the file handle even when Serialize throws; closing an already
             ' closed writer is harmless.
-            writer.Close()
+            If writer IsNot Nothing Then writer.Close()
         End Try
     End Sub
 
@@ -79,8 +81,9 @@ Public Class roomSessionSnapshot
         Dim tmp As New roomSessionSnapshot
         Dim filename As String = getFileName(False)
         If IO.File.Exists(filename) Then
-            Dim reader As New System.IO.StreamReader(filename)
+            Dim reader As System.IO.StreamReader = Nothing
             Try
+                reader = New System.IO.StreamReader(filename)
 
                 Dim x As New XmlSerializer(tmp.GetType)
                 tmp = CType(x.Deserialize(reader), roomSessionSnapshot)
@@ -90,7 +93,7 @@ Public Class roomSessionSnapshot
                                      "Please make sure you have sufficient rights to access this folder." & vbCrLf &
                                      ex.Message, True)
             Finally
-                reader.Close()
+                If reader IsNot Nothing Then reader.Close()
             End Try
 
 
