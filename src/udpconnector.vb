@@ -46,8 +46,13 @@ Public Class UdpConnector
         myServer.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         myServer.EnableBroadcast = True
 
-        myServer.Client.Bind(receiveEndpoint)
-        myServer.BeginReceive(AddressOf receiveCommand, Nothing)
+        Try
+            myServer.Client.Bind(receiveEndpoint)
+            myServer.BeginReceive(AddressOf receiveCommand, Nothing)
+        Catch
+            myServer.Close()
+            Throw
+        End Try
 
         'Open client
         myClient = New UdpClient
@@ -136,8 +141,12 @@ Public Class UdpConnector
 
             'Trigger event
             RaiseEvent OnReceive(Me, New BaseMessageEventArgs(receiveString, receiveStringASCII))
+        Catch ex As ObjectDisposedException
+            'Socket closed by Dispose; the receive loop ends here
         Catch ex As Exception
-
+            If Not disposedValue Then
+                logUtils.Current.log($"Error receiving UDP message on port {port}" + vbCrLf + "Error: " + ex.Message, True)
+            End If
         End Try
     End Sub
 
