@@ -33,6 +33,9 @@ Public Class zwaveSingleton
         Else
             ' init failed -> clear manager
             Active = False
+            RemoveHandler _Current.OnZWNotification, AddressOf doZWaveNotify
+            _Current.Close()
+            _Current.Dispose()
             _Current = Nothing
         End If
 
