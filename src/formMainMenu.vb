@@ -433,6 +433,7 @@ Public Class formMainMenu
         Try
             Dim configuration As New formConfiguration
             Dim res As DialogResult = configuration.ShowDialog()
+            configuration.Dispose()
             If res = Windows.Forms.DialogResult.OK Then
                 restart()
             End If

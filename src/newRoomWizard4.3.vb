@@ -62,7 +62,9 @@ Partial Public Class newRoomWizard4
     Private Sub btnConfig_Click(sender As Object, e As EventArgs) Handles btnConfig.Click
         saveRoomTemplate()
         closeHam()
-        Dim res As DialogResult = (New formConfigurationRoom).ShowDialog()
+        Dim configuration As New formConfigurationRoom
+        Dim res As DialogResult = configuration.ShowDialog()
+        configuration.Dispose()
         If res = DialogResult.OK Then resetWizard()
     End Sub
 
