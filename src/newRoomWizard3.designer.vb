@@ -1446,4 +1446,65 @@ Partial Class newRoomWizard3
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents nMinutes1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents pFont As Janus.Windows.EditControls.UIFontPicker
+    Friend WithEvents ofdImage As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents eMusicStart As System.Windows.Forms.TextBox
+    Friend WithEvents bMusicStart As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents eBackgroundStart As System.Windows.Forms.TextBox
+    Friend WithEvents bBackgroundStart As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ofdMusic As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents gEndGame As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents eLoseMessage As System.Windows.Forms.TextBox
+    Friend WithEvents eWinMessage As System.Windows.Forms.TextBox
+    Friend WithEvents eIntroVideo As System.Windows.Forms.TextBox
+    Friend WithEvents bIntroVideo As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents gDuringGame As System.Windows.Forms.GroupBox
+    Friend WithEvents ofdVideo As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents eWelcomeLabel As System.Windows.Forms.TextBox
+    Friend WithEvents pStart As System.Windows.Forms.PictureBox
+    Friend WithEvents lStart1 As System.Windows.Forms.Label
+    Friend WithEvents cbShadow As System.Windows.Forms.CheckBox
+    Friend WithEvents cbItalic As System.Windows.Forms.CheckBox
+    Friend WithEvents cbBold As System.Windows.Forms.CheckBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents eHeaderLabel As System.Windows.Forms.TextBox
+    Friend WithEvents eLoseVideo As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents eWinVideo As System.Windows.Forms.TextBox
+    Friend WithEvents bLoseVideo As System.Windows.Forms.Button
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents bWinVideo As System.Windows.Forms.Button
+    Friend WithEvents btnPlayRoom As System.Windows.Forms.Button
+    Friend WithEvents btnScriptEditor As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents cbShowHours As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents nNumberOfHints As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbHint As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents cbLinkWithIngameVideo As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents tbIngameVideo As System.Windows.Forms.TextBox
+    Friend WithEvents btnIngameVideo As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents gWaitingRoom As System.Windows.Forms.GroupBox
+    Friend WithEvents lDemoMode As System.Windows.Forms.Label
+    Friend WithEvents demoTimer As System.Windows.Forms.Timer
+    Friend WithEvents pbPreviewImage1 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRemoveScript As System.Windows.Forms.Button
 End Class

@@ -1,4 +1,0 @@
-Partial Class formConfigurationRoom
-    Inherits System.Windows.Forms.Form
-
-End Class
