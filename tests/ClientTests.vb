@@ -17,7 +17,7 @@ Public Class ClientTests
             If server Is Nothing Then
                 UseNewRoom()
                 port = FreePort()
-                NewSingleton(GetType(simpleTcpConnectorClient))
+                FreeSingleton(GetType(simpleTcpConnectorClient))
             End If
             startupParametersSingleton.Current.StartupType = StartupTypes.Client
             With localRoomSingleton.Current
@@ -27,8 +27,8 @@ Public Class ClientTests
                 .clientMouseCursorHidden = False
             End With
             ' mainConnector sends on a timer of the thread that made it: one of this test's own.
-            NewSingleton(GetType(mainConnector))
-            NewSingleton(GetType(clientFormSingleton))
+            FreeSingleton(GetType(mainConnector))
+            FreeSingleton(GetType(clientFormSingleton))
             client = clientFormSingleton.Current
             client.Show()
             If server Is Nothing Then
@@ -42,12 +42,12 @@ Public Class ClientTests
             a()
         Finally
             If client IsNot Nothing Then client.Close()
-            NewSingleton(GetType(mainConnector))
+            FreeSingleton(GetType(mainConnector))
             startupParametersSingleton.Current.StartupType = startupType
         End Try
     End Sub
 
-    Private Shared Sub NewSingleton(t As Type)
+    Private Shared Sub FreeSingleton(t As Type)
         t.GetField("_Current", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
     End Sub
 

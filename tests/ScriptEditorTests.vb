@@ -29,7 +29,7 @@ Public Class ScriptEditorTests
         Return rtb.SelectionColor
     End Function
 
-    ''' <summary>Job 1: a script chosen in the tree opens, a change marks it, Save writes UTF-8; a category opens nothing.</summary>
+    ''' <summary>A script chosen in the tree opens, a change marks it, Save writes UTF-8; a category opens nothing.</summary>
     <Fact>
     Public Sub ScriptOpenedChangedAndSaved()
         Dim rh As roomHint = NewRoomWithAction()
@@ -54,7 +54,7 @@ Public Class ScriptEditorTests
         Assert.Equal({"SetMessage(""The door opens"")", "WinRoom"}, System.Text.Encoding.UTF8.GetString(saved, 3, saved.Length - 3).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
-    ''' <summary>Job 2: both editors colour scripts; a keypad-entry action's GUID is listed, inserted and shown as its name.</summary>
+    ''' <summary>Both editors colour scripts; a keypad-entry action's GUID is listed, inserted and shown as its name.</summary>
     <Fact>
     Public Sub GuidInsertedAndResolvedToActionName()
         Dim rh As roomHint = NewRoomWithAction()
@@ -85,7 +85,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>Job 3: the glossary lists each command once with its help; a double click inserts its example.</summary>
+    ''' <summary>The glossary lists each command once with its help; a double click inserts its example.</summary>
     <Fact>
     Public Sub GlossaryListsEveryCommandAndInsertsItsExample()
         NewRoomWithAction()
@@ -106,7 +106,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>Job 4: a dropped file is copied into the room (not one already there), listed and deleted.</summary>
+    ''' <summary>A dropped file is copied into the room (not one already there), listed and deleted.</summary>
     <Fact>
     Public Sub ResourceDroppedListedAndDeleted()
         NewRoomWithAction()
@@ -131,7 +131,7 @@ Public Class ScriptEditorTests
         End Using
     End Sub
 
-    ''' <summary>Job 5: without a licence the editor runs in demo, 15 minutes counted down once a minute.</summary>
+    ''' <summary>Without a licence the editor runs in demo, 15 minutes counted down once a minute.</summary>
     <Fact>
     Public Sub EditorRunsAsDemo()
         NewRoomWithAction()

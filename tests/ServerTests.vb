@@ -18,7 +18,7 @@ Public Class ServerTests
     End Function
 
     ''' <summary>An action with a hand-written script.</summary>
-    Private Shared Function Action(room As localRoomObject, name As String, ParamArray lines() As String) As roomHint
+    Private Shared Function AddAction(room As localRoomObject, name As String, ParamArray lines() As String) As roomHint
         Dim rh As New roomHint With {.Name = name, .TriggerType = RoomHintTriggerTypes.None, .AutoGenerateScriptCode = False}
         room.RoomTemplate.roomHints.Add(rh)
         File.WriteAllLines(FileUtils.GetRoomResource(rh.rhGUID, Nothing), lines)
@@ -74,7 +74,7 @@ Public Class ServerTests
     <Fact>
     Public Sub ClientsStartTheGameRunActionsAndFollowItsTimer()
         Dim room As localRoomObject = NewRoom(26)
-        Dim rh As roomHint = Action(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
+        Dim rh As roomHint = AddAction(room, "Door", "SetVariable(x;5)", "SetMessage(""Hi"")", "AlertServerOnly(""Door [x]"")")
         Dim server As formServer = NewServer(room)
         File.AppendAllLines(FileUtils.GetRoomResource(constants.startScript, Nothing), {"SetVariable(started;1)", "LoopTimer"})
         server.startRoom()
@@ -110,8 +110,8 @@ Public Class ServerTests
     <Fact>
     Public Sub CountdownRunsTimedActionsMovesAndLosesAtZero()
         Dim room As localRoomObject = NewRoom(12)
-        room.RoomTemplate.LoseAction = Action(room, "Lost", "SetVariable(lost;1)").rhGUID
-        Dim rh As roomHint = Action(room, "Half", "IncreaseVariable(hits;1)")
+        room.RoomTemplate.LoseAction = AddAction(room, "Lost", "SetVariable(lost;1)").rhGUID
+        Dim rh As roomHint = AddAction(room, "Half", "IncreaseVariable(hits;1)")
         rh.TriggerType = RoomHintTriggerTypes.Timed
         rh.TimedTrigger = 0
         rh.TimedTriggerSeconds = 30
@@ -137,9 +137,9 @@ Public Class ServerTests
     <Fact>
     Public Sub StrikeThroughCluesStrikesEarlierCluesOfTheCategory()
         Dim room As localRoomObject = NewRoom(15)
-        Dim first As roomHint = Action(room, "1 find key")
-        Dim other As roomHint = Action(room, "1 other puzzle")
-        Dim second As roomHint = Action(room, "2 open safe", "StrikeThroughClues")
+        Dim first As roomHint = AddAction(room, "1 find key")
+        Dim other As roomHint = AddAction(room, "1 other puzzle")
+        Dim second As roomHint = AddAction(room, "2 open safe", "StrikeThroughClues")
         For Each c As roomHint In {first, other, second}
             c.TriggerType = RoomHintTriggerTypes.Manual
             c.StrikeThroughClues = True
@@ -156,13 +156,13 @@ Public Class ServerTests
     <Fact>
     Public Sub ScriptRunnerKeepsVariablesComparesThemAndHonoursTriggerConditions()
         Dim room As localRoomObject = NewRoom(16)
-        Dim guarded As roomHint = Action(room, "Guarded", "SetVariable(guarded;yes)")
+        Dim guarded As roomHint = AddAction(room, "Guarded", "SetVariable(guarded;yes)")
         guarded.TriggerConditions.Add(New TriggerCondition With {.variable = "a", .condition = varComparisons.HigherThan, .myValue = "10"})
-        Dim bigger As roomHint = Action(room, "Bigger", "SetVariable(result;bigger)")
-        Dim text As roomHint = Action(room, "Text", "IncreaseVariable(differs;1)")
-        Dim stopped As roomHint = Action(room, "Stopped", "SetVariable(stopped;1)")
-        Dim later As roomHint = Action(room, "Later", "SetVariable(later;1)")
-        Dim main As roomHint = Action(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
+        Dim bigger As roomHint = AddAction(room, "Bigger", "SetVariable(result;bigger)")
+        Dim text As roomHint = AddAction(room, "Text", "IncreaseVariable(differs;1)")
+        Dim stopped As roomHint = AddAction(room, "Stopped", "SetVariable(stopped;1)")
+        Dim later As roomHint = AddAction(room, "Later", "SetVariable(later;1)")
+        Dim main As roomHint = AddAction(room, "Main", "SetVariable(a;2)", "IncreaseVariable(a;7)", "DecreaseVariable(a;4)",
                                       $"CompareVariable(a;>;4;""{bigger.rhGUID}"";"""")", $"RunScript(""{guarded.rhGUID}"")",
                                       "SetVariable(word;Open)", $"CompareVariable(a;<>;Open;""{text.rhGUID}"";"""")", $"CompareVariable(word;<>;3;""{text.rhGUID}"";"""")",
                                       $"RunTimedScript(""t1""; ""{stopped.rhGUID}""; 1)", $"RunScriptAfterSeconds(""t2""; ""{later.rhGUID}""; 1)", "StopTimedScript(""t1"")")
@@ -184,7 +184,7 @@ Public Class ServerTests
     <Fact>
     Public Sub GameIsASessionInTheStatistics()
         Dim room As localRoomObject = NewRoom(18)
-        Dim clue As roomHint = Action(room, "Clue one", "SaveScriptCountToSessionStats", "SetVariable(score;7)", "SaveVariableToSessionStats(score;1)", "WinRoom")
+        Dim clue As roomHint = AddAction(room, "Clue one", "SaveScriptCountToSessionStats", "SetVariable(score;7)", "SaveVariableToSessionStats(score;1)", "WinRoom")
         Dim server As formServer = NewServer(room)
 
         server.startRoomGame()
@@ -233,7 +233,7 @@ Public Class ServerTests
     <Fact>
     Public Sub ApiAndExternalControllerRunActions()
         Dim room As localRoomObject = NewRoom(21)
-        Dim rh As roomHint = Action(room, "Remote", "IncreaseVariable(remote;1)")
+        Dim rh As roomHint = AddAction(room, "Remote", "IncreaseVariable(remote;1)")
         room.EnableAPI = True
         room.APIPort = CStr(FreePort())
         room.ExternalControllerPort = FreePort()
@@ -268,12 +268,12 @@ Public Class ServerTests
     <Fact>
     Public Sub HomeAutomationSensorRunsItsActionAndSwitchesReachTheNode()
         Dim room As localRoomObject = NewRoom(23)
-        Dim rh As roomHint = Action(room, "Door sensor", "IncreaseVariable(opened;1)")
+        Dim rh As roomHint = AddAction(room, "Door sensor", "IncreaseVariable(opened;1)")
         rh.TriggerType = RoomHintTriggerTypes.HomeAutomation
         rh.HomeAutomationTrigger = "5"
         rh.HomeAutomationTriggerType = HaTriggerTypes.HaAfterOpen
-        Dim lightsOn As roomHint = Action(room, "Lights on", "HaSetSwitch(""7""; True)")
-        Dim toggle As roomHint = Action(room, "Toggle", "HaToggleSwitch(""7"")")
+        Dim lightsOn As roomHint = AddAction(room, "Lights on", "HaSetSwitch(""7""; True)")
+        Dim toggle As roomHint = AddAction(room, "Toggle", "HaToggleSwitch(""7"")")
         room.EnableHAM = True
         Dim server As formServer = NewServer(room)
         server.startRoom()
@@ -318,7 +318,7 @@ Public Class ServerTests
     <Fact>
     Public Sub ScheduledActionRunsAtItsTime()
         Dim room As localRoomObject = NewRoom(22)
-        Dim rh As roomHint = Action(room, "Bell", "IncreaseVariable(rung;1)")
+        Dim rh As roomHint = AddAction(room, "Bell", "IncreaseVariable(rung;1)")
         Dim due As Date = Now.AddSeconds(2)
         rh.TriggerType = RoomHintTriggerTypes.TimedSchedule
         rh.TimedTriggerSchedule = New TimedSchedule With {.StartDate = due, .StartTime = due}
@@ -346,7 +346,7 @@ Public Class ServerTests
         api.Prefixes.Add($"http://127.0.0.1:{apiPort}/")
         api.Start()
         Dim called As Task(Of HttpListenerContext) = api.GetContextAsync()
-        Dim rh As roomHint = Action(room, "Report", "SetVariable(team;Owls)",
+        Dim rh As roomHint = AddAction(room, "Report", "SetVariable(team;Owls)",
                                     "SendSMTPEmailOnServer(""gm@example.com""; ""Result""; ""Team [team] escaped""; """")",
                                     $"APICall(""http://127.0.0.1:{apiPort}/done?team=[team]"")")
         Dim server As formServer = NewServer(room)

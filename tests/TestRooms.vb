@@ -68,11 +68,11 @@ Public Class DialogCatcher
     Private handOver As Func(Of Form, Boolean)
     Private running As Boolean = True
     Private ReadOnly closed As New HashSet(Of Form)
-    Private ReadOnly t As Threading.Thread
+    Private ReadOnly watcher As Threading.Thread
 
     Public Sub New()
-        t = New Threading.Thread(AddressOf Watch) With {.IsBackground = True}
-        t.Start()
+        watcher = New Threading.Thread(AddressOf Watch) With {.IsBackground = True}
+        watcher.Start()
     End Sub
 
     Private Sub Watch()
@@ -116,6 +116,6 @@ Public Class DialogCatcher
 
     Public Sub Dispose() Implements IDisposable.Dispose
         running = False
-        t.Join()
+        watcher.Join()
     End Sub
 End Class
