@@ -676,7 +676,7 @@ Public Class FileUtils
         End If
 
         ' Empty room folder if necesary.
-        Dim bShort As Boolean = True
+        Dim bFullImport As Boolean = True
         ' The second dot-separated part of the file name decides the import type, matching the
         ' names built in SaveRoom. Only NoMovies and ScriptsOnly keep the current room. Anything
         ' else counts as a full import, including a room name that contains a dot or a
@@ -686,13 +686,13 @@ Public Class FileUtils
             Dim rt = sName.Split(".")(1)
             Select Case rt.ToUpper()
                 Case "NoMovies".ToUpper()
-                    bShort = False
+                    bFullImport = False
                 Case "ScriptsOnly".ToUpper()
-                    bShort = False
+                    bFullImport = False
                 Case Else
             End Select
         End If
-        If bShort = True Then
+        If bFullImport = True Then
             ' A full import empties the room folder first. DeleteRoom returning False stops the
             ' import before anything is extracted.
             If Not formScriptEditor.DeleteRoom() Then

@@ -63,8 +63,8 @@ Public Class UdpExternalConnector
         Dim strAsciiResult = ""
         Try
 
-            Dim myClient = New IPEndPoint(IPAddress.Any, 0)
-            Dim myBytes = myServer.EndReceive(ar, myClient)
+            Dim remoteEndpoint = New IPEndPoint(IPAddress.Any, 0)
+            Dim myBytes = myServer.EndReceive(ar, remoteEndpoint)
             ' Receiving is re-armed before decoding or raising the event, so the next datagram is
             ' awaited whatever the handler does. Once EndReceive throws, as after Dispose closes
             ' the socket, nothing re-arms and listening stops.

@@ -147,8 +147,8 @@ Public Class convert1to2
             'Write new script for dealing with actions that occur after the user manipulates timers (by manual, server or keypad)
             Dim filename As String = newRoomfolder & "General.AfterTimerManipulation.ers"
             ' Append mode creates an empty file, or leaves an existing one unchanged.
-            Dim writerReader As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(filename, True)
-            writerReader.Close()
+            Dim emptyFileWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(filename, True)
+            emptyFileWriter.Close()
 
         Catch ex As Exception
             ' Once "ActiveRoom" is renamed, the Directory.Exists check in Convert no longer finds

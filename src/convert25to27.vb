@@ -27,11 +27,11 @@ Public Class convert25to27
         Try
             If localRoomSingleton.Current.SavedVersion = ERSVersions.v25 Then
                 '' Add dummy file so we can detect if room was loaded successfully
-                Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
-                Dim A7fn As String = (F1 & constants.afterTimerChangeScript)
-                writeDummyFile(A7fn)
-                Dim AKfn As String = (F1 & "General.AfterLoadSnapshot.ers")
-                writeDummyFile(AKfn)
+                Dim roomFolder = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
+                Dim afterTimerChangeFile As String = (roomFolder & constants.afterTimerChangeScript)
+                writeDummyFile(afterTimerChangeFile)
+                Dim afterLoadSnapshotFile As String = (roomFolder & "General.AfterLoadSnapshot.ers")
+                writeDummyFile(afterLoadSnapshotFile)
 
                 localRoomSingleton.Current.MicrophoneUdpPort = localRoomSingleton.Current.ServerBroadcastPort + 900
                 localRoomSingleton.Current.RoomSnapshotIntervalSeconds = 0
@@ -50,9 +50,9 @@ Public Class convert25to27
         If Not System.IO.File.Exists(f) Then
             Try
 
-                Dim file3 As System.IO.StreamWriter
-                file3 = My.Computer.FileSystem.OpenTextFileWriter(f, True)
-                file3.Close()
+                Dim writer As System.IO.StreamWriter
+                writer = My.Computer.FileSystem.OpenTextFileWriter(f, True)
+                writer.Close()
             Catch ex As Exception
                 logUtils.Current.log(String.Format("An error occured while writing to file ({0})", f) + vbCrLf & "Please make sure you have sufficient rights to access this folder." + vbCrLf & ex.Message, True)
             End Try

@@ -7,7 +7,7 @@ Public Class convert27to30
                 removeEarlierDemoRoomVersions()
 
 
-                Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
+                Dim roomFolder = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
 
                 localRoomSingleton.Current.ConnectionType = ConnectionTypes.TCP
                 localRoomSingleton.Current.SavedVersion = ERSVersions.v30
@@ -25,9 +25,9 @@ Public Class convert27to30
         If Not System.IO.File.Exists(f) Then
             Try
 
-                Dim file3 As System.IO.StreamWriter
-                file3 = My.Computer.FileSystem.OpenTextFileWriter(f, True)
-                file3.Close()
+                Dim writer As System.IO.StreamWriter
+                writer = My.Computer.FileSystem.OpenTextFileWriter(f, True)
+                writer.Close()
             Catch ex As Exception
                 logUtils.Current.log(String.Format("An error occured while writing to file ({0})", f) + vbCrLf & "Please make sure you have sufficient rights to access this folder." + vbCrLf & ex.Message, True)
             End Try

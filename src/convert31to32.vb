@@ -4,10 +4,10 @@ Public Class convert31to32
         Try
             If localRoomSingleton.Current().SavedVersion = ERSVersions.v31 Then
 
-                Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
+                Dim roomFolder = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
 
-                Dim CMfn As String = (F1 & constants.afterManualMessageScript)
-                writeDummyFile(CMfn)
+                Dim afterManualMessageFile As String = (roomFolder & constants.afterManualMessageScript)
+                writeDummyFile(afterManualMessageFile)
 
                 localRoomSingleton.Current.SavedVersion = ERSVersions.v32
                 localRoomSingleton.saveRoomConfig()
@@ -21,9 +21,9 @@ Public Class convert31to32
         If Not System.IO.File.Exists(f) Then
             Try
 
-                Dim file3 As System.IO.StreamWriter
-                file3 = My.Computer.FileSystem.OpenTextFileWriter(f, True)
-                file3.Close()
+                Dim writer As System.IO.StreamWriter
+                writer = My.Computer.FileSystem.OpenTextFileWriter(f, True)
+                writer.Close()
             Catch ex As Exception
                 logUtils.Current.log(String.Format("An error occured while writing to file ({0})", f) + vbCrLf & "Please make sure you have sufficient rights to access this folder." + vbCrLf & ex.Message, True)
             End Try

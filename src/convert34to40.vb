@@ -63,10 +63,10 @@ Public Class convert34to40
 
     Private Shared Sub migrateAfterManualTimerManipulation()
         ' inject general trigger for after manual timer manipulation
-        Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
-        Dim A7fn As String = (F1 & constants.afterTimerChangeScript)
+        Dim roomFolder = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
+        Dim afterTimerChangeFile As String = (roomFolder & constants.afterTimerChangeScript)
         Dim scriptcode As String = String.Format("{0}Alert", constants.autoGenPrefix)
-        Using sw As IO.StreamWriter = IO.File.AppendText(A7fn)
+        Using sw As IO.StreamWriter = IO.File.AppendText(afterTimerChangeFile)
             sw.WriteLine(scriptcode)
         End Using
     End Sub
@@ -81,67 +81,67 @@ Public Class convert34to40
 
     Private Shared Sub migrateAllFilesToXML()
         'Find all the ers files in the editing room
-        Dim E_FilesInRoomDir As New Generic.List(Of String)
+        Dim scriptFiles As New Generic.List(Of String)
 
-        Dim F1 = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
-        E_FilesInRoomDir.AddRange(IO.Directory.GetFiles(F1, String.Format("*.{0}", constants.defaultExtension), IO.SearchOption.TopDirectoryOnly))
-        Dim file2fileName As String
+        Dim roomFolder = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
+        scriptFiles.AddRange(IO.Directory.GetFiles(roomFolder, String.Format("*.{0}", constants.defaultExtension), IO.SearchOption.TopDirectoryOnly))
+        Dim scriptName As String
         Dim shortName As String
-        For Each file2 As String In E_FilesInRoomDir.ToArray
-            file2fileName = IO.Path.GetFileName(file2).Replace(String.Format(".{0}", constants.defaultExtension), "")
+        For Each scriptPath As String In scriptFiles.ToArray
+            scriptName = IO.Path.GetFileName(scriptPath).Replace(String.Format(".{0}", constants.defaultExtension), "")
             Dim scriptType As RoomHintTriggerTypes = RoomHintTriggerTypes.None
-            If file2fileName.ToUpper().StartsWith(constants.deprecatedGeneral.ToUpper()) Then
+            If scriptName.ToUpper().StartsWith(constants.deprecatedGeneral.ToUpper()) Then
                 ' These will not be migrated.
                 Continue For
             Else
-                If file2fileName.ToUpper().StartsWith(constants.deprecatedAction.ToUpper()) Then
+                If scriptName.ToUpper().StartsWith(constants.deprecatedAction.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.None
-                    file2fileName = stripScriptName(file2fileName, constants.deprecatedAction)
+                    scriptName = stripScriptName(scriptName, constants.deprecatedAction)
                 End If
 
-                If file2fileName.ToUpper().StartsWith(constants.deprecatedTimed.ToUpper()) Then
+                If scriptName.ToUpper().StartsWith(constants.deprecatedTimed.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.Timed
-                    file2fileName = stripScriptName(file2fileName, constants.deprecatedTimed)
+                    scriptName = stripScriptName(scriptName, constants.deprecatedTimed)
                 End If
 
-                If file2fileName.ToUpper().StartsWith(constants.deprecatedManual.ToUpper()) Then
+                If scriptName.ToUpper().StartsWith(constants.deprecatedManual.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.Manual
-                    file2fileName = stripScriptName(file2fileName, constants.deprecatedManual)
+                    scriptName = stripScriptName(scriptName, constants.deprecatedManual)
                 End If
 
-                If file2fileName.ToUpper().StartsWith(constants.deprecatedHam.ToUpper()) Then
+                If scriptName.ToUpper().StartsWith(constants.deprecatedHam.ToUpper()) Then
                     scriptType = RoomHintTriggerTypes.HomeAutomation
-                    file2fileName = stripScriptName(file2fileName, constants.deprecatedHam)
+                    scriptName = stripScriptName(scriptName, constants.deprecatedHam)
                 End If
 
-                shortName = IO.Path.GetFileName(file2)
+                shortName = IO.Path.GetFileName(scriptPath)
             End If
 
-            Dim fn As String = F1 & shortName
+            Dim fn As String = roomFolder & shortName
             Dim existingName As String = "" ' this will contain the scriotName if it exists in xml file.
             Dim scriptExists As Boolean = False
 
             For Each hint As roomHint In localRoomSingleton.Current.RoomTemplate.roomHints
                 If hint.TriggerType = scriptType Then
 
-                    If hint.rhGUID = file2fileName Then
+                    If hint.rhGUID = scriptName Then
                         existingName = hint.rhGUID
                         scriptExists = True
                         Exit For
                     Else
 
                         If Not scriptType = RoomHintTriggerTypes.Timed Then
-                            If hint.Name.ToUpper() = file2fileName.ToUpper() Then
+                            If hint.Name.ToUpper() = scriptName.ToUpper() Then
                                 scriptExists = True
                                 existingName = hint.rhGUID
                                 Exit For
                             End If
                         Else
-                            If IsNumeric(file2fileName) Then
-                                Dim tmm As Integer = file2fileName
-                                If tmm < 0 Then tmm = 0
+                            If IsNumeric(scriptName) Then
+                                Dim minutes As Integer = scriptName
+                                If minutes < 0 Then minutes = 0
 
-                                If hint.TimedTrigger = tmm Then
+                                If hint.TimedTrigger = minutes Then
                                     scriptExists = True
                                     existingName = hint.rhGUID
                                     Exit For
@@ -157,20 +157,20 @@ Public Class convert34to40
                 existingName = newScriptHint.rhGUID
 
 
-                newScriptHint.Name = file2fileName
+                newScriptHint.Name = scriptName
                 newScriptHint.AutoGenerateScriptCode = False
                 newScriptHint.TriggerType = scriptType
                 If scriptType = RoomHintTriggerTypes.Timed Then
-                    If file2fileName.Contains(".") Then
-                        Dim tmm As Integer = file2fileName.Split(".")(0)
-                        Dim seconds As Integer = file2fileName.Split(".")(1)
-                        If tmm < 0 Then tmm = 0
-                        newScriptHint.TimedTrigger = tmm
+                    If scriptName.Contains(".") Then
+                        Dim minutes As Integer = scriptName.Split(".")(0)
+                        Dim seconds As Integer = scriptName.Split(".")(1)
+                        If minutes < 0 Then minutes = 0
+                        newScriptHint.TimedTrigger = minutes
                         newScriptHint.TimedTriggerSeconds = seconds
                     Else
-                        Dim tmm As Integer = file2fileName
-                        If tmm < 0 Then tmm = 0
-                        newScriptHint.TimedTrigger = tmm
+                        Dim minutes As Integer = scriptName
+                        If minutes < 0 Then minutes = 0
+                        newScriptHint.TimedTrigger = minutes
                     End If
                 End If
 

@@ -12,7 +12,7 @@ Public Class debugUtils
 
     Public Shared Function debugDump() As String
         'create a temporary folder in the TEMP folder
-        Dim path As String = FileUtils.GetErsTempDebugFolder(True)
+        Dim tempFolder As String = FileUtils.GetErsTempDebugFolder(True)
 
         'start the export dialog, put it on DATA, SAVED_ZIP\DEBUG folder by default
         Dim defaultFolder As String = getDebugDumpFolder()
@@ -41,7 +41,7 @@ Public Class debugUtils
         For Each fi As IO.FileInfo In New IO.DirectoryInfo(baseRoomsPath).GetFiles
             ' Only the top-level files are copied, and they overwrite same-named files in the
             ' temporary folder.
-            Dim target As String = path & IO.Path.GetFileName(fi.FullName)
+            Dim target As String = tempFolder & IO.Path.GetFileName(fi.FullName)
             fi.CopyTo(target, True)
         Next
 
@@ -51,7 +51,7 @@ Public Class debugUtils
             ' Only numerically named folders count as slots. A folder "01" becomes "Slot 1.zip".
             If IsNumeric(di.Name) Then
                 Dim slot As Integer = CInt(di.Name)
-                Dim slotName As String = String.Format("{0}Slot {1}.zip", path, slot)
+                Dim slotName As String = String.Format("{0}Slot {1}.zip", tempFolder, slot)
 
                 Dim extensions As New List(Of String)
                 extensions.Add("ERS")
@@ -61,14 +61,14 @@ Public Class debugUtils
         Next
 
         'Export logfiles
-        Dim logfilesName As String = String.Format("{0}Logs.zip", path)
+        Dim logfilesName As String = String.Format("{0}Logs.zip", tempFolder)
         FileUtils.AdvancedZipFolder(logUtils.getLogfileDir, logfilesName, Nothing, False)
 
 
         'Zip the folder and remove the temporary zip file
-        If FileUtils.ZipFolder(path, defaultName) Then
+        If FileUtils.ZipFolder(tempFolder, defaultName) Then
             Try
-                IO.Directory.Delete(path, True)
+                IO.Directory.Delete(tempFolder, True)
             Catch ex As Exception
                 logUtils.Current.log(String.Format("Something went wrong while removing temporary files." & vbCrLf & "Error: " & ex.Message), True)
             End Try

@@ -41,9 +41,9 @@ Public Class externalTCPConnectorFactory
     ''' Returns the first connector with a matching ID, or Nothing when none matches.
     ''' </summary>
     Public Shared Function getConnectionServerByID(ByVal ID As Integer) As simpletcpConnectorServer
-        For Each extController As simpletcpConnectorServer In externalConnectionsServer
-            If extController.ExternalControllerID = ID Then
-                Return extController
+        For Each connector As simpletcpConnectorServer In externalConnectionsServer
+            If connector.ExternalControllerID = ID Then
+                Return connector
             End If
         Next
 
@@ -52,9 +52,9 @@ Public Class externalTCPConnectorFactory
     End Function
 
     Public Shared Function getConnectionClientByID(ByVal ID As Integer) As simpleTcpConnectorClient
-        For Each extController As simpleTcpConnectorClient In externalConnectionsClient
-            If extController.ExternalControllerID = ID Then
-                Return extController
+        For Each connector As simpleTcpConnectorClient In externalConnectionsClient
+            If connector.ExternalControllerID = ID Then
+                Return connector
             End If
         Next
         Return Nothing
@@ -66,12 +66,12 @@ Public Class externalTCPConnectorFactory
     ''' </summary>
     Public Shared Function GetActiveConnectionCount() As Integer
         Dim tmp As Integer = 0
-        For Each extController As simpletcpConnectorServer In externalConnectionsServer
-            tmp = tmp + extController.NumberOfClientsConnected
+        For Each connector As simpletcpConnectorServer In externalConnectionsServer
+            tmp = tmp + connector.NumberOfClientsConnected
         Next
 
 
-        For Each extController As simpleTcpConnectorClient In externalConnectionsClient
+        For Each connector As simpleTcpConnectorClient In externalConnectionsClient
             tmp = tmp + 1
         Next
 

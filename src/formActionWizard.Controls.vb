@@ -175,7 +175,7 @@ Partial Public Class formActionWizard
     ''' <summary>
     ''' Brings the keypad group in line with the radio state the form starts with.
     ''' </summary>
-    Private Sub formChooseHintType_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub formActionWizard_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         setKeyPadVisibility()
 
     End Sub

@@ -368,21 +368,21 @@ Partial Public Class formActionWizard2
 
         ' Only the changed range is restyled; old styles are cleared first so edited text does not
         ' keep a stale colour.
-        Dim notHighlightedRange As Range = e.ChangedRange
-        notHighlightedRange.ClearStyle(PurpleStyle)
-        notHighlightedRange.ClearStyle(MaroonStyle)
-        notHighlightedRange.ClearStyle(GreenStyle)
-        notHighlightedRange.ClearStyle(GrayStyle)
-        notHighlightedRange.ClearStyle(BlueStyle)
+        Dim changedRange As Range = e.ChangedRange
+        changedRange.ClearStyle(PurpleStyle)
+        changedRange.ClearStyle(MaroonStyle)
+        changedRange.ClearStyle(GreenStyle)
+        changedRange.ClearStyle(GrayStyle)
+        changedRange.ClearStyle(BlueStyle)
 
         'highlight "{function_name()}"
-        notHighlightedRange.SetStyle(PurpleStyle, "{(.*?)}", RegexOptions.IgnoreCase)
+        changedRange.SetStyle(PurpleStyle, "{(.*?)}", RegexOptions.IgnoreCase)
         'highlight "string"
-        notHighlightedRange.SetStyle(MaroonStyle, """(.*?)""", RegexOptions.IgnoreCase)
+        changedRange.SetStyle(MaroonStyle, """(.*?)""", RegexOptions.IgnoreCase)
         'highlight //comment
-        notHighlightedRange.SetStyle(GreenStyle, "//.*$", RegexOptions.Multiline)
+        changedRange.SetStyle(GreenStyle, "//.*$", RegexOptions.Multiline)
         'highlight :autogen:  messages ...
-        notHighlightedRange.SetStyle(GrayStyle, ":autogen:.*$", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
+        changedRange.SetStyle(GrayStyle, ":autogen:.*$", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
 
         ' Every ersMessageTypes name except umtUnknown is highlighted as a keyword, with "umt"
         ' removed, e.g. umtFoo becomes "Foo". The name is used directly as a regex pattern,
@@ -391,11 +391,11 @@ Partial Public Class formActionWizard2
         For Each s As String In ers
             If s.ToUpper <> "UMTUNKNOWN" Then
                 Dim s2 As String = s.Replace("umt", "")
-                notHighlightedRange.SetStyle(BlueStyle, s2, RegexOptions.IgnoreCase)
+                changedRange.SetStyle(BlueStyle, s2, RegexOptions.IgnoreCase)
             End If
         Next
 
-        notHighlightedRange = Nothing
+        changedRange = Nothing
 
     End Sub
 

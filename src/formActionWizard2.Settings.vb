@@ -249,20 +249,20 @@ Partial Public Class formActionWizard2
     ''' matters. End must be strictly later than start; an equal time counts as invalid. Returns the
     ''' end time to use, corrected when invalid.
     ''' </summary>
-    Private Function validateStartEndTime(dd1 As Date, dd2 As Date) As Date
+    Private Function validateStartEndTime(startTime As Date, endTime As Date) As Date
 
-        Dim result As Date = dd2
+        Dim result As Date = endTime
         Dim isValid As Boolean = False
 
-        If dd2.Hour > dd1.Hour Then
+        If endTime.Hour > startTime.Hour Then
             isValid = True
         Else
-            If dd2.Hour = dd1.Hour Then
-                If dd2.Minute > dd1.Minute Then
+            If endTime.Hour = startTime.Hour Then
+                If endTime.Minute > startTime.Minute Then
                     isValid = True
                 Else
-                    If dd2.Minute = dd1.Minute Then
-                        If dd2.Second > dd1.Second Then isValid = True
+                    If endTime.Minute = startTime.Minute Then
+                        If endTime.Second > startTime.Second Then isValid = True
                     End If
                 End If
             End If
@@ -273,10 +273,10 @@ Partial Public Class formActionWizard2
         ' because adding an hour would wrap to 00 and still fall before it.
         If Not isValid Then
             'code invalid. is Start at 11 pm?
-            If dd1.Hour = 23 Then
-                result = dd1 'Hold on to start time to make process easier. We'll apply 1 hour/day correcction in the application
+            If startTime.Hour = 23 Then
+                result = startTime 'Hold on to start time to make process easier. We'll apply 1 hour/day correcction in the application
             Else
-                result = dd1.AddHours(1)
+                result = startTime.AddHours(1)
             End If
 
             MessageBox.Show("End time cannot be set before start time.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -7,7 +7,7 @@ Public Class formCloseHam
     ''' Only the finished worker closes this dialog, because the cancel button is hidden and the
     ''' control box is off.
     ''' </summary>
-    Private Sub formDownload_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub formCloseHam_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         lblInfo.Text = String.Format("Details: Z-Wave on port {0}", localRoomSingleton.Current().HAMPort)
         If bw Is Nothing Then
             bw = New BackgroundWorker()

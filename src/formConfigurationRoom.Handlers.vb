@@ -114,7 +114,7 @@ Partial Public Class formConfigurationRoom
         Process.Start(sLink)
     End Sub
 
-    Private Sub formConfiguration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub formConfigurationRoom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then FileUtils.LoadHelpFile()
     End Sub
 

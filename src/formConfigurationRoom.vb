@@ -8,7 +8,7 @@ Partial Public Class formConfigurationRoom
 
 
     ' load the current room configuration in the form handles
-    Private Sub formConfiguration_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub formConfigurationRoom_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The combo must be filled before loadSettings runs, because loadSettings selects the
         ' stored theme from the items already in cbImages.
         loadImagesCb()

@@ -13,7 +13,7 @@ Public Class formFirstRun
     Private mousey As Integer
     Private demoMessageShown As Boolean = False
 
-    Private Sub formMainMenu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub formFirstRun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Text = String.Format("Brisazo Software (v{0})", System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString)
         lblVersion.Text = Text
@@ -105,7 +105,7 @@ Public Class formFirstRun
         lblVersion.Text = sBuild
     End Sub
 
-    Private Sub formMainMenu_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub formFirstRun_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Then FileUtils.LoadHelpFile()
     End Sub
 
@@ -113,20 +113,20 @@ Public Class formFirstRun
     ''' The form has no border, so it is dragged by hand. Storing the cursor offset from the form's
     ''' corner keeps it from jumping.
     ''' </summary>
-    Private Sub formMainMenu_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub formFirstRun_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         drag = True
         mousex = Windows.Forms.Cursor.Position.X - Me.Left
         mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
 
-    Private Sub formMainMenu_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub formFirstRun_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         If drag Then
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
         End If
     End Sub
 
-    Private Sub formMainMenu_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub formFirstRun_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
         drag = False
     End Sub
 

@@ -1,5 +1,5 @@
 Public Class formGameFinished
-    Private Sub formMainMenu_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub formGameFinished_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Text = String.Format("Brisazo Software (v{0})", System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString())
     End Sub
     ''' <summary>

@@ -4,7 +4,7 @@ Public Class formGameStart
     ''' </summary>
     Public selectedISO As String = ""
     Public selectedLanguage As String = ""
-    Private Sub formMainMenu_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub formGameStart_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Text = String.Format("Brisazo Software (v{0})", System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString())
         refreshLanguageGrid()
     End Sub

@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Public Class formInitializeHam
     Dim bw As BackgroundWorker
 
-    Private Sub formDownload_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub formInitializeHam_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         lblInfo.Text = String.Format("Details: Z-Wave on port {0}", localRoomSingleton.Current().HAMPort)
         If bw Is Nothing Then
             bw = New BackgroundWorker()

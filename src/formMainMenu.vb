@@ -95,11 +95,11 @@ Public Class formMainMenu
                 Dim settingsFile As String = pixDir & "SETTINGS.XML"
                 Dim retrieved As Boolean = False
                 If File.Exists(settingsFile) = True Then
-                    Dim textWriter As New StreamReader(settingsFile)
+                    Dim reader As New StreamReader(settingsFile)
                     Try
                         Dim room = New localRoomObject
                         Dim xmlParser As XmlSerializer = New XmlSerializer(room.GetType)
-                        room = xmlParser.Deserialize(textWriter)
+                        room = xmlParser.Deserialize(reader)
                         roomStr = room.RoomName
                         Image = room.Image
                         colStr = room.PanelColor
@@ -113,7 +113,7 @@ Public Class formMainMenu
                                              "Please make sure you have sufficient rights to access this folder." _
                                              & vbNewLine & ex.Message, True)
                     Finally
-                        textWriter.Close()
+                        reader.Close()
                     End Try
                 End If
 

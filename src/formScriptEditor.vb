@@ -741,12 +741,12 @@ Public Class formScriptEditor
     Private Sub tsmRenameScript_Click(sender As Object, e As EventArgs) Handles tsmRenameScript.Click
         renameScript()
     End Sub
-    Private Sub btnLanguage_Click(sender As Object, e As EventArgs) Handles btnConfiguration.Click
+    Private Sub btnConfiguration_Click(sender As Object, e As EventArgs) Handles btnConfiguration.Click
         saveSwitchFile(tvRoomScripts.SelectedNode)
 
-        Dim vLanguagesEditor As New formConfigurationRoom()
-        vLanguagesEditor.ShowDialog()
-        vLanguagesEditor.Dispose()
+        Dim roomSettings As New formConfigurationRoom()
+        roomSettings.ShowDialog()
+        roomSettings.Dispose()
         resetScreen()
     End Sub
     Private Sub btnMainMenu_Click(sender As Object, e As EventArgs) Handles btnMainMenu.Click

@@ -2,10 +2,10 @@ Imports System.Windows.Forms
 Imports Janus.Windows.GridEX
 
 Public Class formStatistics
-    Private Sub formConfiguration_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub formStatistics_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         reloadAllData()
     End Sub
-    Private Sub formConfiguration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub formStatistics_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is set on the form, so F1 reaches this handler even while a grid or button
         ' has focus.
         If e.KeyCode = Keys.F1 Then FileUtils.LoadHelpFile()

@@ -406,7 +406,7 @@ Public Class newRoomWizard2
         refreshAllPreviews()
     End Sub
 
-    Private Sub eBackground1_Leave(sender As Object, e As EventArgs) Handles eBackgroundStart.Leave
+    Private Sub eBackgroundStart_Leave(sender As Object, e As EventArgs) Handles eBackgroundStart.Leave
         refreshStartPreview()
     End Sub
 
@@ -473,11 +473,11 @@ Public Class newRoomWizard2
         saveRoomTemplate()
 
         'Make an Brisazo Software instance:
-        Dim ER As New formClient(True)
+        Dim preview As New formClient(True)
         ' The editor is hidden while the modal client runs and shown again when it returns.
         Me.Hide()
-        ER.ShowDialog()
-        ER.Dispose()
+        preview.ShowDialog()
+        preview.Dispose()
         Me.Show()
     End Sub
 

@@ -219,7 +219,7 @@ Partial Public Class newRoomWizard3
 #Region "Webcams: camera's en settings"
 
 
-    Private Sub UiColorButton1_MoreColorsButtonClick(sender As Object, e As EventArgs) Handles uFontColor.MoreColorsButtonClick
+    Private Sub uFontColor_MoreColorsButtonClick(sender As Object, e As EventArgs) Handles uFontColor.MoreColorsButtonClick
         ' The dialog starts on the current colour, so cancelling leaves both the colour and the
         ' previews untouched.
         Dim ccd As ColorDialog = New ColorDialog
@@ -287,8 +287,8 @@ Partial Public Class newRoomWizard3
         If File.Exists(filename1) Then
             ' The player takes path and volume as one semicolon-joined string, e.g. volume 80
             ' gives "<path>;80".
-            Dim GetNextSound As String = String.Format("{0}{1}{2}", filename1, ";"c, nAlertSoundVolume.Value)
-            mediaUtils.PlayBackgroundSoundFileOnce(GetNextSound, False)
+            Dim soundValue As String = String.Format("{0}{1}{2}", filename1, ";"c, nAlertSoundVolume.Value)
+            mediaUtils.PlayBackgroundSoundFileOnce(soundValue, False)
         Else
             MessageBox.Show("Audio file not found.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
@@ -306,8 +306,8 @@ Partial Public Class newRoomWizard3
         If Not File.Exists(filename1) Then filename1 = localRoomSingleton.Current().CurrentRoomPath() & filename1
 
         If File.Exists(filename1) Then
-            Dim GetNextSound As String = String.Format("{0}{1}{2}", filename1, ";"c, nMusicWaitingVolume.Value)
-            mediaUtils.PlayBackgroundSoundFileOnce(GetNextSound, False)
+            Dim soundValue As String = String.Format("{0}{1}{2}", filename1, ";"c, nMusicWaitingVolume.Value)
+            mediaUtils.PlayBackgroundSoundFileOnce(soundValue, False)
         Else
             MessageBox.Show("Audio file not found.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
@@ -323,8 +323,8 @@ Partial Public Class newRoomWizard3
         Dim filename1 As String = eMusicStart.Text
         If Not File.Exists(filename1) Then filename1 = localRoomSingleton.Current().CurrentRoomPath() & filename1
         If File.Exists(filename1) Then
-            Dim GetNextSound As String = String.Format("{0}{1}{2}", filename1, ";"c, nMusicStartVolume.Value)
-            mediaUtils.PlayBackgroundSoundFileOnce(GetNextSound, False)
+            Dim soundValue As String = String.Format("{0}{1}{2}", filename1, ";"c, nMusicStartVolume.Value)
+            mediaUtils.PlayBackgroundSoundFileOnce(soundValue, False)
         Else
             MessageBox.Show("Audio file not found.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If

@@ -289,7 +289,7 @@ Partial Public Class newRoomWizard3
         refreshAllPreviews()
 
     End Sub
-    Private Sub eBackground1_Leave(sender As Object, e As EventArgs) Handles eBackgroundStart.Leave
+    Private Sub eBackgroundStart_Leave(sender As Object, e As EventArgs) Handles eBackgroundStart.Leave
         refreshStartPreview()
     End Sub
     Private Sub myDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles eBackgroundIntro.DragEnter, eBackgroundStart.DragEnter, eWinVideo.DragEnter, eLoseVideo.DragEnter, eIntroVideo.DragEnter, eMusicWaiting.DragEnter, eAlertSound.DragEnter, tbIngameVideo.DragEnter, eMusicStart.DragEnter
@@ -366,7 +366,7 @@ Partial Public Class newRoomWizard3
     ''' <summary>
     ''' Every way of closing the form saves the template first.
     ''' </summary>
-    Private Sub newRoomWizard2_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub newRoomWizard3_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         saveRoomTemplate()
         closeHAMControls()
 
@@ -582,8 +582,8 @@ Partial Public Class newRoomWizard3
             rh.MessageTextAction = nw.tbMessage.Text
             ' A colour with ARGB value 0 is saved as an empty string. Loading skips empty colours
             ' and keeps the wizard's default.
-            Dim ColorAsLong As String = nw.uFontColor.SelectedColor.ToArgb.ToString()
-            If Not ColorAsLong = 0 Then
+            Dim argbText As String = nw.uFontColor.SelectedColor.ToArgb.ToString()
+            If Not argbText = 0 Then
                 rh.MessageTextColor = nw.uFontColor.SelectedColor.ToArgb.ToString()
             Else : rh.MessageTextColor = ""
             End If

@@ -150,7 +150,7 @@ Partial Public Class newRoomWizard4
     ''' However the wizard closes, this process exits; the main menu is started unless a launch
     ''' button already started the next screen.
     ''' </summary>
-    Private Sub newRoomWizard3_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub newRoomWizard4_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         If Not nextScreenStarted Then StartRoom("", "", True)
         Application.Exit()
     End Sub
@@ -209,7 +209,7 @@ Partial Public Class newRoomWizard4
         End If
     End Sub
 
-    Private Sub UiColorButton1_MoreColorsButtonClick(sender As Object, e As EventArgs) Handles uFontColor.MoreColorsButtonClick
+    Private Sub uFontColor_MoreColorsButtonClick(sender As Object, e As EventArgs) Handles uFontColor.MoreColorsButtonClick
         Dim cd As New ColorDialog
         cd.Color = uFontColor.SelectedColor
         If (cd.ShowDialog() = DialogResult.OK) Then

@@ -522,7 +522,7 @@ Partial Public Class newRoomWizard4
         refreshAllPreviews()
     End Sub
 
-    Private Sub eBackground1_Leave(sender As Object, e As EventArgs) Handles eBackgroundStart.Leave
+    Private Sub eBackgroundStart_Leave(sender As Object, e As EventArgs) Handles eBackgroundStart.Leave
         refreshStartPreview()
     End Sub
 
@@ -608,7 +608,7 @@ Partial Public Class newRoomWizard4
     ''' <summary>
     ''' Closing always saves. There is no discard path.
     ''' </summary>
-    Private Sub newRoomWizard2_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub newRoomWizard4_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
         saveRoomTemplate()
         closeHAMControls()
     End Sub

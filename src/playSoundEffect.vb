@@ -13,8 +13,8 @@ Public Class mediaUtils
 
         If audioUrl.Contains(";") Then
             audioUrl = value.Split(";"c)(0)
-            Dim fakeVolume As String = value.Split(";"c)(1).Trim
-            If IsNumeric(fakeVolume) Then volume = CInt(fakeVolume)
+            Dim volumeText As String = value.Split(";"c)(1).Trim
+            If IsNumeric(volumeText) Then volume = CInt(volumeText)
         End If
         If mute Then volume = 0
         ' Quotes are stripped after the split, so a quoted path still works.
@@ -34,8 +34,8 @@ Public Class mediaUtils
 
         If audioUrl.Contains(";") Then
             audioUrl = value.Split(";"c)(0)
-            Dim fakeVolume As String = value.Split(";"c)(1).Trim
-            If IsNumeric(fakeVolume) Then volume = CInt(fakeVolume)
+            Dim volumeText As String = value.Split(";"c)(1).Trim
+            If IsNumeric(volumeText) Then volume = CInt(volumeText)
         End If
         If mute Then volume = 0
 

@@ -12,15 +12,15 @@ Public Class scriptEditorHelpers
         For Each sf As ScriptFunction In ScriptFunctions.GetScriptFunctions
             If sf.ShowInEditor Then
                 Dim gName As String = System.Enum.GetName(GetType(ersMessageTypeGroups), sf.Group)
-                Dim tmp As Boolean = True
+                Dim startNewGroup As Boolean = True
 
                 If Not g Is Nothing Then 'Check if tvGroup has been selected yet
                     If g.Text.ToUpper = gName.ToUpper Then
-                        tmp = False
+                        startNewGroup = False
                     End If
                 End If
 
-                If tmp Then
+                If startNewGroup Then
                     g = New TreeNode(gName)
                     ' A group with no mapped icon keeps the node's default ImageIndex.
                     If getCatImageIndex(sf.Group) > -1 Then

@@ -23,15 +23,15 @@ Public Class TriggerCondition
     Public Shared Function testNumericValue(ByVal td As TriggerCondition, ByVal tv As Integer) As Boolean
         Dim res As Boolean = False
         ' myValue must also convert to Integer; a non-numeric myValue throws here.
-        Dim myDefaultValue As Integer = CInt(td.myValue)
+        Dim targetValue As Integer = CInt(td.myValue)
 
         Select Case td.condition
-            Case Is = varComparisons.EqualsTo : If tv = myDefaultValue Then res = True
-            Case Is = varComparisons.NotEqualsTo : If tv <> myDefaultValue Then res = True
-            Case Is = varComparisons.HigherThan : If tv > myDefaultValue Then res = True
-            Case Is = varComparisons.HigherThanOrEqualsTo : If tv >= myDefaultValue Then res = True
-            Case Is = varComparisons.LowerThan : If tv < myDefaultValue Then res = True
-            Case Is = varComparisons.LowerThanOrEqualsTo : If tv <= myDefaultValue Then res = True
+            Case Is = varComparisons.EqualsTo : If tv = targetValue Then res = True
+            Case Is = varComparisons.NotEqualsTo : If tv <> targetValue Then res = True
+            Case Is = varComparisons.HigherThan : If tv > targetValue Then res = True
+            Case Is = varComparisons.HigherThanOrEqualsTo : If tv >= targetValue Then res = True
+            Case Is = varComparisons.LowerThan : If tv < targetValue Then res = True
+            Case Is = varComparisons.LowerThanOrEqualsTo : If tv <= targetValue Then res = True
         End Select
 
         Return res
@@ -44,21 +44,21 @@ Public Class TriggerCondition
     Public Shared Function testStringValue(ByVal td As TriggerCondition, ByVal tv As String) As Boolean
         Dim res As Boolean = False
 
-        Dim myDefaultValue As String = td.myValue
+        Dim targetValue As String = td.myValue
 
         Select Case td.condition
             Case Is = varComparisons.EqualsTo
                 If td.caseSensitiveWhenComparingStrings Then
-                    If tv = myDefaultValue Then res = True
+                    If tv = targetValue Then res = True
                 Else
-                    If tv.ToUpper = myDefaultValue.ToUpper Then res = True
+                    If tv.ToUpper = targetValue.ToUpper Then res = True
                 End If
 
             Case Is = varComparisons.NotEqualsTo
                 If td.caseSensitiveWhenComparingStrings Then
-                    If tv <> myDefaultValue Then res = True
+                    If tv <> targetValue Then res = True
                 Else
-                    If tv.ToUpper <> myDefaultValue.ToUpper Then res = True
+                    If tv.ToUpper <> targetValue.ToUpper Then res = True
                 End If
 
         End Select

@@ -141,7 +141,7 @@ Public Class RoomWizardTests
                                          End Sub)
             Raise(w.btnPreview, "OnClick")
             w.Hide()
-            Raise(w, "newRoomWizard2_Closing", New ComponentModel.CancelEventArgs)
+            Raise(w, "newRoomWizard4_Closing", New ComponentModel.CancelEventArgs)
 
             Dim room As String = localRoomSingleton.Current.CurrentRoomPath
             localRoomSingleton.Free()
