@@ -664,8 +664,7 @@ Public Class FileUtils
         ofd.InitialDirectory = FileUtils.GetZIPfilePath()
 
         ' Check user response
-        Dim f As DialogResult = ofd.ShowDialog()
-        If f <> DialogResult.OK Then Return False
+        If ofd.ShowDialog() <> DialogResult.OK Then Return False
 
         Dim fn As String = ofd.FileName
 

@@ -6,9 +6,7 @@ Public Class utils
     ''' </summary>
     Public Shared Function getRandomValue() As Integer
         ' Next(2) excludes its upper bound, so the result is only ever 0 or 1.
-        Dim vValue = vRandom
-        Dim result = vValue.Next(2)
-        Return result
+        Return vRandom.Next(2)
     End Function
 
     ''' <summary>

@@ -10,8 +10,7 @@ Public Class APICallUtils
         Try
             logUtils.Current.log("APICall: " & value, False)
             Using httpClient As New HttpClient()
-                Dim uri = value
-                Using response As HttpResponseMessage = Await httpClient.GetAsync(uri)
+                Using response As HttpResponseMessage = Await httpClient.GetAsync(value)
                     If response.IsSuccessStatusCode Then
                         Dim responseContent As String = Await response.Content.ReadAsStringAsync()
                         logUtils.Current.log("APICall SUCCESS: " & responseContent, False)

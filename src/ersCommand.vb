@@ -52,8 +52,7 @@ Public Class ersCommand
             End If
 
             If Not MessageText.ToUpper.StartsWith("UMT") Then
-                Dim MessageText2 As String = String.Format("umt{0}", MessageText)
-                MessageText = MessageText2
+                MessageText = String.Format("umt{0}", MessageText)
             End If
 
             Try
@@ -67,8 +66,7 @@ Public Class ersCommand
         Else
             Dim MessageText2 As String = scriptLine
             If Not MessageText2.ToUpper.StartsWith("UMT") Then
-                Dim MessageText As String = String.Format("umt{0}", scriptLine)
-                MessageText2 = MessageText
+                MessageText2 = String.Format("umt{0}", scriptLine)
             End If
             Try
                 Dim umtType As ersMessageTypes = CType([Enum].Parse(GetType(ersMessageTypes), MessageText2), ersMessageTypes)

@@ -7,9 +7,7 @@ Public Class externalController
     Public Property ServerIP As String = ""
 
     Function clone() As externalController
-        Dim returnValue As externalController
-        returnValue = DirectCast(Me.MemberwiseClone(), externalController)
-        Return returnValue
+        Return DirectCast(Me.MemberwiseClone(), externalController)
     End Function
 
 End Class

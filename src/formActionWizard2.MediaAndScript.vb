@@ -157,17 +157,17 @@ Partial Public Class formActionWizard2
             SceneImageObject = fClient.SceneImageObject
 
             If SceneHeaderObject.ForeColor <> "" Then
-                cpSceneHeaderColor.SelectedColor = utils.ConvertStringToColor(SceneHeaderObject.ForeColor.ToString, Color.Transparent)
+                cpSceneHeaderColor.SelectedColor = utils.ConvertStringToColor(SceneHeaderObject.ForeColor, Color.Transparent)
             Else
                 cpSceneHeaderColor.SelectedColor = Nothing
             End If
             If SceneMessageObject.ForeColor <> "" Then
-                cpSceneMessageColor.SelectedColor = utils.ConvertStringToColor(SceneMessageObject.ForeColor.ToString, Color.Transparent)
+                cpSceneMessageColor.SelectedColor = utils.ConvertStringToColor(SceneMessageObject.ForeColor, Color.Transparent)
             Else
                 cpSceneMessageColor.SelectedColor = Nothing
             End If
             If FollowUpSubtimerObject.ForeColor <> "" Then
-                cpFollowUpSubtimerFontcolor.SelectedColor = utils.ConvertStringToColor(FollowUpSubtimerObject.ForeColor.ToString, Color.Transparent)
+                cpFollowUpSubtimerFontcolor.SelectedColor = utils.ConvertStringToColor(FollowUpSubtimerObject.ForeColor, Color.Transparent)
             Else
                 cpFollowUpSubtimerFontcolor.SelectedColor = Nothing
             End If

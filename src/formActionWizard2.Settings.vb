@@ -325,8 +325,8 @@ Partial Public Class formActionWizard2
         End Try
         ' An empty stored colour maps to Nothing, the same value getFontColor turns back into "",
         ' so an unset colour stays unset after load and save.
-        If SceneFont.ForeColor <> "" Then cpSceneFontForecolor.SelectedColor = ConvertStringToColor(SceneFont.ForeColor.ToString, System.Drawing.Color.White) Else cpSceneFontForecolor.SelectedColor = Nothing
-        If SceneFont.BackColor <> "" Then cpSceneFontBackColor.SelectedColor = ConvertStringToColor(SceneFont.BackColor.ToString, System.Drawing.Color.Black) Else cpSceneFontBackColor.SelectedColor = Nothing
+        If SceneFont.ForeColor <> "" Then cpSceneFontForecolor.SelectedColor = ConvertStringToColor(SceneFont.ForeColor, System.Drawing.Color.White) Else cpSceneFontForecolor.SelectedColor = Nothing
+        If SceneFont.BackColor <> "" Then cpSceneFontBackColor.SelectedColor = ConvertStringToColor(SceneFont.BackColor, System.Drawing.Color.Black) Else cpSceneFontBackColor.SelectedColor = Nothing
         cbSceneFontBold.Checked = SceneFont.IsBold
         cbSceneFontItalic.Checked = SceneFont.IsItalic
         cbSceneFontShadow.Checked = SceneFont.dropShadow

@@ -19,7 +19,6 @@ Public Class formCloseHam
     End Sub
 
     Private Sub bw_DoWork(sender As System.Object, e As DoWorkEventArgs)
-        Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
         hamSingleton.Current.Close()
         System.Windows.Forms.Application.DoEvents()
     End Sub

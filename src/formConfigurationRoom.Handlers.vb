@@ -83,8 +83,7 @@ Partial Public Class formConfigurationRoom
         localRoomSingleton.Current().clientForceFocus = cbClientForceFocus.Checked
         localRoomSingleton.Current().AutomaticallyStartServerOnRun = cbAutostartServer.Checked
 
-        Dim nResolution As Size = New Size(Convert.ToInt32(nResolutionWidth.Value), Convert.ToInt32(nResolutionHeight.Value))
-        localRoomSingleton.Current().Resolution = nResolution
+        localRoomSingleton.Current().Resolution = New Size(Convert.ToInt32(nResolutionWidth.Value), Convert.ToInt32(nResolutionHeight.Value))
 
         localRoomSingleton.Current().EnableAPI = cbEnableAPI.Checked
         ' Both ports are stored as the text typed into the box.
@@ -184,8 +183,6 @@ Partial Public Class formConfigurationRoom
             Case "BSL6F"
                 screenLocation = screenLocations.sl6f
         End Select
-
-        Dim i As Integer = Convert.ToInt32(nServerScreen.Value)
 
         ' The template is computed for the server screen chosen at the moment of the click.
         ' Changing nServerScreen afterwards does not recompute the position or size.

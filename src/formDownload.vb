@@ -19,13 +19,12 @@ Public Class formDownload
     End Sub
 
     Private Sub client_ProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
-        Dim pct As String = String.Format("{0} MB of {1} MB", Math.Round(bytesIn / 1000000, 1).ToString("N1"), Math.Round(totalBytes / 1000000, 1).ToString("N1"))
-        Me.lblProgress.Text = pct
+        Dim bytesIn As Double = CDbl(e.BytesReceived)
+        Dim totalBytes As Double = CDbl(e.TotalBytesToReceive)
+        Me.lblProgress.Text = String.Format("{0} MB of {1} MB", Math.Round(bytesIn / 1000000, 1).ToString("N1"), Math.Round(totalBytes / 1000000, 1).ToString("N1"))
         If totalBytes > 0 Then
             Dim percentage As Double = bytesIn / totalBytes * 100
-            Me.ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+            Me.ProgressBar1.Value = CInt(Math.Truncate(percentage))
         End If
     End Sub
 

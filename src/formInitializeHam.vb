@@ -18,7 +18,6 @@ Public Class formInitializeHam
     ''' This runs on a worker thread, so opening the port does not block the dialog.
     ''' </summary>
     Private Sub bw_DoWork(sender As System.Object, e As DoWorkEventArgs)
-        Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
         hamSingleton.Current.Open(localRoomSingleton.Current.HAMPort)
         System.Windows.Forms.Application.DoEvents()
     End Sub

@@ -286,8 +286,8 @@ Public Class formMainMenu
         ' the slot digit is appended. Slot 3 gives control port "13003" and UDP port "13903". This
         ' only yields distinct ports while the slot is a single digit, which the 9-room limit
         ' above ensures.
-        mycontrolPort = CStr(mycontrolPort).TrimEnd("1") & Slot
-        myUdpPort = CStr(myUdpPort).TrimEnd("1") & Slot
+        mycontrolPort = mycontrolPort.TrimEnd("1") & Slot
+        myUdpPort = myUdpPort.TrimEnd("1") & Slot
 
         Dim roomColor As String = "SlateGray"
         Select Case Slot

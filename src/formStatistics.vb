@@ -96,7 +96,7 @@ Public Class formStatistics
             row.Cells.Item("ID").Value = v.ID
             row.Cells.Item("recordCreated").Value = v.recordCreated
             row.Cells.Item("recordLastModified").Value = v.recordLastModified
-            row.Cells.Item("roomGUID").Value = CStr(v.roomGUID.ToString())
+            row.Cells.Item("roomGUID").Value = v.roomGUID.ToString()
             row.Cells.Item("roomName").Value = v.roomName
             row.Cells.Item("numberOfPlayers").Value = v.numberOfPlayers
             row.Cells.Item("roomStartTime").Value = v.roomStartTime

@@ -15,7 +15,6 @@ Public Class tcpUdpSender
     End Sub
 
     Public Sub start()
-        Dim bla As Integer = 1
     End Sub
 
 
