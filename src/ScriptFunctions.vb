@@ -261,19 +261,19 @@ Public Class ScriptFunctions
                                     "SetHeaderCaption(string Caption)",
                                     "Sets the value for the HEADER label. Useful for language translations."))
 
-        ' The default size 24 is passed separately to the example and to the help text, giving
-        ' "SetHeaderFontSize(24)" and "The default value is 24.". Change both together, and also
-        ' the matching 24 in SetHeaderFont, SetButtonFont and the TimeRemaining entries.
+        ' The default size is passed separately to the example and to the help text, giving
+        ' "SetHeaderFontSize(24)" and "The default value is 24.". SetButtonFont and the
+        ' TimeRemaining entries keep their own 24.
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetHeaderFontSize,
-                                    String.Format("SetHeaderFontSize({0})", 24), "SetHeaderFontSize(int Size)",
-                                    String.Format("Sets font size of the TIME REMAINING label." & vbCrLf & vbCrLf & "The default value is {0}.", 24)))
+                                    String.Format("SetHeaderFontSize({0})", constants.defaultFontSizeHeader), "SetHeaderFontSize(int Size)",
+                                    String.Format("Sets font size of the TIME REMAINING label." & vbCrLf & vbCrLf & "The default value is {0}.", constants.defaultFontSizeHeader)))
 
         ' Worked example: "SetHeaderFont("Times New Roman"; 24; False; False; False; "white";
         ' "transparent")". The seven arguments must stay in the same order as the signature on the
         ' same line.
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetHeaderFont,
-                                    String.Format("SetHeaderFont(""Times New Roman""{0} {1}{0} False{0} False{0} False{0} ""white""{0} ""transparent"")", ";", 24), String.Format("SetHeaderFont(string FontFamily{0} int Size{0} bool Bold{0} bool Italic{0} bool DropShadow{0} string ForeColorName{0} string BackColorName)", ";"),
-                                    String.Format("Sets font family, size, bold, italic, shadow and colors of the HEADER label." & vbCrLf & vbCrLf & "The default size value is {0}.", 24)))
+                                    String.Format("SetHeaderFont(""Times New Roman""{0} {1}{0} False{0} False{0} False{0} ""white""{0} ""transparent"")", ";", constants.defaultFontSizeHeader), String.Format("SetHeaderFont(string FontFamily{0} int Size{0} bool Bold{0} bool Italic{0} bool DropShadow{0} string ForeColorName{0} string BackColorName)", ";"),
+                                    String.Format("Sets font family, size, bold, italic, shadow and colors of the HEADER label." & vbCrLf & vbCrLf & "The default size value is {0}.", constants.defaultFontSizeHeader)))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetHeaderLocationSize,
                                     String.Format("SetHeaderLocationSize(10{0} 10{0} 10{0} 10{0} Center)", ";"), String.Format("SetHeaderLocationSize(int Left{0} int Top{0} int Width{0} int Height{0} string TextAlignment)", ";"),
@@ -290,14 +290,14 @@ Public Class ScriptFunctions
                                     "Changes the format of the timer. Possible formats are: HHMMSS (default), HHMM and MMSS."))
 
         ' The timer defaults to 48, in both the example and the help text. The subtimer entries
-        ' also use 48 and the message entries use 32; keep each example and its help text in step.
+        ' also use 48 and the message entries use 32.
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetTimerFontSize,
-                                    String.Format("SetTimerFontSize({0})", 48), "SetTimerFontSize(int Size)",
-                                    String.Format("Sets font size of the TIMER label." & vbCrLf & vbCrLf & "The default value is {0}.", 48)))
+                                    String.Format("SetTimerFontSize({0})", constants.defaultFontSizeTimer), "SetTimerFontSize(int Size)",
+                                    String.Format("Sets font size of the TIMER label." & vbCrLf & vbCrLf & "The default value is {0}.", constants.defaultFontSizeTimer)))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetTimerFont,
-                                    String.Format("SetTimerFont(""Times New Roman""{0} {1}{0} False{0} False{0} False{0} ""white""{0} ""transparent"")", ";", 48), String.Format("SetTimerFont(string FontFamily{0} int Size{0} bool Bold{0} bool Italic{0} bool DropShadow{0} string ForeColorName{0} string BackColorName)", ";"),
-                                    String.Format("Sets font family, size, bold, italic, shadow and colors of the TIMER label." & vbCrLf & vbCrLf & "The default size value is {0}.", 48)))
+                                    String.Format("SetTimerFont(""Times New Roman""{0} {1}{0} False{0} False{0} False{0} ""white""{0} ""transparent"")", ";", constants.defaultFontSizeTimer), String.Format("SetTimerFont(string FontFamily{0} int Size{0} bool Bold{0} bool Italic{0} bool DropShadow{0} string ForeColorName{0} string BackColorName)", ";"),
+                                    String.Format("Sets font family, size, bold, italic, shadow and colors of the TIMER label." & vbCrLf & vbCrLf & "The default size value is {0}.", constants.defaultFontSizeTimer)))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetTimerLocationSize,
                                     String.Format("SetTimerLocationSize(10{0} 10{0} 10{0} 10{0} Center)", ";"), String.Format("SetTimerLocationSize(int Left{0} int Top{0} int Width{0} int Height{0} string TextAlignment)", ";"),
@@ -316,12 +316,12 @@ Public Class ScriptFunctions
                                     "Sets screen Location, Size and TextAlignment for the SUBTIMER label." & vbCrLf & vbCrLf & "TextAlignment can be either Center, Left or Right. You can also use TopLeft, TopCenter, TopRight, MiddleLeft, MiddleCenter, MiddleRight, BottomLeft, BottomCenter and BottomRight for more specificplacement in the label." & vbCrLf & vbCrLf & "Use the C (=Center) character to offset from center (example: C-100 or C+100) for left and top variables." & vbCrLf & vbCrLf & "Use % character for width and height to make a label a specific percentage of the screen size, or to place the top or left at a specific percentage of the screen."))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetMessageFontSize,
-                                    String.Format("SetMessageFontSize({0})", 32), "SetMessageFontSize(int Size)",
-                                    String.Format("Sets font size of the MESSAGE label." & vbCrLf & vbCrLf & "The default value is {0}.", 32)))
+                                    String.Format("SetMessageFontSize({0})", constants.defaultFontSizeMessage), "SetMessageFontSize(int Size)",
+                                    String.Format("Sets font size of the MESSAGE label." & vbCrLf & vbCrLf & "The default value is {0}.", constants.defaultFontSizeMessage)))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetMessageFont,
-                                    String.Format("SetMessageFont(""Times New Roman""{0} {1}{0} False{0} False{0} False{0} ""white""{0} ""transparent"")", ";", 32), String.Format("SetMessageFont(string FontFamily{0} int Size{0} bool Bold{0} bool Italic{0} bool DropShadow{0} string ForeColorName{0} string BackColorName)", ";"),
-                                    String.Format("Sets font family, size, bold, italic, shadow and colors of the MESSAGE label." & vbCrLf & vbCrLf & "The default size value is {0}.", 32)))
+                                    String.Format("SetMessageFont(""Times New Roman""{0} {1}{0} False{0} False{0} False{0} ""white""{0} ""transparent"")", ";", constants.defaultFontSizeMessage), String.Format("SetMessageFont(string FontFamily{0} int Size{0} bool Bold{0} bool Italic{0} bool DropShadow{0} string ForeColorName{0} string BackColorName)", ";"),
+                                    String.Format("Sets font family, size, bold, italic, shadow and colors of the MESSAGE label." & vbCrLf & vbCrLf & "The default size value is {0}.", constants.defaultFontSizeMessage)))
 
         l.Add(New ScriptFunction(True, ersMessageTypeGroups.TextLayout, ersMessageTypes.umtSetMessageLocationSize,
                                     String.Format("SetMessageLocationSize(10{0} 10{0} 10{0} 10{0} Center)", ";"), String.Format("SetMessageLocationSize(int Left{0} int Top{0} int Width{0} int Height{0} string TextAlignment)", ";"),

@@ -50,7 +50,7 @@ Public Class externalControllerUtils
 
         ' The number becomes the text "13801" and trailing "1" is trimmed, leaving "1380". The
         ' slot is appended, so slot 2 gives 13802 and slot 12 gives 138012.
-        Dim defaultPort As String = 13801
+        Dim defaultPort As String = constants.DEFAULT_ExternalControllerPort
         defaultPort = defaultPort.TrimEnd("1")
 
         Dim port As String = defaultPort & localRoomSingleton.Current.Slot

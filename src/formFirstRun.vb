@@ -143,8 +143,8 @@ Public Class formFirstRun
         ' Port defaults keep their leading digits and swap the trailing "1"s for nameSuffix: 13001
         ' becomes "1300" & "1" = 13001, and 13901 becomes 13901. TrimEnd strips every trailing
         ' "1", not just one.
-        Dim defaultBroadcastPort As String = CStr(13001).TrimEnd("1"c) & nameSuffix
-        Dim defaultMicrophonePort As String = CStr(13901).TrimEnd("1"c) & nameSuffix
+        Dim defaultBroadcastPort As String = CStr(constants.DEFAULT_ServerBroadcastPort).TrimEnd("1"c) & nameSuffix
+        Dim defaultMicrophonePort As String = CStr(constants.DEFAULT_MicrophoneUdpPort).TrimEnd("1"c) & nameSuffix
         Dim defaultPanelColor = "SlateGray"
 
         If Not localRoomSingleton.Current Is Nothing Then localRoomSingleton.Free()

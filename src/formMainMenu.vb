@@ -279,8 +279,8 @@ Public Class formMainMenu
         End If
 
         Dim Slot As String = getHighestEmptySlot()
-        Dim mycontrolPort As String = 13000 + 1
-        Dim myUdpPort As String = 13900 + 1
+        Dim mycontrolPort As String = constants.DEFAULT_ServerBroadcastPort
+        Dim myUdpPort As String = constants.DEFAULT_MicrophoneUdpPort
 
         ' Ports are built by text, not arithmetic. 13001 becomes "1300" after TrimEnd("1"), then
         ' the slot digit is appended. Slot 3 gives control port "13003" and UDP port "13903". This

@@ -74,7 +74,7 @@ Public Class UdpConnector
 
             ' Logged once, after the first send and before any repeats; commands with MessageType
             ' 0 are not logged.
-            If generalSettingsSingleton.Current.ExtensiveLogging And Not s.Trim = "" And c.MessageType <> 0 Then
+            If generalSettingsSingleton.Current.ExtensiveLogging And Not s.Trim = "" And c.MessageType <> ersMessageTypes.umtUnknown Then
                 logUtils.Current.log($"{c.transferSequence} > SENT > {c.MessageType}, {c.Value}", False)
             End If
 
