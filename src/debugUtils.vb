@@ -18,7 +18,6 @@ Public Class debugUtils
         Dim defaultFolder As String = getDebugDumpFolder()
         ' Produces "DEBUG.yyyyMMdd HHmm.zip", with a space between the date and the time.
         Dim defaultName As String = String.Format("{0}.{1}.zip", "DEBUG", Date.Now.ToString("yyyyMMdd HHmm"))
-        Dim defaultPath As String = defaultFolder & defaultName
 
         Dim saveFileDialog As New SaveFileDialog With {
             .Filter = "ZIP files (*.zip)|*.zip",

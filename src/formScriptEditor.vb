@@ -510,7 +510,6 @@ Public Class formScriptEditor
         removeScript()
     End Sub
     Private Function checkRoomFile() As Boolean
-        Dim vAddNewScript As Boolean = False
         ' Relies on the key set by the "General" addTvNodes call in fillTvRoomScripts. With no
         ' General script, the room editor is launched to create the room.
         If tvRoomScripts.Nodes("General").Nodes.Count < 1 Then
@@ -682,7 +681,6 @@ Public Class formScriptEditor
         End If
     End Sub
     Public Shared Function DeleteRoom() As Boolean
-        Dim doDeleteRoom As Boolean = False
         If MessageBox.Show("Current room files will be LOST! Consider exporting this room first. Continue?",
                            "Import room", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.No Then
             Return False

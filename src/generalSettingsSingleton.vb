@@ -22,7 +22,6 @@ Public Class generalSettingsSingleton
         If _Current Is Nothing Then
             _Current = New generalSettingsObject()
 
-            Dim fileLoaded As Boolean = False
             Dim filename As String = GetConfigFilePath()
             If File.Exists(filename) Then
                 Dim reader As New StreamReader(filename)
@@ -31,7 +30,6 @@ Public Class generalSettingsSingleton
                     ' generalSettingsObject.
                     Dim mySerializer As XmlSerializer = New XmlSerializer(_Current.GetType())
                     _Current = mySerializer.Deserialize(reader)
-                    fileLoaded = True
                 Catch ex As Exception
                     logUtils.Current.log($"An error occured while reading from file ({filename})" + Environment.NewLine & "Please make sure you have sufficient rights to access this folder." + Environment.NewLine & ex.Message, True)
                 Finally

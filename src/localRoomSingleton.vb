@@ -18,7 +18,6 @@ Public Class localRoomSingleton
 
             _Current = New localRoomObject
 
-            Dim bRead As Boolean = False
 
             Dim RoomBase As String = FileUtils.Slash(FileUtils.GetBaseRoomsPath() & startupParametersSingleton.Current.Slot)
             Dim filePath As String = String.Concat(RoomBase, "SETTINGS.XML")
@@ -27,7 +26,6 @@ Public Class localRoomSingleton
                 Try
                     Dim serializer As XmlSerializer = New XmlSerializer(_Current.GetType)
                     _Current = serializer.Deserialize(reader)
-                    bRead = True
                 Catch ex As Exception
                     logUtils.Current.log($"An error occured while reading from file ({filePath})" + vbCrLf + "" + vbCrLf + "Common issues:" + vbCrLf + " - Make sure you have imported a valid file" + vbCrLf + " - Make sure you have sufficient rights to access the ProgramData folder" + vbCrLf + ex.Message, True)
                 Finally

@@ -8,14 +8,6 @@ Public Class startupClass
 
         Application.EnableVisualStyles()
 
-        Dim aform As Form = Nothing
-
-        Dim bRunEditor As Boolean = False
-        Dim bRunServer As Boolean = False
-        Dim bDebug As Boolean = False
-        Dim bClient As Boolean = False
-
-
         If Environment.GetCommandLineArgs.Count > 1 Then
 
             'Load startup parameters
