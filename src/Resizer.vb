@@ -230,7 +230,7 @@ Public Class Resizer
                                 Dim newF As New Font(currentF.FontFamily, info.originalFontSize * ratio, currentF.Style)
                                 ctl.Font = newF
                                 Dim oldF As Font = Nothing
-                                If createdFonts.TryGetValue(ctl, oldF) AndAlso oldF IsNot newF Then oldF.Dispose()
+                                If createdFonts.TryGetValue(ctl, oldF) Then oldF.Dispose()
                                 createdFonts(ctl) = newF
 
                             End If

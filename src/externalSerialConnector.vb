@@ -107,10 +107,11 @@ Public Class externalSerialConnector
                         RaiseEvent OnReceive(Me, New BaseMessageEventArgs(myCommand, myCommand))
                     End If
                 Next
-                If count = total AndAlso Incoming.Split(vbCrLf).Last.Contains("_NEXT_ERSCOMMAND_") Then
+                Dim lastPart As String = Incoming.Split(vbCrLf).Last
+                If count = total AndAlso lastPart.Contains("_NEXT_ERSCOMMAND_") Then
                     Incoming = ""
                 Else
-                    Incoming = Incoming.Split(vbCrLf).Last
+                    Incoming = lastPart
                 End If
             End If
 

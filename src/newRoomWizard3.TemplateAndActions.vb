@@ -384,20 +384,13 @@ Partial Public Class newRoomWizard3
         ' The default name starts at the hint count plus one and counts up past any name that
         ' another hint already uses.
         Dim nameNumber As Integer = localRoomSingleton.Current().RoomTemplate.roomHints.Count + 1
-        newhint.Name = String.Format("Action {0}", nameNumber)
-        Do While hintNameExists(newhint.Name)
-            nameNumber = nameNumber + 1
-            newhint.Name = String.Format("Action {0}", nameNumber)
+        Do While localRoomSingleton.Current().RoomTemplate.roomHints.Exists(Function(x) String.Equals(x.Name, String.Format("Action {0}", nameNumber), StringComparison.OrdinalIgnoreCase))
+            nameNumber += 1
         Loop
+        newhint.Name = String.Format("Action {0}", nameNumber)
         EditHint(newhint, False)
 
     End Sub
-    Private Function hintNameExists(ByVal aName As String) As Boolean
-        For Each r As roomHint In localRoomSingleton.Current().RoomTemplate.roomHints
-            If String.Equals(r.Name, aName, StringComparison.OrdinalIgnoreCase) Then Return True
-        Next
-        Return False
-    End Function
     ''' <summary>
     ''' Loads the hint into formActionWizard and copies every field back only on OK. Cancel leaves
     ''' rh and the room unchanged. The combo indices used on load must stay in the same order as the
