@@ -163,7 +163,7 @@ Public Class simpleTcpConnectorClient
                         End If
                     Next
                 Else
-                    Dim sMessages() As String = e.MessageString.Split("_"c)
+                    Dim sMessages() As String = e.MessageString.Split({"_NEXT_ERSCOMMAND_"}, StringSplitOptions.None)
                     For Each s As String In sMessages
                         If Not s = "" Then
                             RaiseEvent OnReceive(Me, New BaseMessageEventArgs(s, s))

@@ -71,7 +71,7 @@ Public Class ClientTests
             File.WriteAllText(localRoomSingleton.Current.CurrentRoomPath & "intro.mp3", "")
             Send(ersMessageTypes.umtTimerFormat, "MMSS")
             Send(ersMessageTypes.umtInitialRemainingTimeMinutes, "61")
-            Send(ersMessageTypes.umtSetMessage, """Hello; you#there""; ""Red""")
+            Send(ersMessageTypes.umtSetMessage, """Hello; team_1 | you#there""; ""Red""")
             Send(ersMessageTypes.umtSetMessageLocationSize, "C; 10%; 50%; 20%; MiddleCenter")
             ' The timer starts when the audio has ended, and the server is told.
             Send(ersMessageTypes.umtPlayAudioFileAndStartTimer, "intro.mp3; 100; False")
@@ -79,7 +79,7 @@ Public Class ClientTests
             Assert.True(PumpUntil(Function() fromClient.Any(Function(c) c.MessageType = ersMessageTypes.umtStartTimer)))
 
             Dim message As Control = Shown("lblMessage")
-            Assert.Equal("Hello; you" & vbCrLf & "there", message.Text)
+            Assert.Equal("Hello; team_1 | you" & vbCrLf & "there", message.Text)
             Assert.Equal(Color.Red.ToArgb, message.ForeColor.ToArgb)
             Assert.InRange(message.Left, client.ClientSize.Width \ 4 - 1, client.ClientSize.Width \ 4 + 1)
             Assert.InRange(message.Width, client.ClientSize.Width \ 2 - 1, client.ClientSize.Width \ 2 + 1)
