@@ -319,7 +319,7 @@ Public Class kpiSingleton
 
 
         For Each v As sessionValueLine In kpiSingleton.Current.getSessionValueCollection()
-            Dim valueString As String = $"{v.gameID}{sep}{v.roomGUID.ToString}{sep}{v.roomName}{sep}{v.gameDate.ToString}{sep}{utils.getRoomResult(v.roomResult)}{sep}{v.valueName}{sep}{v.value}{sep}"
+            Dim valueString As String = $"{v.gameID}{sep}{v.roomGUID.ToString}{sep}""{v.roomName?.Replace("""", """""")}""{sep}{v.gameDate.ToString}{sep}{utils.getRoomResult(v.roomResult)}{sep}""{v.valueName?.Replace("""", """""")}""{sep}{v.value}{sep}"
             valueString += sepEnding
             myList.Add(valueString)
         Next
@@ -389,7 +389,7 @@ Public Class kpiSingleton
 
             Dim valueString As String = ""
             For Each v As String In kl
-                Dim valObj As String = $"{v}{sep}"
+                Dim valObj As String = $"""{v?.Replace("""", """""")}""{sep}"
                 valueString = valueString + valObj + sepEnding
             Next
 
