@@ -101,6 +101,8 @@ Public Class utils
             vSMTPClient.Credentials = New System.Net.NetworkCredential(vusername, vpassword)
             vSMTPClient.Port = vport
             vSMTPClient.Host = vserver
+            ' A user name and password are sent only over TLS.
+            vSMTPClient.EnableSsl = vusername <> ""
 
             vMailMessage = New System.Net.Mail.MailMessage()
             vMailMessage.From = New System.Net.Mail.MailAddress(vfromaddress)

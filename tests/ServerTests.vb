@@ -54,6 +54,10 @@ Public Class ServerTests
             w.WriteLine("220 test")
             Dim line As String = r.ReadLine()
             While line IsNot Nothing AndAlso Not line.StartsWith("QUIT")
+                ' The commands go into the transcript too; one that asks for TLS ends it.
+                body.AppendLine(line)
+                If line = "STARTTLS" Then Exit While
+                If line.StartsWith("EHLO") Then w.WriteLine("250-STARTTLS")
                 If line = "DATA" Then
                     w.WriteLine("354 go on")
                     line = r.ReadLine()
@@ -357,6 +361,14 @@ Public Class ServerTests
         Assert.Equal("/done?team=Owls", called.Result.Request.Url.PathAndQuery)
         called.Result.Response.Close()
         api.Stop()
+
+        ' A user name and password go out only over TLS.
+        generalSettingsSingleton.Current.SMTP_Username = "gm"
+        mail = Task.Run(Function() ReceiveMail(smtp))
+        server.runScript(AddAction(room, "Secret", "SendSMTPEmailOnServer(""gm@example.com""; ""Result""; ""Won""; """")").rhGUID)
+        Assert.True(PumpUntil(Function() mail.IsCompleted))
+        generalSettingsSingleton.Current.SMTP_Username = ""
+        Assert.Contains("STARTTLS", mail.Result)
         smtp.Stop()
     End Sub
 
