@@ -246,7 +246,7 @@ Partial Public Class formConfigurationRoom
                     ' Produces "/CLIENT /SLOT;3" for slot 3, so Windows starts the executable in
                     ' client mode for that slot.
                     Dim sParam As String = String.Format("{0} {1}{2}{3}", "/CLIENT", "/SLOT", ";"c, localRoomSingleton.Current().Slot)
-                    Dim sValue As String = String.Format("{0} {1}", Application.ExecutablePath, sParam)
+                    Dim sValue As String = String.Format("""{0}"" {1}", Application.ExecutablePath, sParam)
 
                     My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").SetValue(rk, sValue)
                     MessageBox.Show("Automatic launch when Windows starts is now turned ON." & vbCrLf & vbCrLf & "Please keep this in mind the next time you restart your computer.", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Warning)

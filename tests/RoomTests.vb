@@ -15,7 +15,7 @@ Public Class RoomTests
             Assert.Equal("Start when Windows starts", f.btnAutoStart.Text)
             Raise(f, "btnAutoStart_Click")
             Dim run = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-            Assert.EndsWith("/CLIENT /SLOT;3", CStr(run.GetValue(rk)))
+            Assert.Equal($"""{Application.ExecutablePath}"" /CLIENT /SLOT;3", CStr(run.GetValue(rk)))
             Assert.Equal("Don't start when Windows starts", f.btnAutoStart.Text)
             Raise(f, "btnAutoStart_Click")
             Assert.Null(run.GetValue(rk))
