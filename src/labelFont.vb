@@ -56,7 +56,7 @@ Public Class labelFont
     ''' Maps the two flags onto one FontStyle, with both false giving Regular. A new Font is built
     ''' because a Font's style and size cannot be changed in place.
     ''' </summary>
-    Public Sub rebuildFont(ByVal f As String, ByVal s As Integer, ByVal b As Boolean, ByVal i As Boolean)
+    Public Sub rebuildFont(ByVal f As String, ByVal s As Single, ByVal b As Boolean, ByVal i As Boolean)
 
         Dim FontStyle As FontStyle = System.Drawing.FontStyle.Regular
 

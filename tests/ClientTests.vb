@@ -172,10 +172,11 @@ Public Class ClientTests
     End Sub
 
     <Fact>
-    Public Sub FontBoldAndItalicFollowTheirArgument()
-        Dim lf As New labelFont(New Font("Times New Roman", 12, FontStyle.Bold Or FontStyle.Italic), False, Color.White, Color.Transparent)
+    Public Sub FontBoldAndItalicFollowTheirArgumentAndKeepTheSize()
+        Dim lf As New labelFont(New Font("Times New Roman", 10.5F, FontStyle.Bold Or FontStyle.Italic), False, Color.White, Color.Transparent)
         lf.rebuildFontBold(False)
         lf.rebuildFontItalic(False)
         Assert.False(lf.myFont.Bold OrElse lf.myFont.Italic)
+        Assert.Equal(10.5F, lf.myFont.Size)
     End Sub
 End Class
