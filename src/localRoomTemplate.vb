@@ -179,7 +179,7 @@ Public Class localRoomTemplate
 
         ' The button name is the bare base name; RemoveButton in the Press script and in
         ' buildHintScript must use that same name. The last argument is the script run on press.
-        script.Add($":autogen:AddButton(""{buttonName}""; ""{fullButtonCaption}""; ""; 10; 10; 200; 100; ""{buttonScript}"")")
+        script.Add($":autogen:AddButton(""{buttonName}""; ""{fullButtonCaption}""; """"; 10; 10; 200; 100; ""{buttonScript}"")")
 
         Return script
     End Function
